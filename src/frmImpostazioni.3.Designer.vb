@@ -1,0 +1,4 @@
+Partial Class frmImpostazioni
+  Inherits System.Windows.Forms.Form
+
+End Class
