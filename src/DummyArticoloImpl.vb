@@ -104,7 +104,7 @@ Public Class DummyArticoloImpl
         Return ValoriOriginali
     End Function
 
-    Function GetValoreProprietaArticolo(ByRef appArticolo As Articolo, ByVal strProprieta As String) As String
+    Function GetValoreProprietaArticolo(ByRef appArticolo As Articolo, ByVal strProprieta As String) As String Implements IArticolo.GetValoreProprietaArticolo
         Dim ar As Articolo = appArticolo
         Dim proprieta As PropertyInfo = ar.GetType.GetProperty(strProprieta)
 

@@ -100,7 +100,7 @@ Public Class DummyArticoloMancaImpl
 
         appNewArticolo.ChiaveArticolo = appChiaveArticolo
 
-        appNewArticolo.StatoArticolo = StatiArticoloEnum.TO_PRINT
+        appNewArticolo.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
 
         appNewArticolo.UserIns = My.User.Name
         appNewArticolo.DataIns = Now

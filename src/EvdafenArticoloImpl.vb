@@ -60,7 +60,7 @@ Public Class EvdafenArticoloImpl
         End Try
     End Function
 
-    Public Function editCampo(ByVal TipoEditing As String, ByVal ValoriOriginali As String, ByVal ParamArray strOpzionale() As String) As String Implements IArticolo.editCampo
+    Public Function editCampo(ByVal TipoEditing As String, ByVal ValoriOriginali As String, ByVal strOpzionale() As String) As String Implements IArticolo.editCampo
         Return ValoriOriginali
     End Function
 

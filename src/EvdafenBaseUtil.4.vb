@@ -14,7 +14,7 @@ Partial Public Class EvdafenBaseUtil
     ''' Loads the details, articles and extension data of one production row in one import, then
     ''' hands the details to the overload that processes them.
     ''' </summary>
-    Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer)
+    Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer) Implements IBaseUtil.Elabora
 
         'Inserire qui la logica per stabilire l'elenco degli oggetti da elaborare 
         'es. in base alle righe di produzione inserire gli articoli o le macchine/clienti

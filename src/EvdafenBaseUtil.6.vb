@@ -491,7 +491,7 @@ Partial Public Class EvdafenBaseUtil
     Private Function Settimana(ByRef appProdDettaglio As ProdDettaglio) As String
         ' Weeks start on Monday, and week 1 is the first week with at least four days in the new
         ' year. The number is not padded, so week 5 gives "5".
-        Return Format(DatePart(DateInterval.WeekOfYear, GetValoreProprietaRiga(appProdDettaglio, "R002"), FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays), "")
+        Return Format(DatePart(DateInterval.WeekOfYear, CDate(GetValoreProprietaRiga(appProdDettaglio, "R002")), FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays), "")
     End Function
 
 

@@ -8,7 +8,6 @@ Partial Public Class EvdafenBaseUtil
     ''' Every template position and size is given in millimetres and multiplied by this factor into
     ''' PDF page units. For example, a 20 mm box height becomes 20 * 2.8417163, about 56.83.
     ''' </summary>
-    Private Const appFattore As Single = 2.8417163F 'posizioni in mm
 
 
 

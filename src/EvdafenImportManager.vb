@@ -50,8 +50,8 @@ Public Class EvdafenImportManager
     Private myDataContext As New ImportAnagraficaDataContext
     Private lstSegnalazioni As New List(Of String)
     'Definizione degli eventi a cui la form si registra
-    Public Event CaricamentoAvviato(ByVal infoTotale As Integer) Implements IImportazioneProduzione.CaricamentoAvviato
-    Public Event CaricamentoTerminato(ByVal lstRigheLette As System.Collections.Generic.List(Of ProdStruttura)) Implements IImportazioneProduzione.CaricamentoTerminato
+    Public Event CaricamentoAvviato() Implements IImportazioneProduzione.CaricamentoAvviato
+    Public Event CaricamentoTerminato() Implements IImportazioneProduzione.CaricamentoTerminato
     Public Event segnalazioniPresenti(ByVal lstSegnalazioni As System.Collections.Generic.List(Of String)) Implements IImportazioneProduzione.segnalazioniPresenti
     Private _produzioneManager As ProduzioneManager
     Private _lstCampi As List(Of ProduzioneCfg.Campo)
@@ -102,6 +102,26 @@ Public Class EvdafenImportManager
         pr.UserIns = My.User.Name
         pr.DataIns = dtaDataImportazione
     End Sub
+
+    ''' <summary>
+    ''' Legge le righe di produzione dai file indicati, una riga di testo per riga di produzione.
+    ''' L'ID della produzione resta vuoto: lo assegna SalvaProduzione.
+    ''' </summary>
+    Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
+        Dim lstRighe As New List(Of ProdRiga)
+        Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        For Each nomeFile As String In file
+            For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                If strTesto.Trim <> "" Then
+                    Dim pr As New ProdRiga
+                    leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
+                    pr.IDProduzione = Nothing
+                    lstRighe.Add(pr)
+                End If
+            Next
+        Next
+        Return lstRighe
+    End Function
 
     ''' <summary>
     ''' Each value is padded to lunghezzaScrivi but not cut, so a longer value shifts every later
@@ -229,7 +249,7 @@ Public Class EvdafenImportManager
     ''' Rewrites the ProdRiga translations for the base language, using the same R-numbering as the
     ''' read and write methods.
     ''' </summary>
-    Public Function settaNomeCampi() As Boolean
+    Public Function settaNomeCampi() As Boolean Implements IImportazioneProduzione.settaNomeCampi
         Dim prodCfg = New ProduzioneCfg
         Dim lstCampi = prodCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
         Dim campoChiave As ProduzioneCfg.Campo
@@ -278,7 +298,7 @@ Public Class EvdafenImportManager
         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_001, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
     End Function
 
-    Public ReadOnly Property LstCampi() As List(Of ProduzioneCfg.Campo)
+    Public ReadOnly Property LstCampi() As List(Of ProduzioneCfg.Campo) Implements IImportazioneProduzione.LstCampi
         Get
             Return _lstCampi
         End Get

@@ -47,12 +47,12 @@ Public Class PelvonixArticoloImpl
                 ObjectUtils.CopyProperties(currentArt, itemArticolo)
 
                 'Crea il nuovo articolo.
-                itemArticolo.StatoArticolo = StickerStatoArticolo.TO_PRINT
+                itemArticolo.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
 
 
             Else
                 'Crea il nuovo articolo.
-                itemArticolo.StatoArticolo = StickerStatoArticolo.TO_PRINT
+                itemArticolo.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
 
 
             End If

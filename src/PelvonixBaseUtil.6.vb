@@ -11,7 +11,7 @@ Partial Public Class PelvonixBaseUtil
     ''' <param name="IDRiga">ID della riga dell'ordinamento</param>
     ''' <param name="IDDettaglio">ID della tabella ProdDettaglio</param>
     ''' <remarks></remarks>
-    Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer, ByVal IDDettaglio As Integer) Implements IBaseUtil.ElaboraUno
+    Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer, ByVal IDDettaglio As Integer) Implements IBaseUtil.Elabora
         ' This query is only built here and runs when the overload below enumerates it, so
         ' database errors from it are raised there, not in the Catch.
         Dim qProdDet As IEnumerable(Of ProdDettaglio)

@@ -7,12 +7,11 @@ Partial Public Class PelvonixBaseUtil
     ''' Configured positions and sizes are multiplied by this factor to get PDF user units. For
     ''' example, Sinistra 10 gives 28.417.
     ''' </summary>
-    Private Const appFattore As Single = 2.8417163F
 
 #Region "Inserimento dati PrintPDF"
 
 
-    Private Sub IBaseUtil_Elabora(ByRef lstProduzione As System.Collections.Generic.IEnumerable(Of ProdDettaglio), ByVal NumeroImportazione As Integer) Implements IBaseUtil.Elabora
+    Private Sub Elabora(ByRef lstProduzione As System.Collections.Generic.IEnumerable(Of ProdDettaglio), ByVal NumeroImportazione As Integer) Implements IBaseUtil.Elabora
         Dim rigaPrint As New PrintPDF
         Dim Prop As System.Reflection.PropertyInfo
         Dim appIsClone As Boolean

@@ -13,7 +13,7 @@ Public Class PelvonixImportManager
     Private _produzioneManager As ProduzioneManager
     Private _lstCampi As List(Of ProduzioneCfg.Campo)
 
-    Public ReadOnly Property LstCampi As List(Of ProduzioneCfg.Campo)
+    Public ReadOnly Property LstCampi As List(Of ProduzioneCfg.Campo) Implements IImportazioneProduzione.LstCampi
         Get
             Return _lstCampi
         End Get
@@ -77,6 +77,26 @@ Public Class PelvonixImportManager
     End Sub
 
     ''' <summary>
+    ''' Legge le righe di produzione dai file indicati, una riga di testo per riga di produzione.
+    ''' L'ID della produzione resta vuoto: lo assegna SalvaProduzione.
+    ''' </summary>
+    Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
+        Dim lstRighe As New List(Of ProdRiga)
+        Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        For Each nomeFile As String In file
+            For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                If strTesto.Trim <> "" Then
+                    Dim pr As New ProdRiga
+                    leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
+                    pr.IDProduzione = Nothing
+                    lstRighe.Add(pr)
+                End If
+            Next
+        Next
+        Return lstRighe
+    End Function
+
+    ''' <summary>
     ''' Uses the same R numbering as leggiRigaProduzione and pads each value to lunghezzaScrivi.
     ''' PadRight never truncates, so a value longer than its width shifts every following column.
     ''' </summary>
@@ -118,7 +138,7 @@ Public Class PelvonixImportManager
     ''' get a production ID and date parts and are imported in one call. An empty selection returns
     ''' True.
     ''' </summary>
-    Public Function SalvaProduzione(ByVal prodRigaSelected As Global.System.Collections.Generic.List(Of ProdRiga), ByVal prodRigaDeSelected As List(Of ProdRiga)) As Boolean
+    Public Function SalvaProduzione(ByVal prodRigaSelected As Global.System.Collections.Generic.List(Of ProdRiga), ByVal prodRigaDeSelected As List(Of ProdRiga)) As Boolean Implements IImportazioneProduzione.SalvaProduzione
         Dim lstProduzioni As New List(Of ElencoProduzioni)
 
         If Not prodRigaDeSelected Is Nothing Then
@@ -197,7 +217,7 @@ Public Class PelvonixImportManager
     ''' read from file. An empty selection creates no file and returns True. If the config has no
     ''' key field, the writer is closed and False is returned.
     ''' </summary>
-    Public Function SalvaProduzione2File(ByVal prodRigaSelected As Global.System.Collections.Generic.List(Of ProdRiga), ByVal fileName As String) As Boolean
+    Public Function SalvaProduzione2File(ByVal prodRigaSelected As Global.System.Collections.Generic.List(Of ProdRiga), ByVal fileName As String) As Boolean Implements IImportazioneProduzione.SalvaProduzione2File
 
         If prodRigaSelected.Count > 0 Then
 
@@ -240,7 +260,7 @@ Public Class PelvonixImportManager
     ''' Replaces the base-language translations of the ProdRiga columns so each R property shows its
     ''' configured field name.
     ''' </summary>
-    Public Function settaNomeCampi() As Boolean
+    Public Function settaNomeCampi() As Boolean Implements IImportazioneProduzione.settaNomeCampi
 
         Dim cfgProduzione As ProduzioneCfg
         cfgProduzione = New ProduzioneCfg()

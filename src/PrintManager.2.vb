@@ -173,7 +173,7 @@ Partial Public Class PrintManager
                         ' An existing archive is kept by renaming it with a yyyyMMddHHmmss suffix,
                         ' so the new export never overwrites it.
                         If My.Computer.FileSystem.FileExists(txtPath) Then
-                            My.Computer.FileSystem.RenameFile(txtPath, Path.GetFileNameWithoutExtension(txtPath) & "_" & Year(Now()).ToString.PadLeft(2, "0") & Month(Now()).ToString.PadLeft(2, "0") & Day(Now()).ToString.PadLeft(2, "0") & Hour(Now()).ToString.PadLeft(2, "0") & Minute(Now()).ToString.PadLeft(2, "0") & Second(Now()).ToString.PadLeft(2, "0") & ".zip")
+                            My.Computer.FileSystem.RenameFile(txtPath, Path.GetFileNameWithoutExtension(txtPath) & "_" & Year(Now()).ToString.PadLeft(2, "0") & Month(Now()).ToString.PadLeft(2, "0") & DateAndTime.Day(Now()).ToString.PadLeft(2, "0") & Hour(Now()).ToString.PadLeft(2, "0") & Minute(Now()).ToString.PadLeft(2, "0") & Second(Now()).ToString.PadLeft(2, "0") & ".zip")
                         End If
 
 

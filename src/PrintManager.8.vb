@@ -293,7 +293,7 @@ Partial Public Class PrintManager
     ''' Only plants 08 and 01 produce output, and only when EsportaRiepilogativo is enabled. Plants
     ''' 07, 04 and 06 do nothing, and any other code throws.
     ''' </summary>
-    Public Function EsportaRiepilogativo(ByVal strIDProduzione As String, ByVal idRiga As Integer?, ByVal idDettaglio As Integer?) As Boolean
+    Public Function EsportaRiepilogativo(ByVal strIDProduzione As String, Optional ByVal idRiga As Integer? = Nothing, Optional ByVal idDettaglio As Integer? = Nothing) As Boolean Implements IPrintAction.EsportaRiepilogativo
         Select Case CFGManager.CodStabilimento
             Case "07"
             Case "04"

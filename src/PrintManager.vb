@@ -54,40 +54,6 @@ Partial Public Class PrintManager
         Me.New(0, Nothing)
     End Sub
 
-    Public Class ProduzioniInStampa
-        Public IDProduzione As Nullable(Of Decimal)
-        Public IDElemento As Nullable(Of Decimal)
-        Public Sequenza As Nullable(Of Decimal)
-        Public Linea As String
-        Public Prodotto As String
-        Public Scarto As String
-        Public Anno As String
-        Public Settimana As String
-        Public Matricola As String
-
-        Public Sub New(ByVal IDProduzione As Nullable(Of Decimal), _
-                       ByVal IDElemento As Nullable(Of Decimal), _
-                       ByVal Sequenza As Nullable(Of Decimal), _
-                       ByVal Linea As String, _
-                       ByVal Prodotto As String, _
-                       ByVal Scarto As String, _
-                       ByVal Anno As String, _
-                       ByVal Settimana As String, _
-                       ByVal Matricola As String)
-
-            Me.IDProduzione = IDProduzione
-            Me.IDElemento = IDElemento
-            Me.Sequenza = Sequenza
-            Me.Linea = Linea
-            Me.Prodotto = Prodotto
-            Me.Scarto = Scarto
-            Me.Anno = Anno
-            Me.Settimana = Settimana
-            Me.Matricola = Matricola
-        End Sub
-
-    End Class
-
     ''' <summary>
     ''' Returns one entry per ProdDettaglio row of the given production, joined to its ProdRiga.
     ''' IDRiga and IDDettaglio narrow the result only when they have a value. strOrdine is appended
@@ -206,7 +172,7 @@ Partial Public Class PrintManager
         Return Nothing
     End Function
 
-    Public Function getGestioneStampaPerLinea() As System.Collections.Generic.List(Of getGestioneLineeProdResult)
+    Public Function getGestioneStampaPerLinea() As System.Collections.Generic.List(Of getGestioneLineeProdResult) Implements IPrintAction.getGestioneStampaPerLinea
 
         Return gesLineeProduzione
     End Function
@@ -216,7 +182,7 @@ Partial Public Class PrintManager
     ''' Nothing list, the method returns False with the new line list already stored while
     ''' stampaAllegatiPerLinee keeps its previous value.
     ''' </summary>
-    Public Function setGestioneStampaPerLinea(ByVal nuovaGestioneLinee As System.Collections.Generic.List(Of getGestioneLineeProdResult)) As Boolean
+    Public Function setGestioneStampaPerLinea(ByVal nuovaGestioneLinee As System.Collections.Generic.List(Of getGestioneLineeProdResult)) As Boolean Implements IPrintAction.setGestioneStampaPerLinea
         Try
             gesLineeProduzione = nuovaGestioneLinee
             stampaAllegatiPerLinee = (From giv In gesLineeProduzione Where giv.StampaPDF = True Select giv.Linea).ToList

@@ -1128,7 +1128,7 @@ Public Class PrintManagerVelvoro
     ''' <param name="idRiga"></param>
     ''' <param name="idDettaglio"></param>
     ''' <remarks></remarks>
-    Public Function EsportaRiepilogativo(ByVal strIDProduzione As String, ByVal idRiga As System.Nullable(Of Integer), ByVal idDettaglio As System.Nullable(Of Integer)) As Boolean Implements stickerManager.IPrintAction.EsportaRiepilogativo
+    Public Function EsportaRiepilogativo(ByVal strIDProduzione As String, Optional ByVal idRiga As System.Nullable(Of Integer) = Nothing, Optional ByVal idDettaglio As System.Nullable(Of Integer) = Nothing) As Boolean Implements stickerManager.IPrintAction.EsportaRiepilogativo
 
     End Function
 End Class

@@ -8,7 +8,7 @@ Partial Public Class SytavioBaseUtil
     ''' Loads the detail, article and extension data for one production row and passes the details
     ''' on. On any load failure it logs, shows a message and returns without processing.
     ''' </summary>
-    Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer)
+    Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer) Implements IBaseUtil.Elabora
         Dim sp As Integer = NumeroImportazione
         Dim so As Integer = IDRiga
         Dim dea As IEnumerable(Of ProdDettaglio)

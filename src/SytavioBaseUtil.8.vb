@@ -10,7 +10,6 @@ Partial Public Class SytavioBaseUtil
     ''' Template coordinates and sizes are multiplied by this to get PDF points, so 10 units become
     ''' 29.41 points and 210 units become about 617.6 points.
     ''' </summary>
-    Private Const appFattore As Single = 2.941176471
 
     ''' <summary>
     ''' A missing image file is skipped silently and nothing is drawn.

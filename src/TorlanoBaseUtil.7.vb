@@ -211,7 +211,7 @@ Partial Public Class TorlanoBaseUtil
 
         If socApp Is Nothing Then Return ""
 
-        Return socApp.fz
+        Return socApp.Descrizione
     End Function
 
     Private Function AnnoImmatricolazione(ByRef appProdDettaglio As ProdDettaglio) As String

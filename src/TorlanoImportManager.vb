@@ -69,6 +69,26 @@ Public Class TorlanoImportManager
         pr.DataIns = dtaDataImportazione
     End Sub
 
+    ''' <summary>
+    ''' Legge le righe di produzione dai file indicati, una riga di testo per riga di produzione.
+    ''' L'ID della produzione resta vuoto: lo assegna SalvaProduzione.
+    ''' </summary>
+    Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
+        Dim lstRighe As New List(Of ProdRiga)
+        Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        For Each nomeFile As String In file
+            For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                If strTesto.Trim <> "" Then
+                    Dim pr As New ProdRiga
+                    leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
+                    pr.IDProduzione = Nothing
+                    lstRighe.Add(pr)
+                End If
+            Next
+        Next
+        Return lstRighe
+    End Function
+
     Private Shared Function scriviRigaProduzione(ByVal chiave As ProduzioneCfg.Campo, ByVal lstCampiGenerici As List(Of ProduzioneCfg.Campo), ByVal pr As ProdRiga) As String
         Dim strRiga As String = ""
         Dim proprieta As Type = pr.GetType
@@ -204,7 +224,7 @@ Public Class TorlanoImportManager
         Return True
     End Function
 
-    Public Function settaNomeCampi() As Boolean
+    Public Function settaNomeCampi() As Boolean Implements IImportazioneProduzione.settaNomeCampi
 
         Dim strIDCampo As String
 
@@ -272,7 +292,7 @@ Public Class TorlanoImportManager
 
     End Function
 
-    Public ReadOnly Property LstCampi() As List(Of ProduzioneCfg.Campo)
+    Public ReadOnly Property LstCampi() As List(Of ProduzioneCfg.Campo) Implements IImportazioneProduzione.LstCampi
         Get
             LstCampi = _lstCampi
         End Get

@@ -78,9 +78,9 @@ Public Class VelvoroArticoloImpl
 
 
                 End If
-                artApp.StatoArticolo = StatoAnagraficaArticolo.DaConfermare
+                artApp.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
             Else
-                artApp.StatoArticolo = StatoAnagraficaArticolo.DaConfermare
+                artApp.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
             End If
 
 
@@ -110,5 +110,10 @@ Public Class VelvoroArticoloImpl
     End Function
     Public Function editCampo(TipoEditing As String, ValoriOriginali As String) As String Implements IArticolo.editCampo
         Return ValoriOriginali
+    End Function
+
+    Public Function GetValoreProprietaArticolo(ByRef appArticolo As Articolo, ByVal strProprieta As String) As String Implements IArticolo.GetValoreProprietaArticolo
+        Dim valore As Object = appArticolo.GetType.GetProperty(strProprieta).GetValue(appArticolo, Nothing)
+        Return If(valore Is Nothing, "", CStr(valore))
     End Function
 End Class

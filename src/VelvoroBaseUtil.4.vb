@@ -8,7 +8,7 @@ Imports stickerManager.Mag
 Partial Public Class VelvoroBaseUtil
     Implements IBaseUtil
 
-    Public Sub Elabora(NumeroImportazione As Integer, IDRiga As Integer, IDDettaglio As Integer)
+    Public Sub Elabora(NumeroImportazione As Integer, IDRiga As Integer, IDDettaglio As Integer) Implements IBaseUtil.Elabora
 
         Dim qProduzione As IEnumerable(Of ProdDettaglio)
         Try

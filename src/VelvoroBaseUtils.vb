@@ -18,7 +18,6 @@ Partial Public Class VelvoroBaseUtil
     ''' Every layout value in millimetres is multiplied by this factor to get PDF units. For
     ''' example, the logo box 115,164 sized 95x88 lands at 338.2,482.4 and is sized 279.4x258.8.
     ''' </summary>
-    Private Const appFattore As Single = 2.9411764F
 
 #End Region
 

@@ -32,7 +32,7 @@ Public Class VelvoroImportManager
     ''' </summary>
     ''' <value></value>
     ''' <remarks></remarks>
-    Public ReadOnly Property LstCampi() As List(Of stickerManager.ProduzioneCfg.Campo)
+    Public ReadOnly Property LstCampi() As List(Of stickerManager.ProduzioneCfg.Campo) Implements IImportazioneProduzione.LstCampi
         Get
             Return _lstCampi
         End Get
@@ -223,7 +223,16 @@ Public Class VelvoroImportManager
 
     Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
         Try
-            Throw New Exception("Funzione non implementata")
+            ' The rows come from ProduzioniVelvoro (rows not yet imported), not from the files.
+            Dim lstRighe As New List(Of ProdRiga)
+            Dim dbProduzione As New VelvoroDataContext
+            For Each appProduzione As ProduzioniVelvoro In (From p In dbProduzione.ProduzioniVelvoro Where p.Stato <> STATO_RIGA.elaborato).ToList()
+                Dim pr As New ProdRiga
+                leggiRigaProduzione(appProduzione, _lstCampi, 0, pr)
+                pr.IDProduzione = Nothing
+                lstRighe.Add(pr)
+            Next
+            Return lstRighe
         Catch ex As Exception
             frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             Dim loggerApplicazione As log4net.ILog = log4net.LogManager.GetLogger("VelvoroImportManager")
@@ -324,7 +333,7 @@ Public Class VelvoroImportManager
         For Each appProdRiga As ProdRiga In prodRigaSelected
             ' The ID is compared as a string with the value read from that property.
             Dim prod As ProduzioniVelvoro = dbProduzione.ProduzioniVelvoro.FirstOrDefault(Function(appRow) appRow.ID = CStr(appProdRiga.GetType().GetProperty(ChiaveArticolo).GetValue(appProdRiga, Nothing)))
-            chiaveTrovata = (Not appProdRiga Is Nothing)
+            chiaveTrovata = (Not prod Is Nothing)
             If chiaveTrovata Then
                 prod.Stato = STATO_RIGA.elaborato
             End If
@@ -374,7 +383,7 @@ Public Class VelvoroImportManager
 
         Return True
     End Function
-    Public Function settaNomeCampi() As Boolean Implements stickerManager.IProdOutput.setNomeCampi
+    Public Function settaNomeCampi() As Boolean Implements IImportazioneProduzione.settaNomeCampi
         Dim _produzioneCfg As New stickerManager.ProduzioneCfg
         Dim lstCampi As List(Of stickerManager.ProduzioneCfg.Campo)
 

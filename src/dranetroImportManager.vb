@@ -83,6 +83,37 @@ Public Class DranetroImportManager
 
     End Function
 
+    ''' <summary>
+    ''' Legge le righe a larghezza fissa dei file indicati: la chiave va in ChiaveArticolo, gli altri
+    ''' campi, nell'ordine della configurazione, in R001, R002 ... come in scriviRigaProduzione.
+    ''' L'ID della produzione resta vuoto: lo assegna SalvaProduzione.
+    ''' </summary>
+    Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
+        Dim lstRighe As New List(Of ProdRiga)
+        Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        For Each nomeFile As String In file
+            For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                If strTesto.Trim <> "" Then
+                    Dim pr As New ProdRiga
+                    pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza).Trim
+                    Dim id As Integer = 0
+                    For Each camp As ProduzioneCfg.Campo In _lstCampi
+                        If camp.nome <> chiave.nome Then
+                            id += 1
+                            If strTesto.Length > camp.da Then
+                                ObjectUtils.SetProperty(pr, "R" & CStr(id).PadLeft(3, "0"c), strTesto.Substring(camp.da, camp.lunghezza).Trim)
+                            End If
+                        End If
+                    Next
+                    pr.UserIns = My.User.Name
+                    pr.DataIns = Now
+                    lstRighe.Add(pr)
+                End If
+            Next
+        Next
+        Return lstRighe
+    End Function
+
     Private Shared Function scriviRigaProduzione(ByVal chiave As ProduzioneCfg.Campo, ByVal lstCampiGenerici As List(Of stickerManager.ProduzioneCfg.Campo), ByVal pr As stickerManager.ProdRiga) As String
         Dim riga As String = ""
         Dim prType As Type = pr.GetType

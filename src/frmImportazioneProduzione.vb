@@ -43,6 +43,48 @@ Public Class frmImportazioneProduzione
         AddHandler btnImporta.Click, AddressOf btnImporta_Click_1
     End Sub
 
+    ''' <summary>
+    ''' Crea l'importatore dello stabilimento (CFGManager.ProduzioneManager) e prepara la griglia.
+    ''' </summary>
+    Private Sub frmImportazioneProduzione_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        importProduzione = CType(System.Activator.CreateInstance(System.Type.GetType("stickerManager." & Manager.CFGManager.ProduzioneManager)), IImportazioneProduzione)
+        AddHandler importProduzione.segnalazioniPresenti, AddressOf frmMain.segnalazioniPresenti
+        BindingSource1.DataSource = New List(Of ProdRiga)
+        GridUtils.caricaNomiColonna(GridEXProduzione, "ProdRiga")
+        chkEsportaDati.Checked = Manager.CFGManager.EsportaRiepilogativo
+    End Sub
+
+    ''' <summary>
+    ''' Sceglie i file (o la cartella) secondo CFGManager.TipoImportFileProduzione, legge le righe
+    ''' con l'importatore e le mostra; i file letti vanno nell'archivio.
+    ''' </summary>
+    Private Sub btnImporta_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim files() As String = New String() {}
+        Select Case CType(CInt(Manager.CFGManager.TipoImportFileProduzione), TipoImportFileProduzione)
+            Case TipoImportFileProduzione.FileSingolo, TipoImportFileProduzione.FileMultiplo
+                ofPRN.Multiselect = (CInt(Manager.CFGManager.TipoImportFileProduzione) = TipoImportFileProduzione.FileMultiplo)
+                If ofPRN.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+                files = ofPRN.FileNames
+            Case TipoImportFileProduzione.Directory
+                If odPRN.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+                files = Directory.GetFiles(odPRN.SelectedPath)
+        End Select
+        Try
+            Cursor.Current = Cursors.WaitCursor
+            BindingSource1.DataSource = importProduzione.GetLstProdRiga(files)
+            For Each row As GridEXRow In GridEXProduzione.GetRows()
+                row.CheckState = RowCheckState.Checked
+            Next
+            btnConferma.Enabled = BindingSource1.Count > 0
+            SpostaFile(files)
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            log4net.LogManager.GetLogger("frmImportazioneProduzione").Error("Errore nella lettura della produzione.", ex)
+        Finally
+            Cursor.Current = Cursors.Default
+        End Try
+    End Sub
+
 #Region "Gestione Eventi Importazione"
 
     Private Sub caricamentoAvviato() Handles importProduzione.CaricamentoAvviato

@@ -88,13 +88,13 @@ Partial Public Class frmStampaProduzione
             ' True, even when loading fails.
             Me.blnCaricaDettaglioAutomatico = False
             grdDettaglio.DataSource = From appDettaglio In myDataContext.ProdDettaglio Where appDettaglio.ID = intIDDettaglio Select appDettaglio
-            caricaNomiColonna(grdDettaglio, "ProdDettaglio")
+            GridUtils.caricaNomiColonna(grdDettaglio, "ProdDettaglio")
             If grdDettaglio.DataSource IsNot Nothing Then
                 grdDettaglio.Row = 0
                 ' Rebinds the lines grid to just the line that owns this detail, so later actions
                 ' that read the line ID use the matching line.
                 grdRighe.DataSource = From appriga In myDataContext.ProdRiga Where appriga.ID = CInt(grdDettaglio.GetValue("IDProduzioneRiga"))
-                caricaNomiColonna(grdRighe, "ProdRiga")
+                GridUtils.caricaNomiColonna(grdRighe, "ProdRiga")
             End If
 
             selezionaTab(2)
@@ -112,7 +112,7 @@ Partial Public Class frmStampaProduzione
             If grdRighe.Row > -1 Then
 
                 grdDettaglio.DataSource = From appDettaglio In myDataContext.ProdDettaglio Where CInt(appDettaglio.IDProduzioneRiga) = intIDRiga Select appDettaglio
-                caricaNomiColonna(grdDettaglio, "ProdDettaglio")
+                GridUtils.caricaNomiColonna(grdDettaglio, "ProdDettaglio")
 
             Else
 
@@ -123,6 +123,65 @@ Partial Public Class frmStampaProduzione
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' Elabora la selezione (produzione, riga o dettaglio) e la stampa con l'IPrintAction della
+    ''' configurazione: PDF o script SQL secondo TipoEsportazione, poi il riepilogo se richiesto.
+    ''' </summary>
+    Private Sub btnStampaSequenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStampaSequenza.Click
+        If grdProduzioni.CurrentRow Is Nothing Then
+            frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmStampaProduzione_003, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Exit Sub
+        End If
+        Try
+            Dim blnStampaInteraProduzione As Boolean
+            If Not EsportaSequenza(blnStampaInteraProduzione) Then Exit Sub
+            Dim printMng As IPrintAction = CreaPrintAction()
+            Select Case Manager.CFGManager.TipoEsportazione
+                Case "PDF"
+                    printMng.stampa(0, Nothing)
+                Case "SCRIPTSQL"
+                    printMng.scriptSQL(0, Nothing)
+            End Select
+            If chkEsportaDati.Checked Then ChiamataEsportaRiepilogativo(printMng, blnStampaInteraProduzione)
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmStampaProduzione_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            LogManager.GetLogger("frmStampaProduzione").Fatal("Errore nel processo di generazione stampa.", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Elabora la selezione ed esporta la produzione nel suo pacchetto, poi il riepilogo se richiesto.
+    ''' </summary>
+    Private Sub btnEsportaSequenza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsportaSequenza.Click
+        If grdProduzioni.CurrentRow Is Nothing Then
+            frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmStampaProduzione_003, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Exit Sub
+        End If
+        Try
+            Dim blnStampaInteraProduzione As Boolean
+            If Not EsportaSequenza(blnStampaInteraProduzione) Then Exit Sub
+            Dim printMng As IPrintAction = CreaPrintAction()
+            printMng.esporta(0, CStr(grdProduzioni.GetValue("IDProduzione")))
+            If chkEsportaDati.Checked Then ChiamataEsportaRiepilogativo(printMng, blnStampaInteraProduzione)
+        Catch ex As Exception
+            frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmStampaProduzione_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            LogManager.GetLogger("frmStampaProduzione").Fatal("Errore nel processo di esportazione.", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' L'IPrintAction nominato da CFGManager.PrintAction, con i suoi eventi legati a questo form.
+    ''' </summary>
+    Private Function CreaPrintAction() As IPrintAction
+        Dim printMng As IPrintAction = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.PrintAction)), IPrintAction)
+        AddHandler printMng.stampaAvviata, AddressOf stampaAvviata
+        AddHandler printMng.stampaTerminata, AddressOf stampaTerminata
+        AddHandler printMng.exportProduzioneAvviata, AddressOf esportazioneAvviata
+        AddHandler printMng.exportProduzioneTerminata, AddressOf esportazioneTerminata
+        AddHandler printMng.segnalazioniPresenti, AddressOf frmMain.segnalazioniPresenti
+        Return printMng
+    End Function
 
     Private Sub stampaAvviata()
         Cursor.Current = Cursors.WaitCursor
@@ -187,7 +246,7 @@ Partial Public Class frmStampaProduzione
             If grdProduzioni.Row > -1 Then
 
                 grdRighe.DataSource = From appRiga In myDataContext.ProdRiga Where CInt(appRiga.IDProduzione) = CInt(grdProduzioni.GetValue("IDProduzione")) Select appRiga
-                caricaNomiColonna(grdRighe, "ProdRiga")
+                GridUtils.caricaNomiColonna(grdRighe, "ProdRiga")
             Else
 
                 grdRighe.DataSource = Nothing
@@ -289,7 +348,7 @@ Partial Public Class frmStampaProduzione
 
                     ' Yes processes only the current line. No processes the whole production.
                     If frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmStampaProduzione_009, frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si) Then
-                        spEngine.Elabora(grdProduzioni.GetValue("IDProduzione"), grdRighe.GetValue("ID"))
+                        spEngine.Elabora(CInt(grdProduzioni.GetValue("IDProduzione")), CInt(grdRighe.GetValue("ID")))
                     Else
                         spEngine.Elabora(grdProduzioni.GetValue("IDProduzione"))
                         blnStampaInteraProduzione = True

@@ -7,10 +7,10 @@ Imports log4net
 ''' <summary>
 ''' Saves only when commitChanges is True, and returns Nothing on any failure.
 ''' </summary>
-Public Class DranetroArticoloMancaImpl
+Public Class DranetroArticoloImpl
 
-    Implements IArticoloManca
-    Public Function execute(ByVal rigaProd As ProdRiga, ByVal commitChanges As Boolean) As Articolo Implements IArticoloManca.execute
+    Implements IArticoloManca, IArticolo
+    Public Function execute(ByVal rigaProd As ProdRiga, ByVal commitChanges As Boolean) As Articolo Implements IArticoloManca.execute, IArticolo.execute
 
         Dim dbSticker As New stickerDBDataContext
         Dim deb As String = ""
@@ -80,11 +80,11 @@ Public Class DranetroArticoloMancaImpl
 
                 End If
 
-                appNewArticolo.StatoArticolo = StatiArticoloEnum.TO_PRINT
+                appNewArticolo.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
             Else
                 ' Set even when no parent was found; the article then has only key, state,
                 ' user and date.
-                appNewArticolo.StatoArticolo = StatiArticoloEnum.TO_PRINT
+                appNewArticolo.StatoArticolo = ArticoloManager.statoArticolo.DACONTROLLARE
 
 
             End If
@@ -118,7 +118,15 @@ Public Class DranetroArticoloMancaImpl
     ''' <summary>
     ''' strProprieta must name a public Articolo property; a Nothing value returns "".
     ''' </summary>
-    Public Function GetValoreProprietaArticolo(ByRef appArticolo As Articolo, ByVal strProprieta As String) As String
+    Public Function editCampo(ByVal TipoEditing As String, ByVal ValoriOriginali As String, ByVal strOpzionale() As String) As String Implements IArticolo.editCampo
+        Return ValoriOriginali
+    End Function
+
+    Public Function editCampo(ByVal TipoEditing As String, ByVal ValoriOriginali As String) As String Implements IArticolo.editCampo
+        Return ValoriOriginali
+    End Function
+
+    Public Function GetValoreProprietaArticolo(ByRef appArticolo As Articolo, ByVal strProprieta As String) As String Implements IArticolo.GetValoreProprietaArticolo
 
         With appArticolo
             Dim pinfo As System.Reflection.PropertyInfo = .GetType().GetProperty(strProprieta)

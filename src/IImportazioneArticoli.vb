@@ -1,0 +1,3 @@
+Public Interface IImportazioneArticoli
+    Function importaArticoli() As Boolean
+End Interface
