@@ -63,7 +63,7 @@ Public Class EvdafenImportManager
 #End Region
 
     Public Function importaArticoli() As Boolean Implements IImportazioneArticoli.importaArticoli
-        MsgBox("NON IMPLEMENTATA!")
+        Interaction.MsgBox("NON IMPLEMENTATA!")
     End Function
 
     ''' <summary>

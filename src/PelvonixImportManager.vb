@@ -32,7 +32,7 @@ Public Class PelvonixImportManager
     Public Event segnalazioniPresenti(ByVal lstSegnalazioni As List(Of String)) Implements IImportazioneProduzione.segnalazioniPresenti
 
     Public Function importaArticoli() As Boolean Implements IImportazioneArticoli.importaArticoli
-        MsgBox("NON IMPLEMENTATA!")
+        Interaction.MsgBox("NON IMPLEMENTATA!")
 
     End Function
 

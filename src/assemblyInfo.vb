@@ -11,7 +11,7 @@ Imports log4net.Config
 <Assembly: AssemblyTitle("stickerManager")> 
 <Assembly: AssemblyDescription("SOFTWARE GESTIONE STICKER")> 
 <Assembly: AssemblyCompany("EVDAFEN")> 
-<Assembly: AssemblyProduct("stickerDBDataContext")> 
+<Assembly: AssemblyProduct("stickerManager")> 
 <Assembly: AssemblyCopyright("Copyright © EVDAFEN 2013")> 
 <Assembly: AssemblyTrademark("")> 
 

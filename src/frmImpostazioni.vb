@@ -24,9 +24,9 @@ Partial Public Class frmImpostazioni
         ' lost because the Save below is never reached.
         Try
             Dim xmlDoc As New XmlDocument
-            ' The path is built from ProductName, not from the executable file name. The file
-            ' "<ProductName>.exe.config" must exist next to the program. If it is missing or is
-            ' not well-formed XML, Load throws and nothing at all is saved.
+            ' The path is built from ProductName, which is the executable's name (stickerManager).
+            ' If the .exe.config is missing or is not well-formed XML, Load throws and nothing at
+            ' all is saved.
             xmlDoc.Load(My.Application.Info.DirectoryPath & "\" & My.Application.Info.ProductName & ".exe.config")
 
             ' The comparison is against My.Settings, which holds the value in effect for the

@@ -40,7 +40,7 @@ Partial Class frmScegliMarchio
         Me.uiPanelSelezione.Location = New System.Drawing.Point(0, 0)
         Me.uiPanelSelezione.Name = "uiPanelSelezione"
         Me.uiPanelSelezione.Padding = New System.Windows.Forms.Padding(8)
-        Me.uiPanelSelezione.Size = New System.Drawing.Size(434, 56)
+        Me.uiPanelSelezione.Size = New System.Drawing.Size(480, 56)
         Me.uiPanelSelezione.TabIndex = 0
         '
         'lblSelezione
@@ -49,7 +49,7 @@ Partial Class frmScegliMarchio
         Me.lblSelezione.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lblSelezione.Location = New System.Drawing.Point(8, 8)
         Me.lblSelezione.Name = "lblSelezione"
-        Me.lblSelezione.Size = New System.Drawing.Size(418, 40)
+        Me.lblSelezione.Size = New System.Drawing.Size(464, 40)
         Me.lblSelezione.TabIndex = 0
         Me.lblSelezione.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -60,7 +60,7 @@ Partial Class frmScegliMarchio
         Me.flpValori.Location = New System.Drawing.Point(0, 56)
         Me.flpValori.Name = "flpValori"
         Me.flpValori.Padding = New System.Windows.Forms.Padding(6)
-        Me.flpValori.Size = New System.Drawing.Size(434, 210)
+        Me.flpValori.Size = New System.Drawing.Size(480, 280)
         Me.flpValori.TabIndex = 1
         '
         'uiPanelBottini
@@ -68,9 +68,9 @@ Partial Class frmScegliMarchio
         Me.uiPanelBottini.Controls.Add(Me.btnAnnulla)
         Me.uiPanelBottini.Controls.Add(Me.btnOK)
         Me.uiPanelBottini.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.uiPanelBottini.Location = New System.Drawing.Point(0, 266)
+        Me.uiPanelBottini.Location = New System.Drawing.Point(0, 336)
         Me.uiPanelBottini.Name = "uiPanelBottini"
-        Me.uiPanelBottini.Size = New System.Drawing.Size(434, 48)
+        Me.uiPanelBottini.Size = New System.Drawing.Size(480, 48)
         Me.uiPanelBottini.TabIndex = 2
         '
         'btnAnnulla
@@ -79,7 +79,7 @@ Partial Class frmScegliMarchio
         Me.btnAnnulla.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnAnnulla.Image = My.Resources.Resources.button_cancel_24
         Me.btnAnnulla.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnAnnulla.Location = New System.Drawing.Point(332, 8)
+        Me.btnAnnulla.Location = New System.Drawing.Point(378, 8)
         Me.btnAnnulla.Name = "btnAnnulla"
         Me.btnAnnulla.Size = New System.Drawing.Size(90, 32)
         Me.btnAnnulla.TabIndex = 1
@@ -92,7 +92,7 @@ Partial Class frmScegliMarchio
         Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Image = My.Resources.Resources.bottone_ok
         Me.btnOK.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnOK.Location = New System.Drawing.Point(236, 8)
+        Me.btnOK.Location = New System.Drawing.Point(282, 8)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(90, 32)
         Me.btnOK.TabIndex = 0
@@ -104,7 +104,7 @@ Partial Class frmScegliMarchio
         Me.AcceptButton = Me.btnOK
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnAnnulla
-        Me.ClientSize = New System.Drawing.Size(434, 314)
+        Me.ClientSize = New System.Drawing.Size(480, 384)
         Me.Controls.Add(Me.flpValori)
         Me.Controls.Add(Me.uiPanelSelezione)
         Me.Controls.Add(Me.uiPanelBottini)

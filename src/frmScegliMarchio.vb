@@ -44,6 +44,7 @@ Public Class frmScegliMarchio
             ' Single choice: only the first listed value found in valori starts checked.
             chk.Checked = scelti.Contains(valore) AndAlso Not (mSingolo AndAlso trovato)
             If chk.Checked Then trovato = True
+            Colora(chk)
             AddHandler chk.CheckedChanged, AddressOf Valore_CheckedChanged
             flpValori.Controls.Add(chk)
         Next
@@ -89,7 +90,12 @@ Public Class frmScegliMarchio
                 If altro IsNot chk Then altro.Checked = False
             Next
         End If
+        Colora(chk)
         lblSelezione.Text = Composta()
+    End Sub
+
+    Private Sub Colora(ByVal chk As CheckBox)
+        chk.BackColor = If(chk.Checked, Color.LightSkyBlue, SystemColors.Control)
     End Sub
 
 End Class

@@ -200,8 +200,8 @@ Namespace Janus.Windows.ExplorerBar
             For Each g In Groups
                 If Not g.Visible Then Continue For
                 Dim header As New Button With {.Text = g.Text, .Tag = g, .FlatStyle = FlatStyle.Flat, .TextAlign = ContentAlignment.MiddleLeft,
-                    .Height = 26, .Font = New Font(Font, FontStyle.Bold), .BackColor = Color.FromArgb(88, 118, 196),
-                    .ForeColor = If(GroupsStateStyles.FormatStyle.ForeColor.IsEmpty, Color.White, GroupsStateStyles.FormatStyle.ForeColor)}
+                    .Height = 26, .Font = New Font(Font, FontStyle.Bold), .BackColor = Color.FromArgb(198, 214, 242),
+                    .ForeColor = If(GroupsStateStyles.FormatStyle.ForeColor.IsEmpty, Color.FromArgb(33, 66, 131), GroupsStateStyles.FormatStyle.ForeColor)}
                 header.FlatAppearance.BorderSize = 0
                 AddHandler header.Click, Sub() g.Expanded = Not g.Expanded
                 Controls.Add(header)

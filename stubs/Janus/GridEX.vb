@@ -379,16 +379,18 @@ Namespace Janus.Windows.GridEX
 
     Public Class GridEXCell
         Private ReadOnly _row As GridEXRow
+        Private ReadOnly _key As String
         Public ReadOnly Property Column As GridEXColumn
 
-        Friend Sub New(row As GridEXRow, column As GridEXColumn)
+        Friend Sub New(row As GridEXRow, column As GridEXColumn, key As String)
             _row = row
+            _key = key
             Me.Column = column
         End Sub
 
         Public Property Value As Object
             Get
-                Return _row.Grid.CellValue(_row.DgvRow, Column)
+                Return _row.Grid.CellValue(_row.DgvRow, Column, _key)
             End Get
             Set(value As Object)
                 _row.DgvRow.Cells(Column.DgvColumn.Index).Value = value
@@ -405,13 +407,13 @@ Namespace Janus.Windows.GridEX
 
         Default Public ReadOnly Property Item(key As String) As GridEXCell
             Get
-                Return New GridEXCell(_row, _row.Grid.RootTable.Columns(key))
+                Return New GridEXCell(_row, _row.Grid.RootTable.Columns(key), key)
             End Get
         End Property
 
         Default Public ReadOnly Property Item(index As Integer) As GridEXCell
             Get
-                Return New GridEXCell(_row, _row.Grid.RootTable.Columns(index))
+                Return New GridEXCell(_row, _row.Grid.RootTable.Columns(index), Nothing)
             End Get
         End Property
     End Class
@@ -511,23 +513,38 @@ Namespace Janus.Windows.GridEX
         Inherits UserControl
         Implements ISupportInitialize
 
-        Private ReadOnly _grid As New DataGridView
+        ''' <summary>The DataGridView inside; leaving a row first lets the GridEX commit it.</summary>
+        Private Class InnerGrid
+            Inherits DataGridView
+            Friend Owner As GridEX
+
+            Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+                If CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCell.RowIndex AndAlso Not Owner.LeavingRow(CurrentCell.RowIndex) Then Return False
+                Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            End Function
+        End Class
+
+        Private ReadOnly _grid As New InnerGrid
         Private ReadOnly _filterBar As New Panel
         Private ReadOnly _filterColumn As New ComboBox
         Private ReadOnly _filterText As New TextBox
+        Private ReadOnly _newButton As New Button With {.Text = "+ Nuovo record", .Dock = DockStyle.Bottom, .Height = 24, .Visible = False}
         Private _dataSource As Object
+        Private _source As Object
         Private _layout As GridEXLayout
         Private _filterMode As FilterMode
-        Private _allowEdit, _allowAddNew, _allowDelete, _columnHeaders As InheritableBoolean
+        Private _allowEdit, _allowAddNew, _columnHeaders As InheritableBoolean
         Private _editorFilter As GridEXFilterCondition
         Private _pendingNewIndex As Integer = -1
         Private ReadOnly _dirtyRows As New HashSet(Of Integer)
         Private ReadOnly _checkedRows As New HashSet(Of DataGridViewRow)
         Private _valueBeforeEdit As Object
+        Private _busy As Boolean
 
         Public Sub New()
             RootTable = New GridEXTable(Me)
             With _grid
+                .Owner = Me
                 .Dock = DockStyle.Fill
                 .AutoGenerateColumns = False
                 .AllowUserToAddRows = False
@@ -548,22 +565,20 @@ Namespace Janus.Windows.GridEX
             _filterBar.Controls.AddRange(New Control() {lbl, _filterColumn, _filterText})
             Controls.Add(_grid)
             Controls.Add(_filterBar)
+            Controls.Add(_newButton)
             _grid.BringToFront()
 
             AddHandler _grid.DoubleClick, Sub(s, e) OnDoubleClick(e)
-            AddHandler _grid.KeyDown, Sub(s, e) OnKeyDown(e)
+            AddHandler _grid.KeyDown, AddressOf Grid_KeyDown
             AddHandler _grid.CellBeginEdit, Sub(s, e) _valueBeforeEdit = _grid(e.ColumnIndex, e.RowIndex).Value
             AddHandler _grid.CellEndEdit, AddressOf Grid_CellEndEdit
-            AddHandler _grid.CurrentCellDirtyStateChanged, AddressOf Grid_CurrentCellDirtyStateChanged
-            AddHandler _grid.UserAddedRow, Sub(s, e) _pendingNewIndex = e.Row.Index - 1
-            AddHandler _grid.DefaultValuesNeeded, AddressOf Grid_DefaultValuesNeeded
-            AddHandler _grid.RowValidating, AddressOf Grid_RowValidating
-            AddHandler _grid.RowValidated, AddressOf Grid_RowValidated
+            AddHandler _grid.Validating, Sub(s, e) If _grid.CurrentCell IsNot Nothing AndAlso Not LeavingRow(_grid.CurrentCell.RowIndex) Then e.Cancel = True
             AddHandler _grid.RowsRemoved, AddressOf Grid_RowsRemoved
-            AddHandler _grid.UserDeletingRow, AddressOf Grid_UserDeletingRow
             AddHandler _grid.RowPrePaint, AddressOf Grid_RowPrePaint
             AddHandler _grid.DataError, Sub(s, e) e.ThrowException = False
-            AddHandler _grid.DataBindingComplete, Sub(s, e) If FilterActive Then ApplyFilter(False)
+            AddHandler _grid.CellFormatting, AddressOf Grid_CellFormatting
+            AddHandler _grid.DataBindingComplete, AddressOf Grid_DataBindingComplete
+            AddHandler _newButton.Click, Sub(s, e) AddNewRecord()
             AddHandler _filterColumn.SelectedIndexChanged, Sub(s, e) ApplyFilter(True)
             AddHandler _filterText.TextChanged, Sub(s, e) If DynamicFiltering Then ApplyFilter(True)
             AddHandler _filterText.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then ApplyFilter(True)
@@ -603,6 +618,7 @@ Namespace Janus.Windows.GridEX
             End Set
         End Property
 
+        ''' <summary>True shows a "new record" button under the rows (Esc drops a record not yet added).</summary>
         Public Property AllowAddNew As InheritableBoolean
             Get
                 Return _allowAddNew
@@ -613,15 +629,8 @@ Namespace Janus.Windows.GridEX
             End Set
         End Property
 
+        ''' <summary>True lets the Delete key remove the current record (DeletingRecord first).</summary>
         Public Property AllowDelete As InheritableBoolean
-            Get
-                Return _allowDelete
-            End Get
-            Set(value As InheritableBoolean)
-                _allowDelete = value
-                ApplyPermissions()
-            End Set
-        End Property
 
         Public Property ColumnHeaders As InheritableBoolean
             Get
@@ -679,12 +688,12 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(value As Integer)
                 If value < 0 OrElse value >= _grid.Rows.Count OrElse Not _grid.Rows(value).Visible Then Return
-                Dim col = _grid.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim col = _grid.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault()
                 If col IsNot Nothing Then _grid.CurrentCell = _grid(col.Index, value)
             End Set
         End Property
 
-        ''' <summary>Number of record rows shown (filtered rows and the new-row line excluded).</summary>
+        ''' <summary>Number of record rows shown (filtered rows and a record being added excluded).</summary>
         Public ReadOnly Property RowCount As Integer
             Get
                 Return GetRows().Length
@@ -700,7 +709,7 @@ Namespace Janus.Windows.GridEX
 #End Region
 
 #Region "Methods"
-        ''' <summary>The record rows shown, in order (filtered rows excluded).</summary>
+        ''' <summary>The record rows shown, in order (filtered rows and a record being added excluded).</summary>
         Public Function GetRows() As GridEXRow()
             Dim rows As New List(Of GridEXRow)
             For Each r As DataGridViewRow In _grid.Rows
@@ -719,10 +728,12 @@ Namespace Janus.Windows.GridEX
         End Function
 
         Public Function GetCheckedRows() As GridEXRow()
+            _grid.EndEdit()
             Return GetRows().Where(Function(r) r.CheckState = RowCheckState.Checked).ToArray()
         End Function
 
         Public Function GetUncheckedRows() As GridEXRow()
+            _grid.EndEdit()
             Return GetRows().Where(Function(r) r.CheckState = RowCheckState.Unchecked).ToArray()
         End Function
 
@@ -732,7 +743,7 @@ Namespace Janus.Windows.GridEX
             Return If(r Is Nothing, Nothing, r.Cells(key).Value)
         End Function
 
-        ''' <summary>Count of the record rows (the row being added excluded) meeting the condition.</summary>
+        ''' <summary>Count of the record rows (a record being added excluded) meeting the condition.</summary>
         Public Function GetTotal(column As GridEXColumn, aggregateFunction As AggregateFunction, condition As GridEXFilterCondition) As Object
             Return GetRows().Count(Function(r) condition Is Nothing OrElse condition.Matches(r))
         End Function
@@ -741,15 +752,15 @@ Namespace Janus.Windows.GridEX
         Public Sub UpdateData()
             _grid.EndEdit()
             Dim cm = CurrencyManager
-            If cm IsNot Nothing Then cm.EndCurrentEdit()
+            If cm IsNot Nothing AndAlso _pendingNewIndex < 0 Then cm.EndCurrentEdit()
         End Sub
 
         ''' <summary>Builds RootTable's columns from the properties of the DataSource's items.</summary>
         Public Sub RetrieveStructure()
-            Dim target = _grid.DataSource
+            _editorFilter = Nothing
             RootTable.Columns.Clear()
-            If target Is Nothing Then Return
-            For Each p As PropertyDescriptor In ListBindingHelper.GetListItemProperties(target)
+            If _source Is Nothing Then Return
+            For Each p As PropertyDescriptor In ListBindingHelper.GetListItemProperties(_source)
                 RootTable.Columns.Add(New GridEXColumn With {.Key = p.Name, .DataMember = p.Name, .Caption = p.Name,
                     .ColumnType = If(p.PropertyType Is GetType(Boolean) OrElse p.PropertyType Is GetType(Boolean?), ColumnType.CheckBox, ColumnType.Text)})
             Next
@@ -795,18 +806,28 @@ Namespace Janus.Windows.GridEX
             If src IsNot Nothing AndAlso Not TypeOf src Is IList AndAlso Not TypeOf src Is IListSource AndAlso TypeOf src Is IEnumerable Then
                 src = New BindingSource(src, "")
             End If
+            _source = src
             _pendingNewIndex = -1
             _dirtyRows.Clear()
             _checkedRows.Clear()
-            _grid.DataSource = src
+            _busy = True
+            Try
+                _grid.DataSource = src
+            Finally
+                _busy = False
+            End Try
             If src IsNot Nothing AndAlso RootTable.Columns.Count = 0 Then RetrieveStructure()
         End Sub
 
         Private Sub Rebind()
-            Dim src = _grid.DataSource
-            If src Is Nothing Then Return
-            _grid.DataSource = Nothing
-            _grid.DataSource = src
+            If _source Is Nothing Then Return
+            _busy = True
+            Try
+                _grid.DataSource = Nothing
+                _grid.DataSource = _source
+            Finally
+                _busy = False
+            End Try
         End Sub
 
         Private Sub LoadLayout(layout As GridEXLayout)
@@ -817,6 +838,7 @@ Namespace Janus.Windows.GridEX
             If table Is Nothing Then Return
             RootTable.Key = Attr(table, "Key", Nothing)
             RootTable.Caption = Attr(table, "Caption", Nothing)
+            _editorFilter = Nothing
             RootTable.Columns.Clear()
             For Each node As XmlNode In table.SelectNodes("Column")
                 Dim key = Attr(node, "Key", "")
@@ -857,8 +879,12 @@ Namespace Janus.Windows.GridEX
             d.DataPropertyName = If(col.ActAsSelector, "", col.DataMember)
             d.Visible = col.Visible
             d.Width = Math.Max(col.Width, 5)
-            d.ReadOnly = col.EditType = EditType.NoEdit OrElse Not col.Selectable OrElse Not EditAllowed
-            If col.ActAsSelector Then d.ReadOnly = False
+            Dim [readOnly] = Not col.ActAsSelector AndAlso (col.EditType = EditType.NoEdit OrElse Not col.Selectable OrElse Not EditAllowed)
+            Try
+                If d.ReadOnly <> [readOnly] Then d.ReadOnly = [readOnly]
+            Catch ex As InvalidOperationException
+                ' A column bound to a read-only property stays read-only.
+            End Try
             d.HeaderCell.Style.Alignment = If(col.HeaderAlignment = TextAlignment.Center, DataGridViewContentAlignment.MiddleCenter, DataGridViewContentAlignment.MiddleLeft)
             Dim combo = TryCast(d, DataGridViewComboBoxColumn)
             If combo IsNot Nothing Then
@@ -880,17 +906,19 @@ Namespace Janus.Windows.GridEX
         End Property
 
         Friend Sub ApplyPermissions()
-            _grid.AllowUserToAddRows = _allowAddNew = InheritableBoolean.True
-            _grid.AllowUserToDeleteRows = _allowDelete = InheritableBoolean.True
+            _newButton.Visible = _allowAddNew = InheritableBoolean.True
             For Each c In RootTable.Columns
                 SyncColumn(c)
             Next
         End Sub
 
         ' A cell's value; a key the columns lack is read from the bound object's property.
-        Friend Function CellValue(row As DataGridViewRow, col As GridEXColumn) As Object
+        Friend Function CellValue(row As DataGridViewRow, col As GridEXColumn, key As String) As Object
             If col IsNot Nothing Then Return row.Cells(col.DgvColumn.Index).Value
-            Throw New ArgumentException("No such column.")
+            Dim item = row.DataBoundItem
+            Dim prop = If(item Is Nothing, Nothing, TypeDescriptor.GetProperties(item).Find(key, True))
+            If prop Is Nothing Then Throw New ArgumentException("No column with key " & key & ".")
+            Return prop.GetValue(item)
         End Function
 
         Friend Function IsChecked(row As DataGridViewRow) As Boolean
@@ -921,7 +949,82 @@ Namespace Janus.Windows.GridEX
             End If
         End Sub
 
-        ' Columns the filters look at: the visible ones, or the one chosen in the filter bar.
+        ''' <summary>
+        ''' Called before the current row changes or the grid loses focus: ends the cell edit, then
+        ''' a record being added raises AddingRecord (False keeps the user in the row when it is
+        ''' cancelled) and RecordAdded, an edited record RecordUpdated, while it is still current.
+        ''' </summary>
+        Private Function LeavingRow(index As Integer) As Boolean
+            If _busy OrElse index < 0 OrElse index >= _grid.Rows.Count Then Return True
+            If _grid.IsCurrentCellInEditMode AndAlso Not _grid.EndEdit() Then Return False
+            If index = _pendingNewIndex Then
+                Dim args As New CancelEventArgs
+                RaiseEvent AddingRecord(Me, args)
+                If args.Cancel Then Return False
+                _pendingNewIndex = -1
+                _dirtyRows.Remove(index)
+                RaiseEvent RecordAdded(Me, EventArgs.Empty)
+            ElseIf _dirtyRows.Remove(index) Then
+                RaiseEvent RecordUpdated(Me, EventArgs.Empty)
+            End If
+            Return True
+        End Function
+
+        ''' <summary>Starts a new record at the end (bound: the list's AddNew) with the columns' DefaultValue.</summary>
+        Private Sub AddNewRecord()
+            If _grid.CurrentCell IsNot Nothing AndAlso Not LeavingRow(_grid.CurrentCell.RowIndex) Then Return
+            Dim cm = CurrencyManager
+            Dim index As Integer
+            If cm IsNot Nothing Then
+                ' The new object goes into the list at once; until the user leaves the row it is
+                ' the record being added (AddingRecord/RecordAdded then, Esc removes it).
+                cm.AddNew()
+                cm.EndCurrentEdit()
+                index = cm.Count - 1
+                If _grid.Rows.Count <> cm.Count Then Rebind()
+            Else
+                index = _grid.Rows.Add()
+            End If
+            For Each c In RootTable.Columns
+                If c.DefaultValue IsNot Nothing Then _grid(c.DgvColumn.Index, index).Value = c.DefaultValue
+            Next
+            Row = index
+            _pendingNewIndex = index
+            _grid.Focus()
+        End Sub
+
+        ''' <summary>Drops the record being added (Esc).</summary>
+        Private Sub CancelNewRecord()
+            Dim index = _pendingNewIndex
+            If _grid.IsCurrentCellInEditMode Then _grid.CancelEdit()
+            _pendingNewIndex = -1
+            _dirtyRows.Remove(index)
+            _busy = True
+            Try
+                DeleteRow(_grid.Rows(index))
+            Finally
+                _busy = False
+            End Try
+        End Sub
+
+        Private Sub Grid_KeyDown(sender As Object, e As KeyEventArgs)
+            OnKeyDown(e)
+            If e.Handled OrElse _grid.IsCurrentCellInEditMode OrElse _grid.CurrentRow Is Nothing Then Return
+            If e.KeyCode = Keys.Escape AndAlso _grid.CurrentRow.Index = _pendingNewIndex Then
+                CancelNewRecord()
+                e.Handled = True
+            ElseIf e.KeyCode = Keys.Delete AndAlso AllowDelete = InheritableBoolean.True AndAlso _grid.CurrentRow.Index <> _pendingNewIndex Then
+                Dim args As New RowActionCancelEventArgs(CurrentRow)
+                RaiseEvent DeletingRecord(Me, args)
+                If Not args.Cancel Then
+                    _dirtyRows.Remove(_grid.CurrentRow.Index)
+                    DeleteRow(_grid.CurrentRow)
+                End If
+                e.Handled = True
+            End If
+        End Sub
+
+        ' Columns the filters and the exporter look at: the visible ones.
         Friend ReadOnly Property VisibleColumns As List(Of GridEXColumn)
             Get
                 Return RootTable.Columns.Where(Function(c) c.Visible AndAlso Not c.ActAsSelector).ToList()
@@ -940,38 +1043,41 @@ Namespace Janus.Windows.GridEX
             ApplyFilter(True)
         End Sub
 
-        ' Shows only the rows meeting the filter bar's text and the FilterEditor's condition.
+        ' Shows only the rows meeting the filter bar's text and the FilterEditor's condition. A
+        ' bound row at the list's current position cannot be hidden, so the current row moves to
+        ' a row kept first; when no bound row is kept the grid is shown empty (unbound) until the
+        ' filter changes.
         Private Sub ApplyFilter(raise As Boolean)
             If _filterBar.Visible AndAlso _filterColumn.Items.Count <> VisibleColumns.Count + 1 Then FillFilterColumns()
+            If _source IsNot Nothing AndAlso _grid.DataSource Is Nothing Then Rebind()
             Dim text = If(_filterBar.Visible, _filterText.Text.Trim(), "")
             Dim chosen = TryCast(_filterColumn.SelectedItem, ColumnItem)
             Dim keep As New List(Of Boolean)
             For Each r As DataGridViewRow In _grid.Rows
-                If r.IsNewRow Then keep.Add(True) : Continue For
-                Dim row As New GridEXRow(Me, r)
-                Dim ok = _editorFilter Is Nothing OrElse _editorFilter.Matches(row)
-                If ok AndAlso text <> "" Then
-                    Dim cols = If(chosen Is Nothing OrElse chosen.Column Is Nothing, VisibleColumns, New List(Of GridEXColumn) From {chosen.Column})
-                    ok = cols.Any(Function(c) Convert.ToString(r.Cells(c.DgvColumn.Index).FormattedValue).IndexOf(text, StringComparison.CurrentCultureIgnoreCase) >= 0)
+                Dim ok = True
+                If Not r.IsNewRow Then
+                    Dim row As New GridEXRow(Me, r)
+                    ok = _editorFilter Is Nothing OrElse _editorFilter.Matches(row)
+                    If ok AndAlso text <> "" Then
+                        Dim cols = If(chosen Is Nothing OrElse chosen.Column Is Nothing, VisibleColumns, New List(Of GridEXColumn) From {chosen.Column})
+                        ok = cols.Any(Function(c) Convert.ToString(r.Cells(c.DgvColumn.Index).FormattedValue).IndexOf(text, StringComparison.CurrentCultureIgnoreCase) >= 0)
+                    End If
                 End If
                 keep.Add(ok)
             Next
-            ' The current row cannot be hidden: move to the first row kept (or to none) first.
-            If _grid.CurrentCell IsNot Nothing AndAlso Not keep(_grid.CurrentCell.RowIndex) Then
-                Dim first = keep.IndexOf(True)
-                If first >= 0 AndAlso Not _grid.Rows(first).IsNewRow Then Row = first Else _grid.CurrentCell = Nothing
+            If _source IsNot Nothing AndAlso keep.Count > 0 AndAlso Not keep.Contains(True) Then
+                _busy = True
+                _grid.DataSource = Nothing
+                _busy = False
+            Else
+                If _grid.CurrentCell IsNot Nothing AndAlso Not keep(_grid.CurrentCell.RowIndex) Then
+                    Dim first = keep.IndexOf(True)
+                    If first >= 0 Then Row = first Else _grid.CurrentCell = Nothing
+                End If
+                For i = 0 To keep.Count - 1
+                    If _grid.Rows(i).Visible <> keep(i) Then _grid.Rows(i).Visible = keep(i)
+                Next
             End If
-            Dim cm = CurrencyManager
-            For i = 0 To keep.Count - 1
-                If _grid.Rows(i).Visible = keep(i) Then Continue For
-                Try
-                    _grid.Rows(i).Visible = keep(i)
-                Catch ex As InvalidOperationException When cm IsNot Nothing
-                    cm.SuspendBinding()
-                    _grid.Rows(i).Visible = keep(i)
-                    cm.ResumeBinding()
-                End Try
-            Next
             If raise Then RaiseEvent FilterApplied(Me, EventArgs.Empty)
         End Sub
 
@@ -991,50 +1097,38 @@ Namespace Janus.Windows.GridEX
             _filterColumn.SelectedIndex = 0
         End Sub
 
+        ' A source whose item type becomes known only now (e.g. a BindingSource given its DataSource
+        ' later) gives the grid its columns; an active filter is applied to the new rows.
+        Private Sub Grid_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs)
+            If _busy Then Return
+            If RootTable.Columns.Count = 0 AndAlso _source IsNot Nothing AndAlso
+               ListBindingHelper.GetListItemProperties(_source).Count > 0 Then
+                RetrieveStructure()
+            ElseIf FilterActive Then
+                ApplyFilter(False)
+            End If
+        End Sub
+
         Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
             Dim col = RootTable.Columns.FirstOrDefault(Function(c) c.DgvColumn IsNot Nothing AndAlso c.DgvColumn.Index = e.ColumnIndex)
             If col Is Nothing OrElse col.ActAsSelector OrElse e.RowIndex = _pendingNewIndex Then Return
             If Not Object.Equals(_grid(e.ColumnIndex, e.RowIndex).Value, _valueBeforeEdit) Then _dirtyRows.Add(e.RowIndex)
         End Sub
 
-        Private Sub Grid_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs)
-            If TypeOf _grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso _grid.IsCurrentCellDirty Then
-                _grid.CommitEdit(DataGridViewDataErrorContexts.Commit)
-            End If
-        End Sub
-
-        Private Sub Grid_DefaultValuesNeeded(sender As Object, e As DataGridViewRowEventArgs)
-            For Each c In RootTable.Columns
-                If c.DefaultValue IsNot Nothing Then e.Row.Cells(c.DgvColumn.Index).Value = c.DefaultValue
-            Next
-        End Sub
-
-        Private Sub Grid_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs)
-            If e.RowIndex <> _pendingNewIndex Then Return
-            Dim args As New CancelEventArgs
-            RaiseEvent AddingRecord(Me, args)
-            If args.Cancel Then e.Cancel = True
-        End Sub
-
-        Private Sub Grid_RowValidated(sender As Object, e As DataGridViewCellEventArgs)
-            If e.RowIndex = _pendingNewIndex Then
-                _pendingNewIndex = -1
-                _dirtyRows.Remove(e.RowIndex)
-                RaiseEvent RecordAdded(Me, EventArgs.Empty)
-            ElseIf _dirtyRows.Remove(e.RowIndex) Then
-                RaiseEvent RecordUpdated(Me, EventArgs.Empty)
+        ' A drop-down column with ReplaceValues shows the text of the value the cell holds.
+        Private Sub Grid_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+            Dim col = RootTable.Columns.FirstOrDefault(Function(c) c.DgvColumn IsNot Nothing AndAlso c.DgvColumn.Index = e.ColumnIndex)
+            If col Is Nothing OrElse Not col.IsList OrElse Not col.ValueList.ReplaceValues Then Return
+            Dim item = col.ValueList.Items.FirstOrDefault(Function(i) Object.Equals(i.Value, e.Value))
+            If item IsNot Nothing Then
+                e.Value = item.Text
+                e.FormattingApplied = True
             End If
         End Sub
 
         Private Sub Grid_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs)
             If _pendingNewIndex >= e.RowIndex AndAlso _pendingNewIndex < e.RowIndex + e.RowCount Then _pendingNewIndex = -1
             _dirtyRows.RemoveWhere(Function(i) i >= e.RowIndex)
-        End Sub
-
-        Private Sub Grid_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs)
-            Dim args As New RowActionCancelEventArgs(New GridEXRow(Me, e.Row))
-            RaiseEvent DeletingRecord(Me, args)
-            e.Cancel = args.Cancel
         End Sub
 
         Private Sub Grid_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs)
@@ -1047,13 +1141,6 @@ Namespace Janus.Windows.GridEX
             _grid.BackgroundColor = BackColor
             _grid.DefaultCellStyle.BackColor = BackColor
         End Sub
-
-        ''' <summary>The inner DataGridView, for the exporter and tests of this stand-in.</summary>
-        Friend ReadOnly Property InnerGrid As DataGridView
-            Get
-                Return _grid
-            End Get
-        End Property
 #End Region
     End Class
 

@@ -1,0 +1,96 @@
+Imports System.Windows.Forms
+Imports stickerManager.fendalia.common
+
+''' <summary>
+''' frmDesvar: una descrizione in due lingue salvata e riletta per lingua con DesvarManager.nuovo e
+''' leggi come li chiama la finestra; la modifica di una lingua tocca solo quella riga; Chiave o
+''' Codice vuoti vengono rifiutati.
+''' </summary>
+<Collection("db")>
+Public Class frmDesvarTests
+
+    <Fact>
+    Public Sub DescrizioneInDueLingue()
+        Manager.CFGManager.caricaImpostazioni()
+        Dim chiave As String = "TEST_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim mgr As New DesvarManager
+
+        Using f As New frmDesvar
+            f.Show()
+            f.txtChiave.Text = chiave
+            f.txtCodice.Text = "ROSSO"
+            f.cmbLingua.SelectedValue = "1040_it-IT"
+            f.txtDescrizione.Text = "Rosso"
+            Assert.True(f.salvaDescrizione())
+
+            ' In inglese il codice esiste già, la descrizione non ancora.
+            f.cmbLingua.SelectedValue = "1033_en-US"
+            Assert.Equal("", f.txtDescrizione.Text)
+            f.txtDescrizione.Text = "Red"
+            Assert.True(f.salvaDescrizione())
+
+            Assert.Equal("Rosso", mgr.leggi(chiave, "ROSSO", "1040_it-IT").Single().Descrizione)
+            Assert.Equal("Red", mgr.leggi(chiave, "ROSSO", "1033_en-US").Single().Descrizione)
+
+            ' Modifica della sola riga italiana.
+            f.cmbLingua.SelectedValue = "1040_it-IT"
+            Assert.Equal("Rosso", f.txtDescrizione.Text)
+            f.txtDescrizione.Text = "Rosso scuro"
+            Assert.True(f.salvaDescrizione())
+            Assert.Equal("Rosso scuro", mgr.leggi(chiave, "ROSSO", "1040_it-IT").Single().Descrizione)
+            Assert.Equal("Red", mgr.leggi(chiave, "ROSSO", "1033_en-US").Single().Descrizione)
+            Assert.Equal(2, New EditDesvarDataContext().EDDesVar.Where(Function(d) d.Chiave = chiave).ToList().Count)
+            Assert.Equal(2, f.grdDesvar.GetRows().Count(Function(r) CStr(r.Cells("Chiave").Value) = chiave))
+
+            ' Chiave e Codice sono NOT NULL: vuoti, niente salvataggio.
+            f.txtCodice.Text = ""
+            Using risposta As New RispostaMessaggio("OK")
+                Assert.False(f.salvaDescrizione())
+                Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmDesvar_001, risposta.Testo)
+            End Using
+            f.txtChiave.Text = " "
+            f.txtCodice.Text = "ROSSO"
+            Using risposta As New RispostaMessaggio("OK")
+                Assert.False(f.salvaDescrizione())
+                Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmDesvar_001, risposta.Testo)
+            End Using
+            Assert.Equal(2, New EditDesvarDataContext().EDDesVar.Where(Function(d) d.Chiave = chiave).ToList().Count)
+        End Using
+    End Sub
+End Class
+
+''' <summary>
+''' Risponde alla frmMsgBox che si apre (modale) mentre è in vita: ne tiene il testo e preme il
+''' pulsante indicato ("OK", "Si" o "No").
+''' </summary>
+Friend Class RispostaMessaggio
+    Implements IDisposable
+
+    Private WithEvents timer As New Timer With {.Interval = 100}
+    Private ReadOnly pulsante As String
+    Public Testo As String
+
+    Public Sub New(ByVal pulsante As String)
+        Me.pulsante = pulsante
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+        For Each f As Form In Application.OpenForms
+            Dim msg As stickerManager.MSGBOX.frmMsgBox = TryCast(f, stickerManager.MSGBOX.frmMsgBox)
+            If msg Is Nothing OrElse Not msg.Visible Then Continue For
+            timer.Stop()
+            Testo = msg.lblMsg.Text
+            Select Case pulsante
+                Case "Si" : msg.btnSi.PerformClick()
+                Case "No" : msg.btnNo.PerformClick()
+                Case Else : msg.btnOK.PerformClick()
+            End Select
+            Exit For
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class
