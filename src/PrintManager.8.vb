@@ -33,7 +33,8 @@ Partial Public Class PrintManager
             Dim lblModulo As String = GetCampoProprieta(Manager.CFGManager.lblModulo, Manager.CFGManager.LinguaBase)
             ' Each distinct module is loaded and exported once, however many production rows use
             ' it.
-            Dim lstModuliID As List(Of String) = (From r In righeProduzione Select r.ModuloPDF).Distinct.ToList
+            ' The module name is the PrintPDF column named by lblModulo (was read as ModuloPDF, which PrintPDF does not have).
+            Dim lstModuliID As List(Of String) = (From r In righeProduzione Select CStr(r.GetType.GetProperty(lblModulo).GetValue(r, Nothing))).Distinct.ToList
             Dim mgrModuli As New PDFManager
             For Each modID In lstModuliID
                 Dim mod14 As ModuliPDF = mgrModuli.caricaModulo(modID)
@@ -54,8 +55,12 @@ Partial Public Class PrintManager
                                 If My.Computer.FileSystem.FileExists(mod14.PathPDF) Then
                                     My.Computer.FileSystem.CopyFile(mod14.PathPDF, My.Computer.FileSystem.CombinePath(pathModuli, mod14.Modulo & ".pdf"), True)
                                 Else
-                                    Dim stampaTraccia As New PdfStamper(originalModule, New FileStream(My.Computer.FileSystem.CombinePath(pathModuli, mod14.Modulo & ".pdf"), System.IO.FileMode.Create, System.IO.FileAccess.Write))
+                                    ' iTextSharp.LGPLv2.Core's PdfStamper.Close leaves its output stream open, so the
+                                    ' stream is closed here (the reopening below failed with a sharing violation).
+                                    Dim streamTraccia As New FileStream(My.Computer.FileSystem.CombinePath(pathModuli, mod14.Modulo & ".pdf"), System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                                    Dim stampaTraccia As New PdfStamper(originalModule, streamTraccia)
                                     stampaTraccia.Close()
+                                    streamTraccia.Close()
                                     Dim streamPDF As New FileStream(My.Computer.FileSystem.CombinePath(pathModuli, mod14.Modulo & ".pdf"), System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
                                     streamPDF.Write(mod14.DatiPDF.ToArray, 0, mod14.DatiPDF.Length)
                                     streamPDF.Close()
@@ -210,7 +215,7 @@ Partial Public Class PrintManager
             Dim writer As PdfWriter = PdfWriter.GetInstance(segnalazione, New FileStream(avviso, FileMode.Create))
 
             ' The message is centred in 18 pt bold Courier, with 15 pt of space above and below.
-            Dim avvisoText As New iTextSharp.text.Paragraph(messaggio, New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.COURIER, 18, iTextSharp.text.Font.BOLD))
+            Dim avvisoText As New iTextSharp.text.Paragraph(messaggio, New iTextSharp.text.Font(iTextSharp.text.Font.COURIER, 18, iTextSharp.text.Font.BOLD))
             avvisoText.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             avvisoText.SpacingAfter = 15
             avvisoText.SpacingBefore = 15

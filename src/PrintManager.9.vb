@@ -120,6 +120,16 @@ Partial Public Class PrintManager
         End Property
 
         ''' <summary>
+        ''' The pass of creaPDF this file goes into: one output set per number of attachments, so it
+        ''' is the attachment count (creaPDF keeps in a pass only the files whose QtaAllegati equals it).
+        ''' </summary>
+        Public ReadOnly Property ordine() As Integer
+            Get
+                Return mQtaAllegati
+            End Get
+        End Property
+
+        ''' <summary>
         ''' A null supplier is stored as "", so Fornitore never returns Nothing.
         ''' </summary>
         Sub New(ByVal appTipoFile As TipoFile, ByVal appFornitore As String, ByVal intQtaAllegati As Integer)

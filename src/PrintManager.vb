@@ -185,7 +185,8 @@ Partial Public Class PrintManager
     Public Function setGestioneStampaPerLinea(ByVal nuovaGestioneLinee As System.Collections.Generic.List(Of getGestioneLineeProdResult)) As Boolean Implements IPrintAction.setGestioneStampaPerLinea
         Try
             gesLineeProduzione = nuovaGestioneLinee
-            stampaAllegatiPerLinee = (From giv In gesLineeProduzione Where giv.StampaPDF = True Select giv.Linea).ToList
+            ' The line's print setting is stored as stampaSchemi (was read as StampaPDF, a name the row does not have).
+            stampaAllegatiPerLinee = (From giv In gesLineeProduzione Where giv.stampaSchemi = True Select giv.Linea).ToList
 
             Return True
         Catch ex As Exception
@@ -455,7 +456,9 @@ Partial Public Class PrintManager
                     actArt = ArticoloManager.findArticoloByCodice(strCodice)
                     ' A parent article is printed only when the article record has no Note3 text,
                     ' or when it has Note3 text and is not Speciale.
-                    If actArt IsNot Nothing AndAlso
+                    ' Mended: with no Note3 column configured (LblNote3 empty, the default) cNote3 is
+                    ' Nothing and GetProperty(Nothing) threw; such an article has no Note3 text.
+                    If actArt IsNot Nothing AndAlso cNote3 IsNot Nothing AndAlso
                         CStr(actArt.GetType.GetProperty(cNote3).GetValue(actArt, Nothing)).Trim <> "" Then
                         stampa = Not actArt.Speciale
                     Else

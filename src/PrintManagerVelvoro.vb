@@ -123,7 +123,8 @@ Public Class PrintManagerVelvoro
                 ' The list is materialized so the filter below runs in memory on the projected
                 ' values.
                 Dim ListaGruppi = ProdGrouped.ToList()
-                Dim prodFiltrata = ListaGruppi.Where(Function(p) IDProduzione = IDProduzione)
+                ' Mended: the filter compared IDProduzione with itself, so every production matched.
+                Dim prodFiltrata = ListaGruppi.Where(Function(p) p.IDProduzione = IDProduzione)
                 IDStabilimento = prodFiltrata.Select(Function(p) p.Stabilimento).FirstOrDefault
             End If
         Catch ex As Exception
@@ -530,7 +531,8 @@ Public Class PrintManagerVelvoro
 
                     ''PASSO 1: legge il nome del modulo dalla proprieta cModulo della riga di stampa
                     ModuloCaricatoNome = Riga.GetType.GetProperty(cModulo).GetValue(Riga, Nothing)
-                    ModuloCaricatoArticolo = righeProd(0).GetType.GetProperty(cArticolo).GetValue(righeProd(0), Nothing)
+                    ' Mended: the article was read from righeProd(0), so every row kept the first row's template copy.
+                    ModuloCaricatoArticolo = Riga.GetType.GetProperty(cArticolo).GetValue(Riga, Nothing)
 
                     If CFGManager.Debug Then
                         LogManager.GetLogger("PrintManagerVelvoro").Debug("Inizio stampa per codice articolo " & ModuloCaricatoArticolo & " per la riga PRINTPDF " & Riga.ID)
@@ -713,7 +715,8 @@ Public Class PrintManagerVelvoro
                             Else
                                 Dim strCodice As String = Riga.GetType.GetProperty(cArticolo).GetValue(Riga, Nothing)
                                 Dim objArticolo As Articolo = ArticoloManager.findArticoloByCodice(strCodice)
-                                If Not objArticolo Is Nothing AndAlso Not CType(objArticolo.GetType.GetProperty(cNote3).GetValue(objArticolo, Nothing), String).Trim = "" Then
+                                ' Mended: with no Note3 column configured (LblNote3 empty) cNote3 is Nothing and GetProperty(Nothing) threw.
+                                If Not objArticolo Is Nothing AndAlso cNote3 IsNot Nothing AndAlso Not CType(objArticolo.GetType.GetProperty(cNote3).GetValue(objArticolo, Nothing), String).Trim = "" Then
                                     ArticoloSpeciale = Not objArticolo.Speciale
                                 Else
                                     ArticoloSpeciale = True
@@ -801,7 +804,7 @@ Public Class PrintManagerVelvoro
 
             Dim MemoryPDF As New System.IO.MemoryStream
             Dim scrivi As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(ds, New System.IO.FileStream(NomeFileStampa, IO.FileMode.Create))
-            Dim p1 As iTextSharp.text.Paragraph = New iTextSharp.text.Paragraph(messaggio, New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.COURIER, 18, iTextSharp.text.Font.BOLD))
+            Dim p1 As iTextSharp.text.Paragraph = New iTextSharp.text.Paragraph(messaggio, New iTextSharp.text.Font(iTextSharp.text.Font.COURIER, 18, iTextSharp.text.Font.BOLD))
             p1.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             p1.SpacingAfter = 15
             p1.SpacingBefore = 15
@@ -853,7 +856,9 @@ Public Class PrintManagerVelvoro
             Return False
         Finally
             ''lancio evento di fine stampa
-            If stampa() Then RaiseEvent stampaTerminata()
+            ' Mended: this called stampa(), printing the whole production again after the script;
+            ' it reports the script's own outcome.
+            If scriptSQL Then RaiseEvent stampaTerminata()
             ''lancio evento verifica finale
             If lstSegnalazioni.Count > 0 Then
                 RaiseEvent segnalazioniPresenti(lstSegnalazioni)

@@ -79,6 +79,8 @@ Public Class ProduzioneManager
         testata.DataPrimoInvio = data
         testata.UserIns = utente
         testata.DataIns = data
+        testata.UserMod = utente
+        testata.DataMod = data
         Return testata
     End Function
 End Class

@@ -16,8 +16,8 @@ Partial Public Class SytavioBaseUtil
     Implements IBaseUtil
 
     ''' <summary>
-    ''' Loads the chosen production detail, hands it to the overload for processing, then loads the
-    ''' article and article-extension records for the same row.
+    ''' Loads the chosen production detail and the article and article-extension records of the same
+    ''' row, then hands the detail to the overload for processing.
     ''' </summary>
     Public Sub Elabora(ByVal NumeroImportazione As Integer, ByVal IDRiga As Integer, ByVal IDDettaglio As Integer) Implements IBaseUtil.Elabora
         Dim copiaIDRiga = IDRiga
@@ -40,8 +40,6 @@ Partial Public Class SytavioBaseUtil
             Exit Sub
         End Try
 
-        Elabora(prodDettaglioSelezionato, NumeroImportazione)
-
         ' ToList runs the query at once. A row whose ChiaveArticolo has no Articolo yields a
         ' Nothing entry.
         listaArticoli = (From rig In myDataContext.ProdRiga _
@@ -59,6 +57,10 @@ Partial Public Class SytavioBaseUtil
                AndAlso rig.ID = copiaIDRiga
                          Order By rig.ID
                          Select est).ToList()
+
+        ' Mended: Elabora ran before the two lists above were loaded, so it read the articles and
+        ' extensions of the previous call (or none).
+        Elabora(prodDettaglioSelezionato, NumeroImportazione)
     End Sub
 
 End Class

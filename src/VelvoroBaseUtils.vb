@@ -162,10 +162,10 @@ Partial Public Class VelvoroBaseUtil
                     End If
 
                     'Codice Articolo BLACK
-                    PlaceText(frameCentroOver, prod.P035, New Font(Font.FontFamily.HELVETICA, 42, Font.BOLD), 15, 283 + 0, 27, 24, 14, 0, BaseColor.BLACK)
+                    PlaceText(frameCentroOver, prod.P035, New Font(Font.HELVETICA, 42, Font.BOLD), 15, 283 + 0, 27, 24, 14, 0, BaseColor.BLACK)
 
                     'Codice Articolo WHITE
-                    PlaceText(frameCentroOver, prod.P036, New Font(Font.FontFamily.HELVETICA, 42, Font.BOLD), 15, 283 + 0, 27, 24, 14, 0, BaseColor.WHITE)
+                    PlaceText(frameCentroOver, prod.P036, New Font(Font.HELVETICA, 42, Font.BOLD), 15, 283 + 0, 27, 24, 14, 0, BaseColor.WHITE)
 
                     'Logo
                     InserisciImmagine(frameCentroOver, prod.P041, 115, 164, 95, 88)

@@ -72,8 +72,10 @@ Public Class SqlType
         Return Name
     End Function
 
-    ''' <summary>Declared type for the SQLite column (SQLite takes no MAX).</summary>
+    ''' <summary>Declared type for the SQLite column: SQLite takes no MAX, and dates get text affinity
+    ''' so that '20240105' is not stored as a number before it is normalized.</summary>
     Public Function SqliteDecl() As String
+        If Name = "datetime" OrElse Name = "smalldatetime" OrElse Name = "date" Then Return Name & "_text"
         Return If(Length < 0, Name, ToString())
     End Function
 End Class
@@ -324,6 +326,14 @@ Public Class FnLen : Inherits SqliteFunction
     End Function
 End Class
 
+<SqliteFunction(Name:="datalength", Arguments:=1, FuncType:=FunctionType.Scalar)>
+Public Class FnDataLength : Inherits SqliteFunction
+    Public Overrides Function Invoke(a As Object()) As Object
+        If AnyNull(a) Then Return DBNull.Value
+        Return CLng(If(TypeOf a(0) Is Byte(), CType(a(0), Byte()).Length, If(TypeOf a(0) Is String, 2 * CStr(a(0)).Length, 8)))
+    End Function
+End Class
+
 <SqliteFunction(Name:="charindex", Arguments:=-1, FuncType:=FunctionType.Scalar)>
 Public Class FnCharIndex : Inherits SqliteFunction
     Public Overrides Function Invoke(a As Object()) As Object
@@ -459,9 +469,9 @@ Public Class Server
 
     ''' <summary>Opens a database file with the other databases of the folder attached under their names.</summary>
     Public Shared Function Open(name As String) As SqliteConnection
-        Dim c As New SqliteConnection("Data Source=" & DbPath(name) & ";Version=3;Default Timeout=30")
+        Dim c As New SqliteConnection("Data Source=" & DbPath(name) & ";Version=3;Journal Mode=WAL;Default Timeout=30")
         c.Open()
-        Exec(c, "PRAGMA busy_timeout=30000; PRAGMA journal_mode=WAL;")
+        Exec(c, "PRAGMA busy_timeout=30000")
         Exec(c, "CREATE TABLE IF NOT EXISTS _tsql_columns(tbl TEXT COLLATE NOCASE, col TEXT COLLATE NOCASE, type TEXT, nullable INT, ident INT, pk INT, ord INT);" &
                 "CREATE TABLE IF NOT EXISTS _tsql_procs(name TEXT PRIMARY KEY COLLATE NOCASE, body TEXT)")
         For Each other In DbNames()
@@ -485,7 +495,7 @@ Public Class Server
             Dim cat As Dictionary(Of String, List(Of ColumnDef)) = Nothing
             If Catalogs.TryGetValue(db, cat) Then Return cat
             cat = New Dictionary(Of String, List(Of ColumnDef))(StringComparer.OrdinalIgnoreCase)
-            Using c As New SqliteConnection("Data Source=" & DbPath(db) & ";Version=3"), cmd = c.CreateCommand()
+            Using c As New SqliteConnection("Data Source=" & DbPath(db) & ";Version=3;Journal Mode=WAL"), cmd = c.CreateCommand()
                 c.Open()
                 cmd.CommandText = "SELECT tbl, col, type, nullable, ident, pk FROM _tsql_columns ORDER BY tbl, ord"
                 Try

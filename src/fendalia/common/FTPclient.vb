@@ -38,5 +38,21 @@ Namespace fendalia.common
                 Return risposta.StatusCode = FtpStatusCode.ClosingData OrElse risposta.StatusCode = FtpStatusCode.FileActionOK
             End Using
         End Function
+
+        ''' <summary>
+        ''' Copies remoteFile (a path on the server, as for Upload) into localFile, in binary mode.
+        ''' </summary>
+        Public Function Download(ByVal remoteFile As String, ByVal localFile As String) As Boolean
+            Dim richiesta As FtpWebRequest = CType(WebRequest.Create(New Uri(mServer & "/" & remoteFile.TrimStart("/"c))), FtpWebRequest)
+            richiesta.Method = WebRequestMethods.Ftp.DownloadFile
+            richiesta.Credentials = mCredenziali
+            richiesta.UseBinary = True
+            Using risposta As FtpWebResponse = CType(richiesta.GetResponse(), FtpWebResponse)
+                Using sorgente As Stream = risposta.GetResponseStream(), destinazione As FileStream = File.Create(localFile)
+                    sorgente.CopyTo(destinazione)
+                End Using
+                Return True
+            End Using
+        End Function
     End Class
 End Namespace
