@@ -1895,7 +1895,7 @@ GO
 -- The lines of the user's PrintPDF rows (of one production, or all when @IDProduzione is NULL)
 -- with their print setting for the plant: GestioneLineeProd keeps the plant code without its
 -- leading zeros (dlgGestioneLinee), so a row of @Stabilimento or of @CodStabilimento in either
--- form matches.
+-- form matches; an empty @Stabilimento (rows without a plant) stands for @CodStabilimento.
 CREATE PROCEDURE [dbo].[getGestioneLineeProd]
     @IDUtente int,
     @IDProduzione int,
@@ -1919,8 +1919,10 @@ BEGIN
     SELECT @c = MIN(Campo) FROM dbo.TraduzioneCampo WHERE Tabella = N'PrintPDF' AND Traduzione = N'IDProduzione'
     SET @eProduzione = CASE WHEN @c IS NULL THEN N'NULL' ELSE N'P.[' + @c + N']' END
 
-    SET @stab = REPLACE(ISNULL(@Stabilimento, ISNULL(@CodStabilimento, N'')), N'''', N'''''')
-    SET @cod = REPLACE(ISNULL(@CodStabilimento, ISNULL(@Stabilimento, N'')), N'''', N'''''')
+    SET @stab = CASE WHEN @Stabilimento IS NULL OR @Stabilimento = N'' THEN ISNULL(@CodStabilimento, N'') ELSE @Stabilimento END
+    SET @cod = CASE WHEN @CodStabilimento IS NULL OR @CodStabilimento = N'' THEN @stab ELSE @CodStabilimento END
+    SET @stab = REPLACE(@stab, N'''', N'''''')
+    SET @cod = REPLACE(@cod, N'''', N'''''')
     SET @stabCorto = @stab
     WHILE LEN(@stabCorto) > 1 AND LEFT(@stabCorto, 1) = N'0'
     BEGIN

@@ -313,7 +313,6 @@ Public Class Session
 
     Private Sub Send(w As TdsWriter)
         Dim data = w.Buf.ToArray(), pos = 0, id = 1
-        If Environment.GetEnvironmentVariable("TDS_TRACE") IsNot Nothing Then Console.Error.WriteLine("OUT " & BitConverter.ToString(data))
         Do
             Dim n = Math.Min(PacketSize - 8, data.Length - pos), last = pos + n >= data.Length
             Dim h As Byte() = {4, CByte(If(last, 1, 0)), CByte((n + 8) >> 8), CByte((n + 8) And 255), CByte(Spid >> 8), CByte(Spid And 255), CByte(id And 255), 0}

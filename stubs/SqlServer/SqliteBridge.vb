@@ -404,6 +404,14 @@ Public Class FnDateDiff : Inherits SqliteFunction
     End Function
 End Class
 
+''' <summary>Text collation of SQL Server's default (Latin1_General_CI_AS): case-insensitive, trailing spaces ignored.</summary>
+<SqliteFunction(Name:="TSQLCI", FuncType:=FunctionType.Collation)>
+Public Class CollationCI : Inherits SqliteFunction
+    Public Overrides Function Compare(a As String, b As String) As Integer
+        Return String.Compare(a.TrimEnd(" "c), b.TrimEnd(" "c), Inv, CompareOptions.IgnoreCase)
+    End Function
+End Class
+
 ''' <summary>CONVERT/CAST: _conv('type', value[, style]).</summary>
 <SqliteFunction(Name:="_conv", Arguments:=-1, FuncType:=FunctionType.Scalar)>
 Public Class FnConvert : Inherits SqliteFunction

@@ -386,6 +386,7 @@ Public Class Translator
             Next
         Next
         items = Chains(items)
+        DateCompares(items)
         Dim sel = SelectList(items)
         Dim text = String.Join(" ", items.Select(Function(x) x.Text))
         If limit IsNot Nothing Then text &= " LIMIT " & limit
@@ -422,7 +423,7 @@ Public Class Translator
                 items.Add(P("NULL", Nothing))
                 Return i + 1
             Case "COLLATE"
-                items.Add(New It With {.Kind = "K"c, .Text = If(T(i + 1).Text.ToUpperInvariant().Contains("_CS"), "COLLATE BINARY", "COLLATE NOCASE")})
+                items.Add(New It With {.Kind = "K"c, .Text = If(T(i + 1).Text.ToUpperInvariant().Contains("_CS"), "COLLATE BINARY", "COLLATE TSQLCI")})
                 Return i + 2
             Case "WITH"
                 If i + 1 < b AndAlso T(i + 1).IsSym("(") AndAlso items.Count > 0 AndAlso items.Last().Kind = "P"c Then Return Match(i + 1) + 1  ' table hint
@@ -564,6 +565,23 @@ Public Class Translator
         Next
         Return Nothing
     End Function
+
+    ''' <summary>A date column compared with a string literal or text variable: the string is read as a date, as SQL Server does.</summary>
+    Private Shared Sub DateCompares(items As List(Of It))
+        Dim isDate = Function(x As It) x.Kind = "P"c AndAlso x.Type IsNot Nothing AndAlso {"datetime", "smalldatetime", "date"}.Contains(x.Type.Name) AndAlso Not x.Text.StartsWith("'")
+        Dim isText = Function(x As It) x.Kind = "P"c AndAlso (x.Text.StartsWith("'") OrElse (x.Text.StartsWith("@") AndAlso x.Type IsNot Nothing AndAlso x.Type.IsText))
+        Dim conv = Sub(x As It) x.Text = "_conv('datetime', " & x.Text & ")"
+        For k = 0 To items.Count - 3
+            Dim op = items(k + 1)
+            If op.Kind = "C"c Then
+                If isDate(items(k)) AndAlso isText(items(k + 2)) Then conv(items(k + 2))
+                If isText(items(k)) AndAlso isDate(items(k + 2)) Then conv(items(k))
+            ElseIf op.Kind = "K"c AndAlso op.Text = "BETWEEN" AndAlso isDate(items(k)) Then
+                If isText(items(k + 2)) Then conv(items(k + 2))
+                If k + 4 < items.Count AndAlso isText(items(k + 4)) Then conv(items(k + 4))
+            End If
+        Next
+    End Sub
 
     ' "+" chains: decided by operand types (text concatenates), or at run time by _add()
     Private Shared Function TermEnd(items As List(Of It), i As Integer) As Integer
@@ -723,7 +741,7 @@ Public Class Translator
                 lines.Add("[" & c.Name & "] INTEGER PRIMARY KEY AUTOINCREMENT")
                 Continue For
             End If
-            lines.Add("[" & c.Name & "] " & c.Type.SqliteDecl() & If(c.Type.IsText OrElse c.Type.Name = "uniqueidentifier", " COLLATE NOCASE", "") &
+            lines.Add("[" & c.Name & "] " & c.Type.SqliteDecl() & If(c.Type.IsText OrElse c.Type.Name = "uniqueidentifier", " COLLATE TSQLCI", "") &
                       If(c.Nullable, "", " NOT NULL") & If(defs(k) Is Nothing, "", " DEFAULT " & defs(k)) &
                       If(colPk(k), If(ident Is Nothing, " PRIMARY KEY", " UNIQUE"), If(colUq(k), " UNIQUE", "")))
         Next
