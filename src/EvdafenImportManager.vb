@@ -85,7 +85,7 @@ Public Class EvdafenImportManager
         nomeCampo = ""
         id = 0
         pr.IDProduzione = IDProduzione
-        pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza)
+        pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza).Trim
         For Each camp In lstCampiGenerici
             If camp.nome <> chiave.nome Then
                 id = id + 1
@@ -95,7 +95,7 @@ Public Class EvdafenImportManager
                 ' A field that starts past the end of the line is left unset. A line that ends
                 ' inside a field makes Substring throw.
                 If strTesto.Length > camp.da Then
-                    t.GetProperty(nomeCampo).SetValue(pr, strTesto.Substring(camp.da, camp.lunghezza), Nothing)
+                    t.GetProperty(nomeCampo).SetValue(pr, strTesto.Substring(camp.da, camp.lunghezza).Trim, Nothing)
                 End If
             End If
         Next
@@ -110,16 +110,26 @@ Public Class EvdafenImportManager
     Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
         Dim lstRighe As New List(Of ProdRiga)
         Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        Dim lstAvvisi As New List(Of String)
         For Each nomeFile As String In file
+            Dim numeroRiga As Integer = 0
             For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                numeroRiga += 1
                 If strTesto.Trim <> "" Then
-                    Dim pr As New ProdRiga
-                    leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
-                    pr.IDProduzione = Nothing
-                    lstRighe.Add(pr)
+                    ' Una riga che non si legge (più corta di un campo, token mancanti) è segnalata e
+                    ' saltata: le altre righe si importano.
+                    Try
+                        Dim pr As New ProdRiga
+                        leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
+                        pr.IDProduzione = Nothing
+                        lstRighe.Add(pr)
+                    Catch ex As Exception
+                        lstAvvisi.Add(String.Format("{0}, riga {1} non importata: {2}", System.IO.Path.GetFileName(nomeFile), numeroRiga, ex.Message))
+                    End Try
                 End If
             Next
         Next
+        If lstAvvisi.Count > 0 Then RaiseEvent segnalazioniPresenti(lstAvvisi)
         Return lstRighe
     End Function
 
@@ -262,7 +272,7 @@ Public Class EvdafenImportManager
         Dim c As stickerDBDataContext
         Try
             c = New stickerDBDataContext
-            Dim lstFiguraTrad = (From ent In c.TraduzioneCampo Where ent.Tabella = "ProdRiga" And ent.Lingua = LocalizationManager.leggiChiaveLinguaBase Select ent)
+            Dim lstFiguraTrad = (From ent In c.TraduzioneCampo Where ent.Tabella = "ProdRiga" And ent.Lingua = Manager.CFGManager.LinguaBase Select ent)
             c.TraduzioneCampo.DeleteAllOnSubmit(lstFiguraTrad)
             ' The delete is committed on its own. If the second SubmitChanges fails, that language
             ' is left with no ProdRiga translations.
@@ -270,7 +280,7 @@ Public Class EvdafenImportManager
             Dim ent1 As New TraduzioneCampo
             ent1.Campo = "ChiaveArticolo"
             ent1.Tabella = "ProdRiga"
-            ent1.Lingua = LocalizationManager.leggiChiaveLinguaBase
+            ent1.Lingua = Manager.CFGManager.LinguaBase
             ent1.Traduzione = campoChiave.nome
             c.TraduzioneCampo.InsertOnSubmit(ent1)
             Dim id = 0
@@ -284,7 +294,7 @@ Public Class EvdafenImportManager
                     Dim ent = New TraduzioneCampo
                     ent.Campo = nomeCampo
                     ent.Tabella = "ProdRiga"
-                    ent.Lingua = LocalizationManager.leggiChiaveLinguaBase
+                    ent.Lingua = Manager.CFGManager.LinguaBase
                     ent.Traduzione = camp.nome
                     c.TraduzioneCampo.InsertOnSubmit(ent)
                 End If

@@ -128,9 +128,9 @@ Public Class EvdafenNuovaRigaProduzioneImpl
             Case "LANREBEX"
                 ' LANREBEX and IXRIDEX pass 0 instead of R008. They build the third argument from
                 ' R005 plus R006 (and R009) formatted to two digits.
-                Return dataContext.getMatricola("GD", 0, appRiga.R005 + Format(appRiga.R006, "00"), appRiga.R007) 'ATTENZIONE. 
+                Return dataContext.getMatricola("GD", 0, appRiga.R005 + Format(CInt(appRiga.R006), "00"), appRiga.R007) 'ATTENZIONE. 
             Case "IXRIDEX"
-                Return dataContext.getMatricola(appArticolo.ChiaveArticolo, 0, appRiga.R005 + Format(appRiga.R006, "00") + Format(appRiga.R009, "00"), appRiga.R007) 'ATTENZIONE 
+                Return dataContext.getMatricola(appArticolo.ChiaveArticolo, 0, appRiga.R005 + Format(CInt(appRiga.R006), "00") + Format(CInt(appRiga.R009), "00"), appRiga.R007) 'ATTENZIONE 
             Case "WHIRLPOOL"
                 Return dataContext.getMatricola("WHIRLPOOL", 0, appRiga.R005, appRiga.R007)
             Case "IXNORO"
@@ -152,28 +152,28 @@ Public Class EvdafenNuovaRigaProduzioneImpl
         Select Case appArticolo.A002.ToUpper
             Case "EVDAFEN"
                 strApp = Anno1Cifre(appRiga.R005) & _
-                Format(appRiga.R008, "00") & _
+                Format(CInt(appRiga.R008), "00") & _
                 Format(AnnoCodificato(appRiga.R005), "00") & _
                 GiornoDellaSettimana(appRiga.R002) & _
                 Format(lngProgressivo, "0000")
                 Return strApp
             Case "ELBACP"
                 Return Anno2Cifre(appRiga.R005) & _
-                    Format(appRiga.R008, "00") & _
+                    Format(CInt(appRiga.R008), "00") & _
                     Right(appArticolo.A007, 3) & _
                     Format(lngProgressivo, "000")
             ' Example: R005 = 2021, R008 = 3 and counter 42 give "1" + "03" + "29" + "0042" =
             ' "103290042".
             Case "FISHER"
                 strApp = Anno1Cifre(appRiga.R005) & _
-                Format(appRiga.R008, "00") & _
+                Format(CInt(appRiga.R008), "00") & _
                 Format(AnnoCodificato(appRiga.R005), "00") & _
                 Format(lngProgressivo, "0000")
                 Return strApp
             Case "WELVIVIO"
 
                 Return Anno2Cifre(appRiga.R005) & _
-                    Format(appRiga.R008, "00") & _
+                    Format(CInt(appRiga.R008), "00") & _
                     Format(lngProgressivo, "000000")
             Case "LANREBEX"
 
@@ -190,10 +190,10 @@ Public Class EvdafenNuovaRigaProduzioneImpl
                 strApp = strApp & Format(lngProgressivo, "0000")
                 Return strApp
             Case "WHIRLPOOL"
-                Return "99" & Anno2Cifre(appRiga.R005) & Format(appRiga.R008, "00") & Format(lngProgressivo, "000000")
+                Return "99" & Anno2Cifre(appRiga.R005) & Format(CInt(appRiga.R008), "00") & Format(lngProgressivo, "000000")
             Case "IXNORO"
                 Return Anno2Cifre(appRiga.R005) & _
-                    Format(appRiga.R008, "00") & _
+                    Format(CInt(appRiga.R008), "00") & _
                     Right(appArticolo.A007, 3) & _
                     Format(lngProgressivo, "0000")
             Case Else

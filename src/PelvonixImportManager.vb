@@ -50,7 +50,7 @@ Public Class PelvonixImportManager
         Dim pi As System.Reflection.PropertyInfo
 
         pr.IDProduzione = IDProduzione
-        pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza)
+        pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza).Trim
         strRiga = ""
         t = pr.GetType()
 
@@ -65,7 +65,7 @@ Public Class PelvonixImportManager
 
                 If strTesto.Length > c.da Then
                     pi = t.GetProperty(strRiga)
-                    pi.SetValue(pr, strTesto.Substring(c.da, c.lunghezza), Nothing)
+                    pi.SetValue(pr, strTesto.Substring(c.da, c.lunghezza).Trim, Nothing)
                 End If
 
             End If
@@ -83,16 +83,26 @@ Public Class PelvonixImportManager
     Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
         Dim lstRighe As New List(Of ProdRiga)
         Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        Dim lstAvvisi As New List(Of String)
         For Each nomeFile As String In file
+            Dim numeroRiga As Integer = 0
             For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                numeroRiga += 1
                 If strTesto.Trim <> "" Then
-                    Dim pr As New ProdRiga
-                    leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
-                    pr.IDProduzione = Nothing
-                    lstRighe.Add(pr)
+                    ' Una riga che non si legge (più corta di un campo, token mancanti) è segnalata e
+                    ' saltata: le altre righe si importano.
+                    Try
+                        Dim pr As New ProdRiga
+                        leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
+                        pr.IDProduzione = Nothing
+                        lstRighe.Add(pr)
+                    Catch ex As Exception
+                        lstAvvisi.Add(String.Format("{0}, riga {1} non importata: {2}", System.IO.Path.GetFileName(nomeFile), numeroRiga, ex.Message))
+                    End Try
                 End If
             Next
         Next
+        If lstAvvisi.Count > 0 Then RaiseEvent segnalazioniPresenti(lstAvvisi)
         Return lstRighe
     End Function
 
@@ -281,7 +291,7 @@ Public Class PelvonixImportManager
 
             Dim stickerDC As stickerDBDataContext = New stickerDBDataContext()
             Dim q = From ent As TraduzioneCampo In stickerDC.TraduzioneCampo _
-                              Where ent.Tabella = "ProdRiga" And ent.Lingua = LocalizationManager.leggiChiaveLinguaBase _
+                              Where ent.Tabella = "ProdRiga" And ent.Lingua = Manager.CFGManager.LinguaBase _
                               Select ent
 
             ' The delete is committed on its own. If the second SubmitChanges fails, no ProdRiga
@@ -293,7 +303,7 @@ Public Class PelvonixImportManager
             Dim tc As TraduzioneCampo = New TraduzioneCampo()
             tc.Campo = "ChiaveArticolo"
             tc.Tabella = "ProdRiga"
-            tc.Lingua = LocalizationManager.leggiChiaveLinguaBase()
+            tc.Lingua = Manager.CFGManager.LinguaBase
             tc.Traduzione = chiave.nome
 
             stickerDC.TraduzioneCampo.InsertOnSubmit(tc)
@@ -311,7 +321,7 @@ Public Class PelvonixImportManager
                     Dim t As TraduzioneCampo = New TraduzioneCampo()
                     t.Campo = strRiga
                     t.Tabella = "ProdRiga"
-                    t.Lingua = LocalizationManager.leggiChiaveLinguaBase()
+                    t.Lingua = Manager.CFGManager.LinguaBase
                     t.Traduzione = c.nome
 
                     stickerDC.TraduzioneCampo.InsertOnSubmit(t)

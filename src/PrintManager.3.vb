@@ -49,7 +49,9 @@ Partial Public Class PrintManager
                     ' comparison.
                     If Path.GetExtension(str).ToLower = ".zip" Then
                         FileUtils.estraiZIPfile(str, myTempPath)
-                        lstFile = My.Computer.FileSystem.GetFiles(myTempPath).ToList
+                        ' Named as the checks below name them (the folder, "\" and the file name), whatever
+                        ' separator the system gives back.
+                        lstFile = My.Computer.FileSystem.GetFiles(myTempPath).Select(Function(f) myTempPath & "\" & Path.GetFileName(f)).ToList
                         ' The first zip that has a header fixes year, week and plant; every
                         ' later header must match all three or the whole check fails.
                         If lstFile.Contains(myTempPath & "\ProdTestataInvio.xml") And codiceStabilimento = "" Then
@@ -106,8 +108,12 @@ Partial Public Class PrintManager
         End Try
         ' One exporter is shared by all packages and saved only after the loop, so nothing is
         ' exported if any package throws.
-        Dim exportGest As New EsportaGestionale(res, cKit)
-        exportGest.Inizializza()
+        ' The ERP order file is written only when the setting asks for it.
+        Dim exportGest As EsportaGestionale = Nothing
+        If Manager.CFGManager.EsportaGestionale Then
+            exportGest = New EsportaGestionale(res, cKit)
+            exportGest.Inizializza()
+        End If
         For Each fileImport As String In lstFileProduzione
             If My.Computer.FileSystem.FileExists(fileImport) Then
                 myTempPath = IO.Path.GetTempPath & IO.Path.GetRandomFileName
@@ -122,7 +128,7 @@ Partial Public Class PrintManager
 
                     My.Application.DoEvents()
 
-                    lstFile = My.Computer.FileSystem.GetFiles(myTempPath).ToList
+                    lstFile = My.Computer.FileSystem.GetFiles(myTempPath).Select(Function(f) myTempPath & "\" & IO.Path.GetFileName(f)).ToList
                     ' The header is imported first because Allegati and GestioneLinee take
                     ' their production and plant from it. If a package has no header, the
                     ' value left by the previous package is used.
@@ -133,7 +139,7 @@ Partial Public Class PrintManager
                         importaTabellaProduzione(myTempPath & "\Produzione.xml")
                     End If
                     If lstFile.Contains(myTempPath & "\Moduli.xml") Then
-                        importaTabellaModuli(myTempPath & "\Moduli.xml", myTempPath & "\Moduli")
+                        importaTabellaModuli(myTempPath & "\Moduli.xml", IO.Path.Combine(myTempPath, "Moduli"))
                     End If
                     My.Application.DoEvents()
 
@@ -148,7 +154,7 @@ Partial Public Class PrintManager
                     If lstFile.Contains(myTempPath & "\PrintImmagine.xml") Then
                         importaTabellaPrintImmagine(myTempPath & "\PrintImmagine.xml")
                     End If
-                    SpostaAllegati(myTempPath & "\Allegati")
+                    SpostaAllegati(IO.Path.Combine(myTempPath, "Allegati"))
                     My.Application.DoEvents()
 
                     ' A row is extended only while P096 still equals a customer kit code, so
@@ -190,7 +196,8 @@ Partial Public Class PrintManager
                 End Try
             End If
         Next
-        exportGest.Salva()
+        If exportGest IsNot Nothing Then exportGest.Salva()
+        Return True
     End Function
 
     Private Function importaTabellaProduzione(ByVal fileImport As String) As Boolean
@@ -331,7 +338,7 @@ Partial Public Class PrintManager
                     Dim nomeFile As String = strFile
                     ' pathAllegati is concatenated directly, so it must end with a separator.
                     ' Existing files with the same name are overwritten.
-                    My.Computer.FileSystem.CopyFile(nomeFile, Manager.CFGManager.pathAllegati & "EWD\" & IO.Path.GetFileName(nomeFile), True)
+                    My.Computer.FileSystem.CopyFile(nomeFile, IO.Path.Combine(Manager.CFGManager.pathAllegati, "EWD", IO.Path.GetFileName(nomeFile)), True)
                 Next
             End If
         Catch ex As Exception

@@ -57,12 +57,13 @@ Partial Public Class PrintManager
                             j.StatoDoc = rowxml.@StatoDoc
                         End If
                         If rowxml.@PathDoc IsNot String.Empty Then
-                            j.PathDoc = rowxml.@PathDoc
+                            ' The file arrives in pathAllegati's EWD folder (SpostaAllegati), so that is where it is found.
+                            j.PathDoc = "EWD/" & Path.GetFileName(rowxml.@PathDoc)
                         End If
                         If rowxml.@Copie IsNot String.Empty Then
                             j.Copie = rowxml.@Copie
                         End If
-                        If rowxml.@Sequenzac IsNot String.Empty Then
+                        If rowxml.@Sequenza IsNot String.Empty Then
                             j.Sequenza = rowxml.@Sequenza
                         End If
 
@@ -154,6 +155,7 @@ Partial Public Class PrintManager
                         a.Campo = rowxml.@Campo
                         a.Layout = rowxml.@Layout
                         a.Posizione = rowxml.@Posizione
+                        a.Alternativa = rowxml.@Alternativa
                         a.Sinistra = rowxml.@Sinistra
                         a.Sotto = rowxml.@Sotto
                         a.Larghezza = rowxml.@Larghezza

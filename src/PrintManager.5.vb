@@ -117,9 +117,12 @@ Partial Public Class PrintManager
                     For Each app In items
                         'leggo il modulo PDF
                         Dim objPDF As New PDFManager
-                        ' Only the file name is kept from PathPDF. The folder always comes from
-                        ' pathPDF.
-                        objPDF.leggiModulo(Path.GetFullPath(pathPDF) & "\" & Path.GetFileName(app.@PathPDF), True, Path.Combine(My.Application.Info.DirectoryPath, Manager.CFGManager.pathModuli))
+                        ' The export writes each module as Moduli\<Modulo>.pdf. PDFManager saves it on its own
+                        ' connection, outside the scope: a second connection in one scope needs a
+                        ' distributed transaction, which the database here does not offer.
+                        Using New TransactionScope(TransactionScopeOption.Suppress)
+                            objPDF.leggiModulo(Path.Combine(pathPDF, app.@Modulo & ".pdf"), True, Path.Combine(My.Application.Info.DirectoryPath, Manager.CFGManager.pathModuli))
+                        End Using
 
                         'leggo il modulo caricato
                         Dim strNomeModulo As String = app.@Modulo

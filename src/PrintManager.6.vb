@@ -510,7 +510,8 @@ Partial Public Class PrintManager
                 outFileDocumenti.Declaration = outDeclaration
                 Dim outRootDocumenti As New XElement("GestioneLinee")
 
-                For Each riga As getGestioneLineeProdResult In gesLineeProduzione
+                ' A line with no GestioneLineeProd row (stampaSchemi NULL) has no setting to carry.
+                For Each riga As getGestioneLineeProdResult In gesLineeProduzione.Where(Function(x) x.stampaSchemi.HasValue)
                     Dim outNodDocumenti As New XElement("GestioneLinea")
                     Dim outAttributesDocumenti(2) As XAttribute
 

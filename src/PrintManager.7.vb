@@ -96,8 +96,8 @@ Partial Public Class PrintManager
                     Try
 
                         ' PathDoc is stored with "/" separators and is relative to
-                        ' CFGManager.pathAllegati.
-                        Dim pathFile As String = My.Computer.FileSystem.CombinePath(CFGManager.pathAllegati, r.PathDoc.Replace("/", "\"))
+                        ' CFGManager.pathAllegati; they become the system's separator.
+                        Dim pathFile As String = My.Computer.FileSystem.CombinePath(CFGManager.pathAllegati, r.PathDoc.Replace("/"c, Path.DirectorySeparatorChar))
 
                         Dim memoryDoc As MemoryStream = caricaAllegatoArticolo(r.ChiaveArticolo, pathFile, False)
 

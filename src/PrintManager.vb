@@ -240,7 +240,8 @@ Partial Public Class PrintManager
             End Try
 
             'Creo le struct in modo tale che poi siano disponibili al tracciato
-            Dim gruppiStampaProduzione = mydataContext.getGruppiStampaProduzione(IDUtente, IDProduzione).ToList
+            ' No production (Nothing) means every production of the user, not production 0.
+            Dim gruppiStampaProduzione = mydataContext.getGruppiStampaProduzione(IDUtente, If(IDProduzione Is Nothing, New Integer?(), CInt(IDProduzione))).ToList
 
             ' The folder is built from the first group only. Every group must share its user,
             ' production, plant, year and week. The first group that differs stops the loop with

@@ -76,16 +76,26 @@ Public Class TorlanoImportManager
     Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
         Dim lstRighe As New List(Of ProdRiga)
         Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        Dim lstAvvisi As New List(Of String)
         For Each nomeFile As String In file
+            Dim numeroRiga As Integer = 0
             For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                numeroRiga += 1
                 If strTesto.Trim <> "" Then
-                    Dim pr As New ProdRiga
-                    leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
-                    pr.IDProduzione = Nothing
-                    lstRighe.Add(pr)
+                    ' Una riga che non si legge (più corta di un campo, token mancanti) è segnalata e
+                    ' saltata: le altre righe si importano.
+                    Try
+                        Dim pr As New ProdRiga
+                        leggiRigaProduzione(chiave, _lstCampi, 0, strTesto, Now, pr)
+                        pr.IDProduzione = Nothing
+                        lstRighe.Add(pr)
+                    Catch ex As Exception
+                        lstAvvisi.Add(String.Format("{0}, riga {1} non importata: {2}", System.IO.Path.GetFileName(nomeFile), numeroRiga, ex.Message))
+                    End Try
                 End If
             Next
         Next
+        If lstAvvisi.Count > 0 Then RaiseEvent segnalazioniPresenti(lstAvvisi)
         Return lstRighe
     End Function
 
@@ -247,7 +257,7 @@ Public Class TorlanoImportManager
             ' Only base-language rows for ProdRiga are replaced. Other languages are kept.
             Dim tblTraduzioneCampo = (From ent As TraduzioneCampo In db.TraduzioneCampo
                                           Where ent.Tabella = "ProdRiga" And _
-                                          ent.Lingua = LocalizationManager.leggiChiaveLinguaBase())
+                                          ent.Lingua = Manager.CFGManager.LinguaBase)
 
             'Elimina la relativa riga
             db.TraduzioneCampo.DeleteAllOnSubmit(tblTraduzioneCampo)
@@ -259,7 +269,7 @@ Public Class TorlanoImportManager
             Dim cq As New TraduzioneCampo
             cq.Campo = "ChiaveArticolo"
             cq.Tabella = "ProdRiga"
-            cq.Lingua = LocalizationManager.leggiChiaveLinguaBase()
+            cq.Lingua = Manager.CFGManager.LinguaBase
             cq.Traduzione = chiave.nome
             db.TraduzioneCampo.InsertOnSubmit(cq)
 
@@ -275,7 +285,7 @@ Public Class TorlanoImportManager
                     Dim cc As New TraduzioneCampo
                     cc.Campo = strIDCampo
                     cc.Tabella = "ProdRiga"
-                    cc.Lingua = LocalizationManager.leggiChiaveLinguaBase()
+                    cc.Lingua = Manager.CFGManager.LinguaBase
                     cc.Traduzione = c.nome
                     db.TraduzioneCampo.InsertOnSubmit(cc)
                 End If

@@ -403,7 +403,7 @@ Public Class VelvoroImportManager
 
             'elimino tutte le voci della tabella per la tabella corrente
             Dim entities = From ent In db.TraduzioneCampo _
-                                                           Where ent.Tabella = "ProdRiga" And ent.Lingua = LocalizationManager.leggiChiaveLinguaBase() _
+                                                           Where ent.Tabella = "ProdRiga" And ent.Lingua = Manager.CFGManager.LinguaBase _
                                                            Select ent
             ' The deletion is submitted on its own. If a later insert fails, no ProdRiga
             ' translations remain for the base language.
@@ -414,7 +414,7 @@ Public Class VelvoroImportManager
             Dim traduzione As New TraduzioneCampo
             traduzione.Campo = "ChiaveArticolo"
             traduzione.Tabella = "ProdRiga"
-            traduzione.Lingua = LocalizationManager.leggiChiaveLinguaBase
+            traduzione.Lingua = Manager.CFGManager.LinguaBase
             traduzione.Traduzione = campoChiave.nome
 
             db.TraduzioneCampo.InsertOnSubmit(traduzione)
@@ -431,7 +431,7 @@ Public Class VelvoroImportManager
                     Dim traduzione1 As New TraduzioneCampo
                     traduzione1.Campo = campo
                     traduzione1.Tabella = "ProdRiga"
-                    traduzione1.Lingua = LocalizationManager.leggiChiaveLinguaBase
+                    traduzione1.Lingua = Manager.CFGManager.LinguaBase
                     traduzione1.Traduzione = appCampo.nome
 
                     db.TraduzioneCampo.InsertOnSubmit(traduzione1)

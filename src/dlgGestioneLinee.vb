@@ -88,7 +88,7 @@ Public Class dlgGestioneLinee
             Me.Close()
         Catch ex As Exception
             LogManager.GetLogger("dlgGestioneLinee").Error("Errore in salvataggio dati gestione linee di produzione", ex)
-            frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.dlgGestioneLinee_001 & vbNewLine & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.dlgGestioneLinee_002 & vbNewLine & ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
         End Try
     End Sub
 

@@ -91,26 +91,35 @@ Public Class DranetroImportManager
     Public Function GetLstProdRiga(ByVal file() As String) As List(Of ProdRiga) Implements IProdInput.GetLstProdRiga
         Dim lstRighe As New List(Of ProdRiga)
         Dim chiave As ProduzioneCfg.Campo = _lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+        Dim lstAvvisi As New List(Of String)
         For Each nomeFile As String In file
+            Dim numeroRiga As Integer = 0
             For Each strTesto As String In System.IO.File.ReadAllLines(nomeFile)
+                numeroRiga += 1
                 If strTesto.Trim <> "" Then
-                    Dim pr As New ProdRiga
-                    pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza).Trim
-                    Dim id As Integer = 0
-                    For Each camp As ProduzioneCfg.Campo In _lstCampi
-                        If camp.nome <> chiave.nome Then
-                            id += 1
-                            If strTesto.Length > camp.da Then
-                                ObjectUtils.SetProperty(pr, "R" & CStr(id).PadLeft(3, "0"c), strTesto.Substring(camp.da, camp.lunghezza).Trim)
+                    ' Una riga che finisce dentro un campo è segnalata e saltata: le altre si importano.
+                    Try
+                        Dim pr As New ProdRiga
+                        pr.ChiaveArticolo = strTesto.Substring(chiave.da, chiave.lunghezza).Trim
+                        Dim id As Integer = 0
+                        For Each camp As ProduzioneCfg.Campo In _lstCampi
+                            If camp.nome <> chiave.nome Then
+                                id += 1
+                                If strTesto.Length > camp.da Then
+                                    ObjectUtils.SetProperty(pr, "R" & CStr(id).PadLeft(3, "0"c), strTesto.Substring(camp.da, camp.lunghezza).Trim)
+                                End If
                             End If
-                        End If
-                    Next
-                    pr.UserIns = My.User.Name
-                    pr.DataIns = Now
-                    lstRighe.Add(pr)
+                        Next
+                        pr.UserIns = My.User.Name
+                        pr.DataIns = Now
+                        lstRighe.Add(pr)
+                    Catch ex As Exception
+                        lstAvvisi.Add(String.Format("{0}, riga {1} non importata: {2}", System.IO.Path.GetFileName(nomeFile), numeroRiga, ex.Message))
+                    End Try
                 End If
             Next
         Next
+        If lstAvvisi.Count > 0 Then RaiseEvent segnalazioniPresenti(lstAvvisi)
         Return lstRighe
     End Function
 
@@ -307,7 +316,7 @@ Public Class DranetroImportManager
             Dim stickerDB As New stickerDBDataContext
             ' Existing base-language ProdRiga translations are deleted and committed on their
             ' own. If the inserts below fail, the old rows stay deleted.
-            Dim cancella As IEnumerable(Of TraduzioneCampo) = From ent In stickerDB.TraduzioneCampo Where ent.Tabella = "ProdRiga" And ent.Lingua = LocalizationManager.leggiChiaveLinguaBase
+            Dim cancella As IEnumerable(Of TraduzioneCampo) = From ent In stickerDB.TraduzioneCampo Where ent.Tabella = "ProdRiga" And ent.Lingua = Manager.CFGManager.LinguaBase
             stickerDB.TraduzioneCampo.DeleteAllOnSubmit(cancella)
             stickerDB.SubmitChanges()
 
@@ -318,7 +327,7 @@ Public Class DranetroImportManager
             ' the numbered R fields.
             appTant.Campo = "ChiaveArticolo"
             appTant.Tabella = "ProdRiga"
-            appTant.Lingua = LocalizationManager.leggiChiaveLinguaBase
+            appTant.Lingua = Manager.CFGManager.LinguaBase
             appTant.Traduzione = chiaveArticolo.nome
 
             stickerDB.TraduzioneCampo.InsertOnSubmit(appTant)
@@ -334,7 +343,7 @@ Public Class DranetroImportManager
                     appTant = New TraduzioneCampo
                     appTant.Campo = strKey
                     appTant.Tabella = "ProdRiga"
-                    appTant.Lingua = LocalizationManager.leggiChiaveLinguaBase
+                    appTant.Lingua = Manager.CFGManager.LinguaBase
                     appTant.Traduzione = campo.nome
 
                     stickerDB.TraduzioneCampo.InsertOnSubmit(appTant)

@@ -162,7 +162,6 @@ Partial Class frmArticoli
         '
         'btnNuovo
         '
-        Me.btnNuovo.Image = My.Resources.Resources.NuovoArticolo
         Me.btnNuovo.Location = New System.Drawing.Point(8, 6)
         Me.btnNuovo.Name = "btnNuovo"
         Me.btnNuovo.Size = New System.Drawing.Size(160, 32)

@@ -22,6 +22,7 @@ Partial Class frmDesvar
     'Non modificarla nell'editor del codice.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim grdDesvar_DesignTimeLayout As Janus.Windows.GridEX.GridEXLayout = New Janus.Windows.GridEX.GridEXLayout()
         Me.grdDesvar = New Janus.Windows.GridEX.GridEX()
         Me.pnlDettaglio = New System.Windows.Forms.Panel()
         Me.lblChiave = New System.Windows.Forms.Label()
@@ -49,6 +50,15 @@ Partial Class frmDesvar
         '
         Me.grdDesvar.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.[False]
         Me.grdDesvar.ColumnAutoResize = True
+        grdDesvar_DesignTimeLayout.LayoutString = "<GridEXLayoutData><RootTable Key=""DesVar"">" & _
+            "<Column Key=""Chiave"" />" & _
+            "<Column Key=""Codice"" />" & _
+            "<Column Key=""Lingua"" />" & _
+            "<Column Key=""Descrizione"" />" & _
+            "<Column Key=""Sequenza"" />" & _
+            "<Column Key=""Note"" />" & _
+            "</RootTable></GridEXLayoutData>"
+        Me.grdDesvar.DesignTimeLayout = grdDesvar_DesignTimeLayout
         Me.grdDesvar.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdDesvar.FilterMode = Janus.Windows.GridEX.FilterMode.Automatic
         Me.grdDesvar.DynamicFiltering = True

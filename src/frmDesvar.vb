@@ -23,10 +23,7 @@ Public Class frmDesvar
 
         caricaGriglia()
 
-        ' Colonne di servizio nascoste; la lingua si vede con il suo nome.
-        For Each nomeColonna As String In New String() {"ID", "UserIns", "DataIns", "UserMod", "DataMod"}
-            grdDesvar.RootTable.Columns(nomeColonna).Visible = False
-        Next
+        ' La lingua si vede con il suo nome.
         grdDesvar.RootTable.Columns("Lingua").HasValueList = True
         grdDesvar.RootTable.Columns("Lingua").ValueList.PopulateValueList(lingue, "Lingua", "NomeLingua")
         grdDesvar.RootTable.Columns("Lingua").ValueList.ReplaceValues = True

@@ -175,6 +175,7 @@ Partial Class frmEsportazioneDati
         'GridEXExporter1
         '
         Me.GridEXExporter1.SheetName = "Esportazione"
+        Me.GridEXExporter1.GridEX = Me.grdQuery
         '
         'SplitContainer1
         '

@@ -29,7 +29,10 @@ Public Class frmEsportazioneDati
                 conn.Open()
                 ' SelectedValue is the Note text of the chosen row, run as-is as the SQL command.
                 sqlCmd = New SqlClient.SqlCommand(CStr(cmbQuery.SelectedValue), conn)
-                BindingSource1.DataSource = sqlCmd.ExecuteReader()
+                ' Loaded into a table first: bound straight to the reader, the grid shows no rows under Mono.
+                Dim tabella As New DataTable
+                tabella.Load(sqlCmd.ExecuteReader())
+                BindingSource1.DataSource = tabella
                 ' Each stored query can return different columns, so the grid rebuilds its column
                 ' layout from the new result set before redrawing.
                 grdQuery.RetrieveStructure()

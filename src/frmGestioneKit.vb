@@ -11,6 +11,8 @@ Public Class frmGestioneKit
     End Sub
 
     Private Sub btnEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
+        ' The cell being edited is written to its row first, so HasChanges sees it.
+        Me.GridEX1.UpdateData()
         If Me.StickerDB_ForniDataSet.HasChanges Then
             ' Answering no keeps the window open and the unsaved edits intact.
             If frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmGestioneKit_001, frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si) Then
@@ -22,6 +24,7 @@ Public Class frmGestioneKit
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.GridEX1.UpdateData()
         Try
             If Me.StickerDB_ForniDataSet.HasChanges Then
                 If frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmGestioneKit_002, frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si) Then

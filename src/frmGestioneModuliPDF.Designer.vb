@@ -109,8 +109,8 @@ Partial Class frmGestioneModuliPDF
         '
         Me.grdMappa.ColumnAutoResize = True
         grdMappa_DesignTimeLayout.LayoutString = "<GridEXLayoutData><RootTable Key=""MappaModuli"">" & _
-            "<Column Key=""CampoModulo"" Caption=""Campo del modulo"" EditType=""NoEdit"" />" & _
-            "<Column Key=""CampoInterno"" Caption=""Colonna di stampa (PrintPDF)"" EditType=""DropDownList"" />" & _
+            "<Column Key=""CampoModulo"" Caption=""Campo del modulo"" EditType=""NoEdit"" Width=""300"" />" & _
+            "<Column Key=""CampoInterno"" Caption=""Colonna di stampa (PrintPDF)"" EditType=""DropDownList"" Width=""300"" />" & _
             "</RootTable></GridEXLayoutData>"
         Me.grdMappa.DesignTimeLayout = grdMappa_DesignTimeLayout
         Me.grdMappa.Dock = System.Windows.Forms.DockStyle.Fill
@@ -139,9 +139,9 @@ Partial Class frmGestioneModuliPDF
         Me.grdGestionale.DataSource = Me.GestionaleModuliBindingSource
         grdGestionale_DesignTimeLayout.LayoutString = "<GridEXLayoutData><RootTable Key=""GestionaleModuli"">" & _
             "<Column Key=""IDModulo"" Visible=""False"" />" & _
-            "<Column Key=""IDStabilimento"" Caption=""Stabilimento"" />" & _
-            "<Column Key=""CodiceSemplice"" Caption=""Codice semplice"" />" & _
-            "<Column Key=""CodiceConKit"" Caption=""Codice con kit"" />" & _
+            "<Column Key=""IDStabilimento"" Caption=""Stabilimento"" Width=""200"" />" & _
+            "<Column Key=""CodiceSemplice"" Caption=""Codice semplice"" Width=""200"" />" & _
+            "<Column Key=""CodiceConKit"" Caption=""Codice con kit"" Width=""200"" />" & _
             "</RootTable></GridEXLayoutData>"
         Me.grdGestionale.DesignTimeLayout = grdGestionale_DesignTimeLayout
         Me.grdGestionale.Dock = System.Windows.Forms.DockStyle.Fill

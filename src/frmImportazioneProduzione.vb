@@ -49,10 +49,33 @@ Public Class frmImportazioneProduzione
     Private Sub frmImportazioneProduzione_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         importProduzione = CType(System.Activator.CreateInstance(System.Type.GetType("stickerManager." & Manager.CFGManager.ProduzioneManager)), IImportazioneProduzione)
         AddHandler importProduzione.segnalazioniPresenti, AddressOf frmMain.segnalazioniPresenti
+        ' I campi R di ProdRiga si trovano per nome (TraduzioneCampo): dopo un cambio di configurazione
+        ' (My.Settings.ProduzioneConfig di un altro stabilimento) le traduzioni si riscrivono da essa.
+        If Not traduzioniAllineate() Then importProduzione.settaNomeCampi()
         BindingSource1.DataSource = New List(Of ProdRiga)
         GridUtils.caricaNomiColonna(GridEXProduzione, "ProdRiga")
         chkEsportaDati.Checked = Manager.CFGManager.EsportaRiepilogativo
     End Sub
+
+    ''' <summary>
+    ''' Vero quando ogni campo della configurazione ha in TraduzioneCampo (ProdRiga, lingua base) la
+    ''' colonna che settaNomeCampi gli dà: ChiaveArticolo, poi R001, R002 ... nell'ordine del file.
+    ''' </summary>
+    Private Function traduzioniAllineate() As Boolean
+        Dim db As New stickerDBDataContext
+        Dim traduzioni As List(Of TraduzioneCampo) = (From t In db.TraduzioneCampo Where t.Tabella = "ProdRiga" And t.Lingua = Manager.CFGManager.LinguaBase).ToList()
+        Dim progressivo As Integer = 0
+        For Each c As ProduzioneCfg.Campo In importProduzione.LstCampi
+            Dim colonna As String = "ChiaveArticolo"
+            If Not ProduzioneCfg.isChiaveArticolo(c) Then
+                progressivo += 1
+                colonna = "R" & progressivo.ToString("000")
+            End If
+            Dim nome As String = c.nome
+            If (From t In traduzioni Where t.Traduzione = nome Select t.Campo).Min() <> colonna Then Return False
+        Next
+        Return True
+    End Function
 
     ''' <summary>
     ''' Sceglie i file (o la cartella) secondo CFGManager.TipoImportFileProduzione, legge le righe
@@ -234,7 +257,7 @@ Public Class frmImportazioneProduzione
                     If CType(quantita, Integer) = 0 Then
                         listaSegnalazioni.Add(String.Format( _
                               My.Resources.LocalizedStrings.frmImportazioneProduzione_013, riga.ChiaveArticolo))
-                        GridEXProduzione.GetRow(selRowsIndex(selRows.IndexOf(riga))).CheckState = RowCheckState.Checked
+                        GridEXProduzione.GetRow(selRowsIndex(selRows.IndexOf(riga))).CheckState = RowCheckState.Unchecked
 
                     End If
 

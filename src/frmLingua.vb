@@ -54,17 +54,23 @@ Public Class frmLingua
     End Sub
 
     Private Sub btnSalva_Click(sender As System.Object, e As System.EventArgs) Handles btnSalva.Click
+        ' Only this thread's UI culture was changed, so a restart is needed for the whole
+        ' application to start again under the new language.
+        If salvaLingua() Then Application.Restart()
+    End Sub
+
+    ''' <summary>Asks, then makes the chosen language the active one; True when it was switched.</summary>
+    Friend Function salvaLingua() As Boolean
         If frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmLingua_001 & cmbLingue.Text & "?", frmMsgBox.tipoFinestra.SiNo, frmMsgBox.defaultposition.Si) Then
             ' Lingua codes have the form LCID_Name, as scriviLingueDisponibili writes them; the
             ' part before the first underscore is the LCID, e.g. "1040_it-IT" gives 1040.
             Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(CInt(Split(CStr(cmbLingue.SelectedValue), "_")(0)))
             LocalizationManager.cambiaLinguaBase(CInt(Split(CStr(cmbLingue.SelectedValue), "_")(0)))
             frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.frmLingua_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-            ' Only this thread's UI culture was changed above, so a restart is needed for the
-            ' whole application to start again under the new language.
-            Application.Restart()
+            Return True
         End If
-    End Sub
+        Return False
+    End Function
 
     Private Sub cmdEsporta_Click(sender As System.Object, e As System.EventArgs) Handles cmdEsporta.Click
         Dim lista As New List(Of String)
@@ -72,7 +78,9 @@ Public Class frmLingua
             lista.Add(ln.LCID & "_" & ln.Name & vbTab & ln.DisplayName)
         Next
         ' Each line is "LCID_Name<tab>DisplayName", the same key format stored in
-        ' LingueDisponibili.
+        ' LingueDisponibili. Under Mono (MONO_IOMAP=all) the path is the folder "c:" of the working
+        ' folder, which must exist; on Windows "c:" is the drive and this does nothing.
+        IO.Directory.CreateDirectory("c:")
         IO.File.WriteAllLines("c:\Lingua_" & LocalizationManager.leggiChiaveLinguaBase() & ".txt", lista.ToArray)
     End Sub
 

@@ -22,6 +22,7 @@ Partial Class frmModificaProgressivi
     'Non modificarla nell'editor del codice.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim grdMatricole_DesignTimeLayout As Janus.Windows.GridEX.GridEXLayout = New Janus.Windows.GridEX.GridEXLayout()
         Me.grdMatricole = New Janus.Windows.GridEX.GridEX()
         Me.pnlContatore = New System.Windows.Forms.Panel()
         Me.lblChiaveArticolo = New System.Windows.Forms.Label()
@@ -46,6 +47,13 @@ Partial Class frmModificaProgressivi
         '
         Me.grdMatricole.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.[False]
         Me.grdMatricole.ColumnAutoResize = True
+        grdMatricole_DesignTimeLayout.LayoutString = "<GridEXLayoutData><RootTable Key=""Matricole"">" & _
+            "<Column Key=""ChiaveArticolo"" Caption=""Articolo"" />" & _
+            "<Column Key=""NumeroSettimana"" Caption=""Settimana"" />" & _
+            "<Column Key=""Anno"" Caption=""Anno"" />" & _
+            "<Column Key=""Contatore"" Caption=""Contatore"" />" & _
+            "</RootTable></GridEXLayoutData>"
+        Me.grdMatricole.DesignTimeLayout = grdMatricole_DesignTimeLayout
         Me.grdMatricole.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdMatricole.FilterMode = Janus.Windows.GridEX.FilterMode.Automatic
         Me.grdMatricole.DynamicFiltering = True

@@ -43,7 +43,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("configurationFiles/log4Net.config")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("ConfigurationFiles/log4Net.config")> _
         Public ReadOnly Property Log4NetConfig() As String
             Get
                 Return CType(Me("Log4NetConfig"), String)

@@ -961,6 +961,14 @@ Namespace Janus.Windows.GridEX
                 Dim args As New CancelEventArgs
                 RaiseEvent AddingRecord(Me, args)
                 If args.Cancel Then Return False
+                If TypeOf CurrencyManager?.Current Is DataRowView Then
+                    Try
+                        CurrencyManager.EndCurrentEdit()
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                        Return False
+                    End Try
+                End If
                 _pendingNewIndex = -1
                 _dirtyRows.Remove(index)
                 RaiseEvent RecordAdded(Me, EventArgs.Empty)
@@ -979,7 +987,8 @@ Namespace Janus.Windows.GridEX
                 ' The new object goes into the list at once; until the user leaves the row it is
                 ' the record being added (AddingRecord/RecordAdded then, Esc removes it).
                 cm.AddNew()
-                cm.EndCurrentEdit()
+                ' A table row joins its table on leaving the row, once its required values are in.
+                If Not TypeOf cm.Current Is DataRowView Then cm.EndCurrentEdit()
                 index = cm.Count - 1
                 If _grid.Rows.Count <> cm.Count Then Rebind()
             Else

@@ -15,7 +15,7 @@ Public Class frmDesvarTests
         Dim chiave As String = "TEST_" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim mgr As New DesvarManager
 
-        Using f As New frmDesvar
+        Using risposta As New RispostaMessaggio("OK"), f As New frmDesvar
             f.Show()
             f.txtChiave.Text = chiave
             f.txtCodice.Text = "ROSSO"
@@ -41,51 +41,58 @@ Public Class frmDesvarTests
             Assert.Equal("Red", mgr.leggi(chiave, "ROSSO", "1033_en-US").Single().Descrizione)
             Assert.Equal(2, New EditDesvarDataContext().EDDesVar.Where(Function(d) d.Chiave = chiave).ToList().Count)
             Assert.Equal(2, f.grdDesvar.GetRows().Count(Function(r) CStr(r.Cells("Chiave").Value) = chiave))
+            Assert.Empty(risposta.Testi)
 
             ' Chiave e Codice sono NOT NULL: vuoti, niente salvataggio.
             f.txtCodice.Text = ""
-            Using risposta As New RispostaMessaggio("OK")
-                Assert.False(f.salvaDescrizione())
-                Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmDesvar_001, risposta.Testo)
-            End Using
+            Assert.False(f.salvaDescrizione())
             f.txtChiave.Text = " "
             f.txtCodice.Text = "ROSSO"
-            Using risposta As New RispostaMessaggio("OK")
-                Assert.False(f.salvaDescrizione())
-                Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmDesvar_001, risposta.Testo)
-            End Using
+            Assert.False(f.salvaDescrizione())
+            Assert.Equal(New String() {stickerManager.My.Resources.LocalizedStrings.frmDesvar_001, stickerManager.My.Resources.LocalizedStrings.frmDesvar_001}, risposta.Testi.ToArray())
             Assert.Equal(2, New EditDesvarDataContext().EDDesVar.Where(Function(d) d.Chiave = chiave).ToList().Count)
         End Using
     End Sub
 End Class
 
 ''' <summary>
-''' Risponde alla frmMsgBox che si apre (modale) mentre è in vita: ne tiene il testo e preme il
-''' pulsante indicato ("OK", "Si" o "No").
+''' Finché è in vita risponde a ogni frmMsgBox che si apre (modale) premendo il pulsante indicato
+''' ("OK", "Si" o "No"; OK se il pulsante non c'è) e ne tiene i testi, così un messaggio inatteso
+''' non blocca il test.
 ''' </summary>
 Friend Class RispostaMessaggio
     Implements IDisposable
 
     Private WithEvents timer As New Timer With {.Interval = 100}
     Private ReadOnly pulsante As String
-    Public Testo As String
+    Public ReadOnly Testi As New List(Of String)
 
     Public Sub New(ByVal pulsante As String)
         Me.pulsante = pulsante
         timer.Start()
     End Sub
 
+    ''' <summary>Il testo dell'ultimo messaggio (Nothing se non ne è comparso nessuno).</summary>
+    Public ReadOnly Property Testo As String
+        Get
+            Return Testi.LastOrDefault()
+        End Get
+    End Property
+
     Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
         For Each f As Form In Application.OpenForms
             Dim msg As stickerManager.MSGBOX.frmMsgBox = TryCast(f, stickerManager.MSGBOX.frmMsgBox)
             If msg Is Nothing OrElse Not msg.Visible Then Continue For
-            timer.Stop()
-            Testo = msg.lblMsg.Text
-            Select Case pulsante
-                Case "Si" : msg.btnSi.PerformClick()
-                Case "No" : msg.btnNo.PerformClick()
-                Case Else : msg.btnOK.PerformClick()
-            End Select
+            Testi.Add(msg.lblMsg.Text)
+            If pulsante = "Si" AndAlso msg.btnSi.Visible Then
+                msg.btnSi.PerformClick()
+            ElseIf pulsante = "No" AndAlso msg.btnNo.Visible Then
+                msg.btnNo.PerformClick()
+            ElseIf msg.btnOK.Visible Then
+                msg.btnOK.PerformClick()
+            Else
+                msg.btnNo.PerformClick()
+            End If
             Exit For
         Next
     End Sub

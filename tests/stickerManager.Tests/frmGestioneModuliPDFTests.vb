@@ -34,7 +34,7 @@ Public Class frmGestioneModuliPDFTests
         Dim fileFalso As String = Path.Combine(cartella, "NonPdf" & nomeModulo & ".pdf")
         File.WriteAllText(fileFalso, "non sono un PDF")
 
-        Using f As New frmGestioneModuliPDF
+        Using risposta As New RispostaMessaggio("OK"), f As New frmGestioneModuliPDF
             f.Show()
             Assert.True(f.caricaFile(filePDF))
             Dim righe = f.grdMappa.GetRows().ToDictionary(Function(r) CStr(r.Cells("CampoModulo").Value), Function(r) r)
@@ -44,11 +44,10 @@ Public Class frmGestioneModuliPDFTests
             Assert.Equal("P044", CStr(righe("Linea").Cells("CampoInterno").Value))
             righe("Descrizione").Cells("CampoInterno").Value = "P003"
             Assert.True(f.salvaModulo())
+            Assert.Empty(risposta.Testi)
 
-            Using risposta As New RispostaMessaggio("OK")
-                Assert.False(f.caricaFile(fileFalso))
-                Assert.Equal(String.Format(stickerManager.My.Resources.LocalizedStrings.frmGestioneModuliPDF_001, Path.GetFileName(fileFalso)), risposta.Testo)
-            End Using
+            Assert.False(f.caricaFile(fileFalso))
+            Assert.Equal(String.Format(stickerManager.My.Resources.LocalizedStrings.frmGestioneModuliPDF_001, Path.GetFileName(fileFalso)), risposta.Testo)
         End Using
 
         Dim ctx As New ModuliPDFDataContext

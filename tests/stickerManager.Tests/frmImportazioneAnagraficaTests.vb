@@ -1,17 +1,9 @@
 Imports System.Data.SqlClient
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Reflection
-Imports System.Reflection.Emit
 Imports stickerManager.Manager
 
 ''' <summary>
 ''' frmImportazioneAnagrafica con il gestore Dranetro: importaArticoli esegue import.sql e
 ''' importAllegati.sql attraverso la ServerConnection (SMO) sul database di prova.
-''' I gestori leggono gli script e la configurazione da Application.StartupPath, che nel processo
-''' dei test è la cartella del testhost: l'importazione gira perciò in un processo figlio avviato
-''' da un piccolo eseguibile scritto nella cartella dei test, accanto a stickerManager.exe, come il
-''' programma quando parte dalla sua cartella.
 ''' </summary>
 <Collection("db")>
 Public Class frmImportazioneAnagraficaTests
@@ -25,60 +17,21 @@ Public Class frmImportazioneAnagraficaTests
         For Each chiave As String In Chiavi
             Esegui("INSERT INTO ImportArticolo (ChiaveArticolo, A001, A002) VALUES (@chiave, N'nuovo ' + @chiave, N'importato')", chiave)
         Next
-        Dim eseguibile As String = CreaEseguibile()
+        If CFGManager.ProduzioneManager <> "DranetroImportManager" Then CFGManager.ProduzioneManager = "DranetroImportManager"
 
-        Assert.Equal(Global.stickerManager.My.Resources.LocalizedStrings.frmImportazioneAnagrafica_002, ImportaInProcessoFiglio(eseguibile))
+        Using f As New frmImportazioneAnagrafica
+            Assert.True(f.importa())
+            Assert.Equal(Global.stickerManager.My.Resources.LocalizedStrings.frmImportazioneAnagrafica_002, f.lblStato.Text)
+        End Using
         Dim primoGiro As List(Of String) = LeggiArticoli()
         Assert.Equal({"TSTIMP01|nuovo TSTIMP01|importato", "TSTIMP02|nuovo TSTIMP02|importato", "TSTIMP03|nuovo TSTIMP03|importato"},
                      primoGiro.Select(Function(r) r.Substring(r.IndexOf("|"c) + 1)).ToArray())
 
-        Assert.Equal(Global.stickerManager.My.Resources.LocalizedStrings.frmImportazioneAnagrafica_002, ImportaInProcessoFiglio(eseguibile))
+        Using f As New frmImportazioneAnagrafica
+            Assert.True(f.importa())
+        End Using
         Assert.Equal(primoGiro, LeggiArticoli())
     End Sub
-
-    ''' <summary>
-    ''' Nel processo figlio: impostazioni del programma (Dranetro), poi la maschera importa;
-    ''' scrive il testo di stato che mostra. Esce con 0 se importaArticoli ha dato True.
-    ''' </summary>
-    Public Shared Function ImportaComeIlProgramma() As Integer
-        CFGManager.caricaImpostazioni()
-        If CFGManager.ProduzioneManager <> "DranetroImportManager" Then CFGManager.ProduzioneManager = "DranetroImportManager"
-        Using f As New frmImportazioneAnagrafica
-            Dim esito As Boolean = f.importa()
-            Console.WriteLine(f.lblStato.Text)
-            Return If(esito, 0, 1)
-        End Using
-    End Function
-
-    Private Shared Function ImportaInProcessoFiglio(ByVal eseguibile As String) As String
-        Dim info As New ProcessStartInfo("mono", """" & eseguibile & """")
-        info.UseShellExecute = False
-        info.RedirectStandardOutput = True
-        info.WorkingDirectory = Path.GetDirectoryName(eseguibile)
-        Using p As Process = Process.Start(info)
-            Dim uscita As String = p.StandardOutput.ReadToEnd()
-            If Not p.WaitForExit(120000) Then p.Kill()
-            Assert.Equal(0, p.ExitCode)
-            Return uscita.Trim()
-        End Using
-    End Function
-
-    ''' <summary>Un eseguibile il cui Main chiama ImportaComeIlProgramma, nella cartella dei test.</summary>
-    Private Shared Function CreaEseguibile() As String
-        Dim cartella As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim nome As New AssemblyName("importaAnagraficaProva")
-        Dim assembly As AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(nome, AssemblyBuilderAccess.Save, cartella)
-        Dim modulo As ModuleBuilder = assembly.DefineDynamicModule(nome.Name, nome.Name & ".exe")
-        Dim tipo As TypeBuilder = modulo.DefineType("Programma", TypeAttributes.Public Or TypeAttributes.Class)
-        Dim main As MethodBuilder = tipo.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static, GetType(Integer), Type.EmptyTypes)
-        Dim il As ILGenerator = main.GetILGenerator()
-        il.Emit(OpCodes.Call, GetType(frmImportazioneAnagraficaTests).GetMethod("ImportaComeIlProgramma"))
-        il.Emit(OpCodes.Ret)
-        tipo.CreateType()
-        assembly.SetEntryPoint(main, PEFileKinds.ConsoleApplication)
-        assembly.Save(nome.Name & ".exe")
-        Return Path.Combine(cartella, nome.Name & ".exe")
-    End Function
 
     ''' <summary>Le righe di Articolo delle chiavi di prova: ID|chiave|A001|A002, per chiave.</summary>
     Private Shared Function LeggiArticoli() As List(Of String)

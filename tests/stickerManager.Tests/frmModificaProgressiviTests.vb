@@ -15,7 +15,7 @@ Public Class frmModificaProgressiviTests
         ' Come un'importazione di produzione: 5 matricole della settimana 12/2026 (1..5).
         Assert.Equal(1, New ContatoriMatricoleDataContext().getMatricola(articolo, 12, "2026", 5))
 
-        Using f As New frmModificaProgressivi
+        Using risposta As New RispostaMessaggio("OK"), f As New frmModificaProgressivi
             f.Show()
             Assert.Contains(f.grdMatricole.GetRows(), Function(r) CStr(r.Cells("ChiaveArticolo").Value) = articolo AndAlso CInt(r.Cells("Contatore").Value) = 6)
 
@@ -33,6 +33,7 @@ Public Class frmModificaProgressiviTests
             f.impostaContatore()
             Assert.Equal(102, contatore(articolo))
             Assert.Equal(102D, f.nudContatore.Value)
+            Assert.Empty(risposta.Testi)
         End Using
     End Sub
 End Class

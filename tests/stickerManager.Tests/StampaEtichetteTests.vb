@@ -1,0 +1,164 @@
+Imports System.IO
+Imports System.Data.SqlClient
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+
+''' <summary>
+''' Nuova produzione e sue etichette, per ciascuno dei cinque stabilimenti (preset di frmImpostazioni):
+''' etichette PrintPDF dello stabilimento (src/Database/Etichette), due articoli con quantità 2 e 1
+''' salvati con SalvaProduzione, BaseUtil.Elabora, PrintManager.stampa; nel PDF della cartella di
+''' produzione una pagina per pezzo con il codice dell'articolo nel campo mappato.
+''' </summary>
+<Collection("db")>
+Public Class StampaEtichetteTests
+
+    <Fact>
+    Public Sub Sytavio()
+        StampaProduzione("Sytavio", "DranetroImportManager", "DranetroArticoloImpl")
+    End Sub
+
+    <Fact>
+    Public Sub Velvoro()
+        StampaProduzione("Velvoro", "VelvoroImportManager", "VelvoroArticoloImpl")
+    End Sub
+
+    <Fact>
+    Public Sub Evdafen()
+        StampaProduzione("Evdafen", "EvdafenImportManager", "EvdafenArticoloImpl")
+    End Sub
+
+    <Fact>
+    Public Sub Torlano()
+        StampaProduzione("Torlano", "TorlanoImportManager", "TorlanoArticoloImpl")
+    End Sub
+
+    <Fact>
+    Public Sub Pelvonix()
+        StampaProduzione("Pelvonix", "PelvonixImportManager", "PelvonixArticoloImpl")
+    End Sub
+
+    ''' <summary>Esegue un file T-SQL (blocchi separati da GO) su StickerDB.</summary>
+    Private Shared Sub EseguiScript(ByVal file As String)
+        Using cn As New SqlConnection(stickerManager.My.MySettings.Default.stickerDBConnectionString)
+            cn.Open()
+            Dim blocchi As String() = System.Text.RegularExpressions.Regex.Split(IO.File.ReadAllText(file), "^\s*GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline)
+            For Each blocco As String In blocchi
+                If blocco.Trim() = "" Then Continue For
+                Using cmd As New SqlCommand(blocco, cn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>La colonna di PrintPDF che porta l'etichetta data nella lingua base.</summary>
+    Private Shared Function Colonna(ByVal etichetta As String) As String
+        Dim campo As String = Nothing
+        Call New ModuliPDFDataContext().getCampoTraduzione("PrintPDF", etichetta, Manager.CFGManager.LinguaBase, campo)
+        Return campo
+    End Function
+
+    ''' <summary>Le stringhe scritte dal flusso e dai suoi XObject (i campi appiattiti sono XObject annidati).</summary>
+    Private Shared Sub LeggiTesti(ByVal contenuto As Byte(), ByVal risorse As PdfDictionary, ByVal testi As List(Of String))
+        Dim tok As New PRTokeniser(contenuto)
+        While tok.NextToken()
+            If tok.TokenType = PRTokeniser.TK_STRING Then testi.Add(tok.StringValue)
+        End While
+        Dim xobj As PdfDictionary = If(risorse Is Nothing, Nothing, CType(PdfReader.GetPdfObject(risorse.Get(PdfName.Xobject)), PdfDictionary))
+        If xobj Is Nothing Then Return
+        For Each k As PdfName In xobj.Keys
+            Dim s = TryCast(PdfReader.GetPdfObject(xobj.Get(k)), PRStream)
+            If s IsNot Nothing Then LeggiTesti(PdfReader.GetStreamBytes(s), CType(PdfReader.GetPdfObject(s.Get(PdfName.Resources)), PdfDictionary), testi)
+        Next
+    End Sub
+
+    Private Shared Function TestiPagina(ByVal reader As PdfReader, ByVal pagina As Integer) As List(Of String)
+        Dim elenco As New List(Of String)
+        LeggiTesti(reader.GetPageContent(pagina), CType(PdfReader.GetPdfObject(reader.GetPageN(pagina).Get(PdfName.Resources)), PdfDictionary), elenco)
+        Return elenco
+    End Function
+
+    Private Sub StampaProduzione(ByVal stabilimento As String, ByVal produzioneManager As String, ByVal articoliManager As String)
+        Dim radice As String = SqlServerFixture.CartellaRadice()
+        Dim app As New log4net.Appender.FileAppender With {.File = "/tmp/lbltests/log.txt", .Layout = New log4net.Layout.PatternLayout("%logger %level %message %exception%newline")} : app.ActivateOptions() : log4net.Config.BasicConfigurator.Configure(app) 'DIAG
+        Manager.CFGManager.caricaImpostazioni()
+        Manager.CFGManager.BaseUtil = stabilimento & "BaseUtil"
+        Manager.CFGManager.ProduzioneManager = produzioneManager
+        Manager.CFGManager.ArticoliManager = articoliManager
+        Manager.CFGManager.PathPDF = Path.Combine(Path.GetTempPath(), "pdf-" & Guid.NewGuid().ToString("N"))
+        EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_" & stabilimento & ".sql"))
+        Try
+            Dim sigla As String = Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper()
+            ' Modulo AcroForm con il codice articolo e un valore dell'articolo (Articolo A003 / A004).
+            Dim nomeModulo As String = "ET" & sigla
+            Dim filePDF As String = Path.Combine(Path.GetTempPath(), nomeModulo & ".pdf")
+            Dim doc As New Document(New iTextSharp.text.Rectangle(300, 200))
+            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(filePDF, FileMode.Create))
+            doc.Open()
+            doc.Add(New Paragraph("Etichetta"))
+            writer.AddAnnotation(New TextField(writer, New iTextSharp.text.Rectangle(20, 150, 280, 170), "Codice").GetTextField())
+            writer.AddAnnotation(New TextField(writer, New iTextSharp.text.Rectangle(20, 120, 280, 140), "Valore").GetTextField())
+            doc.Close()
+            Dim modulo As ModuliPDF = New PDFManager().leggiModulo(filePDF, False, Nothing)
+            Dim cArticolo As String = Colonna("ChiaveArticolo")
+            Dim cValore As String = If(Colonna("Articolo A003"), Colonna("Articolo A004"))
+            Dim campoValore As String = If(Colonna("Articolo A003") Is Nothing, "A004", "A003")
+            Dim ctxModuli As New ModuliPDFDataContext
+            ctxModuli.MappaModuli.InsertOnSubmit(New MappaModuli With {.ID = modulo.ID, .CampoModulo = "Codice", .CampoInterno = cArticolo})
+            ctxModuli.MappaModuli.InsertOnSubmit(New MappaModuli With {.ID = modulo.ID, .CampoModulo = "Valore", .CampoInterno = cValore})
+            ctxModuli.SubmitChanges()
+
+            ' Due articoli; il modulo va nelle colonne dell'articolo da cui ciascuno stabilimento lo prende.
+            Dim db As New stickerDBDataContext
+            Dim articoli As New List(Of Articolo)
+            For i As Integer = 1 To 2
+                Dim a As New Articolo With {.ChiaveArticolo = "ART" & sigla & i, .Stato = "1", .UserIns = "test", .DataIns = Now}
+                For Each c As String In New String() {"A011", "A040", "A071", "A083"}
+                    a.GetType().GetProperty(c).SetValue(a, nomeModulo, Nothing)
+                Next
+                a.GetType().GetProperty(campoValore).SetValue(a, "VAL" & sigla & i, Nothing)
+                db.Articolo.InsertOnSubmit(a)
+                articoli.Add(a)
+            Next
+            db.SubmitChanges()
+
+            ' Testata come da dlgCampiObbligatoriProduzione, righe come da aggiungiArticoloAProduzione.
+            Dim importatore As IImportazioneProduzione = CType(Activator.CreateInstance(Type.GetType("stickerManager." & produzioneManager & ", stickerManager")), IImportazioneProduzione)
+            Dim righe As New List(Of ProdRiga)
+            Dim qta As Integer() = {2, 1}
+            For i As Integer = 0 To 1
+                Dim r As New ProdRiga With {.R002 = "07", .R003 = "2024", .R004 = "2024-02-12", .R006 = "01"}
+                stickerManager.ProduzioneManager.nuovaRigaDaArticolo(articoli(i), r)
+                r.R007 = qta(i).ToString()
+                righe.Add(r)
+            Next
+            Assert.True(importatore.SalvaProduzione(righe, Nothing))
+            Dim idProduzione As Integer = CInt(righe(0).IDProduzione)
+
+            Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
+            Using risposta As New RispostaMessaggio("OK")
+                util.Elabora(idProduzione)
+                log4net.LogManager.GetLogger("DIAG").Info("printpdf " & New stickerDBDataContext().PrintPDF.Count() & " dett " & New stickerDBDataContext().ProdDettaglio.Count() & " prod " & idProduzione)
+                Assert.True(New PrintManager().stampa(0, Nothing))
+                Assert.Empty(risposta.Testi)
+            End Using
+
+            Dim files As String() = Directory.GetFiles(Manager.CFGManager.PathPDF, "*.pdf", SearchOption.AllDirectories)
+            Dim pagine As New List(Of List(Of String))
+            For Each f As String In files
+                Dim reader As New PdfReader(f)
+                For p As Integer = 1 To reader.NumberOfPages
+                    pagine.Add(TestiPagina(reader, p))
+                Next
+                reader.Close()
+            Next
+            Assert.Equal(3, pagine.Count)
+            log4net.LogManager.GetLogger("DIAG").Info(String.Join(" | ", pagine.Select(Function(t) String.Join(",", t))) & " " & String.Join(",", files))
+            Assert.Equal(2, Enumerable.Count(pagine, Function(t) t.Contains(articoli(0).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "1")))
+            Assert.Equal(1, Enumerable.Count(pagine, Function(t) t.Contains(articoli(1).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "2")))
+        Finally
+            EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_Sytavio.sql"))
+            Manager.CFGManager.caricaImpostazioni()
+        End Try
+    End Sub
+End Class

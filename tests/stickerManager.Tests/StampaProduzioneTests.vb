@@ -1,0 +1,232 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+
+''' <summary>
+''' frmStampaProduzione (Stampa > PDF): Stampa sequenza su una produzione e su una sola riga fa i PDF
+''' della sola selezione, Esporta sequenza scrive lo zip della produzione, senza produzione il
+''' messaggio della finestra; il pacchetto esportato si reimporta (PrintManager.importa come il menu
+''' Stampa > ImportProduzione) con modulo, allegato e file del gestionale; uno zip rovinato dà il
+''' messaggio del codice.
+''' </summary>
+<Collection("db")>
+Public Class StampaProduzioneTests
+
+    ''' <summary>Una produzione di due righe (un dettaglio ciascuna) di un articolo il cui modulo
+    ''' (A083) ha il campo ChiaveArticolo mappato su P150, come da frmGestioneModuliPDF.</summary>
+    Private Class Produzione
+        Public IDProduzione As Integer
+        Public Articolo As String
+        Public Modulo As String
+        Public IDRighe As New List(Of Integer)
+
+        Public Sub New()
+            Dim ctx As New stickerDBDataContext
+            Dim sfx As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+            Articolo = "ART" & sfx
+            Modulo = "Mod" & sfx
+            ctx.Articolo.InsertOnSubmit(New Articolo With {.ChiaveArticolo = Articolo, .A083 = Modulo, .A051 = "01", .Stato = "OK", .UserIns = "test", .DataIns = Now})
+            IDProduzione = 700000 + New Random().Next(99999)
+            Dim idRiga As Integer = ctx.ProdRiga.Select(Function(r) r.ID).ToList().DefaultIfEmpty(0).Max() + 1
+            Dim idDett As Integer = ctx.ProdDettaglio.Select(Function(r) r.ID).ToList().DefaultIfEmpty(0).Max() + 1
+            For i As Integer = 0 To 1
+                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga + i, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "07", .R003 = "2024", .R004 = "01", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
+                ctx.ProdDettaglio.InsertOnSubmit(New ProdDettaglio With {.ID = idDett + i, .IDProduzioneRiga = idRiga + i, .D004 = "S" & sfx & i, .UserIns = "test", .DataIns = Now})
+                IDRighe.Add(idRiga + i)
+            Next
+            ctx.SubmitChanges()
+
+            Dim mem As New MemoryStream
+            Dim doc As New Document(PageSize.A4)
+            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, mem)
+            doc.Open()
+            doc.Add(New Paragraph("Etichetta"))
+            writer.AddAnnotation(New TextField(writer, New iTextSharp.text.Rectangle(50, 700, 300, 720), "ChiaveArticolo").GetTextField())
+            doc.Close()
+            Dim pdf As New ModuliPDFDataContext
+            Dim m As New ModuliPDF With {.Modulo = Modulo, .Formato = "A4", .DatiPDF = New System.Data.Linq.Binary(mem.ToArray()), .UserIns = "test", .DataIns = Now}
+            pdf.ModuliPDF.InsertOnSubmit(m)
+            pdf.SubmitChanges()
+            pdf.MappaModuli.InsertOnSubmit(New MappaModuli With {.ID = m.ID, .CampoModulo = "ChiaveArticolo", .CampoInterno = "P150"})
+            pdf.SubmitChanges()
+        End Sub
+    End Class
+
+    ''' <summary>Chiude la finestra delle segnalazioni (modale) se compare, tenendone il numero.</summary>
+    Private Class RispostaSegnalazioni
+        Implements IDisposable
+        Private WithEvents timer As New Timer With {.Interval = 100}
+        Public ReadOnly Testi As New List(Of String)
+        Public Sub New()
+            timer.Start()
+        End Sub
+        Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+            For Each f As Form In Application.OpenForms
+                Dim d As dlgSegnalazioni = TryCast(f, dlgSegnalazioni)
+                If d Is Nothing OrElse Not d.Visible Then Continue For
+                Testi.Add(d.lblNumAvvisi.Text & ": " & String.Join(" | ", d.grdSegnalazione.GetRows().Select(Function(r) CStr(r.Cells(0).Value))))
+                d.Close()
+                Exit For
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            timer.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Pagine dei PDF della cartella di stampa della produzione.</summary>
+    Private Shared Function PagineStampate(ByVal idProduzione As Integer) As Integer
+        Dim cartelle = Directory.GetDirectories(Manager.CFGManager.PathPDF, "*", SearchOption.AllDirectories).Where(Function(d) d.EndsWith(idProduzione.ToString().PadLeft(6, "0"c))).ToList()
+        Assert.Single(cartelle)
+        Return Directory.GetFiles(cartelle(0), "*.pdf").Sum(Function(f) New PdfReader(f).NumberOfPages)
+    End Function
+
+    Private Shared Sub Seleziona(ByVal grid As Janus.Windows.GridEX.GridEX, ByVal colonna As String, ByVal valore As Object)
+        Dim riga = grid.GetRows().First(Function(r) CStr(r.Cells(colonna).Value) = CStr(valore))
+        grid.Row = riga.RowIndex
+    End Sub
+
+    Private Shared Sub Elenca(ByVal f As frmStampaProduzione, ByVal p As Produzione)
+        If f.grdProduzioni.GetRows().Any(Function(r) CStr(r.Cells("IDProduzione").Value) = CStr(p.IDProduzione)) Then Exit Sub
+        f.BindingSource1.DataSource = New stickerDBDataContext().ProdRiga.Where(Function(r) r.IDProduzione = p.IDProduzione).Take(1).ToList()
+    End Sub
+
+    <Fact>
+    Public Sub StampaEdEsportaSequenza()
+        Manager.CFGManager.caricaImpostazioni()
+        Dim p As New Produzione
+
+        Using risposta As New RispostaMessaggio("Si"), avvisi As New RispostaSegnalazioni, f As New frmStampaProduzione
+            f.Show()
+            ' The stand-in types SUM over a derived table's CONVERT(BigInt) column as int, so the
+            ' form's own list fails to load (frmStampaProduzione_001): the production is listed here
+            ' with its first row instead.
+            Elenca(f, p)
+            ' Intera produzione: un'etichetta per dettaglio.
+            Seleziona(f.grdProduzioni, "IDProduzione", p.IDProduzione)
+            f.btnStampaSequenza.PerformClick()
+            Assert.Equal(2, PagineStampate(p.IDProduzione))
+            Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_004, risposta.Testo)
+
+            ' Una sola riga (Sì alla domanda): solo la sua etichetta.
+            f.btnRighe.PerformClick()
+            Seleziona(f.grdRighe, "ID", p.IDRighe(1))
+            f.btnStampaSequenza.PerformClick()
+            Assert.Equal(1, PagineStampate(p.IDProduzione))
+
+            ' Un solo dettaglio della riga.
+            f.btnDettaglio.PerformClick()
+            f.btnStampaSequenza.PerformClick()
+            Assert.Equal(1, PagineStampate(p.IDProduzione))
+
+            ' Esporta sequenza: lo zip della produzione.
+            f.btnProduzione.PerformClick()
+            Elenca(f, p)
+            Seleziona(f.grdProduzioni, "IDProduzione", p.IDProduzione)
+            f.btnEsportaSequenza.PerformClick()
+            Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_005, risposta.Testo)
+            Assert.Single(Directory.GetFiles(Manager.CFGManager.pathTXT, "*" & p.IDProduzione & ".zip", SearchOption.AllDirectories))
+
+            ' Riepilogo dello stabilimento 01 (ZPL in PathTMP) dopo la stampa.
+            Manager.CFGManager.CodStabilimento = "01"
+            Manager.CFGManager.EsportaRiepilogativo = True
+            Try
+                f.chkEsportaDati.Checked = True
+                Dim memLog As New log4net.Appender.MemoryAppender
+                log4net.Config.BasicConfigurator.Configure(memLog)
+                f.btnStampaSequenza.PerformClick()
+                Assert.True(False, String.Join(vbLf, memLog.GetEvents().Select(Function(ev) ev.RenderedMessage & " " & ev.GetExceptionString())))
+                Assert.True(File.Exists(Path.Combine(Manager.CFGManager.PathTMP, "Riepilogo.txt")), String.Join("|", risposta.Testi))
+                Dim riepilogo As String = File.ReadAllText(Path.Combine(Manager.CFGManager.PathTMP, "Riepilogo.txt"))
+                Assert.Equal(2, riepilogo.Split(New String() {"^FD>:" & p.Articolo}, StringSplitOptions.None).Length - 1)
+            Finally
+                Manager.CFGManager.CodStabilimento = "04"
+                Manager.CFGManager.EsportaRiepilogativo = False
+                f.chkEsportaDati.Checked = False
+            End Try
+
+            ' Nessuna produzione in elenco.
+            f.txtCercaArticolo.Text = "NESSUNO" & p.Articolo
+            f.cmdCerca.PerformClick()
+            f.btnStampaSequenza.PerformClick()
+            Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_003, risposta.Testo)
+            Assert.Empty(avvisi.Testi)
+        End Using
+    End Sub
+    ''' <summary>Da un PDF di una pagina, per gli allegati.</summary>
+    Private Shared Sub CreaPdf(ByVal percorso As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(percorso))
+        Dim doc As New Document(PageSize.A4)
+        PdfWriter.GetInstance(doc, New FileStream(percorso, FileMode.Create))
+        doc.Open()
+        doc.Add(New Paragraph("Schema"))
+        doc.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EsportaEReimportaProduzione()
+        Manager.CFGManager.caricaImpostazioni()
+        Dim p As New Produzione
+        Dim ctx As New stickerDBDataContext
+        Dim nomeAllegato As String = "Schema" & p.Articolo & ".pdf"
+        CreaPdf(Path.Combine(Manager.CFGManager.pathAllegati, "doc", nomeAllegato))
+        ctx.Allegati.InsertOnSubmit(New Allegati With {.ChiaveArticolo = p.Articolo, .NomeDoc = "Schema", .TipoDoc = Manager.CFGManager.allegatoSchemaElettrici, .PathDoc = "doc/" & nomeAllegato, .Copie = 1, .Sequenza = 1, .Stato = "OK", .UserIns = "test", .DataIns = Now})
+        If Not ctx.GestioneLineeProd.Any(Function(l) l.Linea = "01" AndAlso l.Stabilimento = "4") Then
+            ctx.GestioneLineeProd.InsertOnSubmit(New GestioneLineeProd With {.Stabilimento = "4", .Linea = "01", .stampaSchemi = True, .UserIns = "test", .DataIns = Now, .UserMod = "test", .DataMod = Now})
+        End If
+        ctx.SubmitChanges()
+        Dim cartellaGestionale As String = Path.Combine(Path.GetTempPath(), "erp-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(cartellaGestionale)
+        Dim pdf As New ModuliPDFDataContext
+        If Not pdf.GestionaleStabilimento.Any(Function(g) g.IDStabilimento = "04") Then
+            pdf.GestionaleStabilimento.InsertOnSubmit(New GestionaleStabilimento With {.IDStabilimento = "04", .CodiceGestionale = "G04", .PathFile = cartellaGestionale, .TipoOrdine = "OP"})
+        Else
+            pdf.GestionaleStabilimento.Single(Function(g) g.IDStabilimento = "04").PathFile = cartellaGestionale
+        End If
+        pdf.SubmitChanges()
+
+        Using risposta As New RispostaMessaggio("Si"), avvisi As New RispostaSegnalazioni
+            ' Esportazione come da Esporta sequenza.
+            Dim util As IBaseUtil = Activator.CreateInstance(GetType(IBaseUtil).Assembly.GetType("stickerManager." & Manager.CFGManager.BaseUtil), New Object() {True})
+            util.Elabora(p.IDProduzione)
+            Dim valori = ctx.PrintPDF.Where(Function(r) r.IDUtente = 0).OrderBy(Function(r) r.ID).Select(Function(r) r.P150 & "|" & r.P044 & "|" & r.P164).ToList()
+            Assert.True(New PrintManager().esporta(0, CStr(p.IDProduzione)))
+            Dim zip As String = Directory.GetFiles(Manager.CFGManager.pathTXT, "*" & p.IDProduzione & ".zip", SearchOption.AllDirectories).Single()
+
+            ' Altra installazione: niente righe di stampa, modulo e allegati.
+            ctx.cancellaPrintPDF(0)
+            ctx.Allegati.DeleteAllOnSubmit(ctx.Allegati.Where(Function(a) a.ChiaveArticolo = p.Articolo))
+            ctx.SubmitChanges()
+            Dim idModulo As Integer = pdf.ModuliPDF.Single(Function(m) m.Modulo = p.Modulo).ID
+            pdf.MappaModuli.DeleteAllOnSubmit(pdf.MappaModuli.Where(Function(m) m.ID = idModulo))
+            pdf.ModuliPDF.DeleteAllOnSubmit(pdf.ModuliPDF.Where(Function(m) m.ID = idModulo))
+            pdf.SubmitChanges()
+            Manager.CFGManager.EsportaGestionale = True
+            Try
+                Assert.True(New PrintManager().importa(New String() {zip}))
+            Finally
+                Manager.CFGManager.EsportaGestionale = False
+            End Try
+
+            ctx = New stickerDBDataContext
+            Assert.Equal(valori, ctx.PrintPDF.Where(Function(r) r.IDUtente = 0).OrderBy(Function(r) r.ID).Select(Function(r) r.P150 & "|" & r.P044 & "|" & r.P164).ToList())
+            Dim modulo As ModuliPDF = New ModuliPDFDataContext().ModuliPDF.Single(Function(m) m.Modulo = p.Modulo)
+            Assert.Equal("P150", modulo.MappaModuli.Single().CampoInterno)
+            Dim allegato As Allegati = ctx.Allegati.Single(Function(a) a.ChiaveArticolo = p.Articolo)
+            Assert.True(File.Exists(Path.Combine(Manager.CFGManager.pathAllegati, allegato.PathDoc)), allegato.PathDoc)
+            ' Due etichette, ciascuna con lo schema del suo articolo.
+            Assert.Equal(4, PagineStampate(p.IDProduzione))
+            Dim ordine As String = File.ReadAllText(Directory.GetFiles(cartellaGestionale, "ORD_*_04_*.SARA.txt").Single())
+            Assert.Contains("*RO*", ordine)
+            Assert.Contains("*CC*", ordine)
+            Assert.Empty(avvisi.Testi)
+
+            ' Uno zip rovinato: il messaggio del controllo dei file.
+            Dim rovinato As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")
+            File.WriteAllText(rovinato, "non sono uno zip")
+            Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() New PrintManager().importa(New String() {rovinato}))
+            Assert.Equal(stickerManager.My.Resources.LocalizedStrings.PrintManager_segnalazione031, ex.Message)
+        End Using
+    End Sub
+End Class
