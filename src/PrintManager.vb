@@ -141,10 +141,12 @@ Partial Public Class PrintManager
                 While myReader.Read
                     ' The first three values go into Nullable(Of Decimal) fields. A DBNull in
                     ' those columns raises an exception here rather than becoming an empty value.
+                    ' They are int columns: CDec converts them (a boxed Integer does not unbox
+                    ' to Decimal?).
                     produzione.Add(New PrintManager.ProduzioniInStampa( _
-                                                        myReader("IDProd"), _
-                                                        myReader("IDElemento"), _
-                                                        myReader("Sequenza"), _
+                                                        CDec(myReader("IDProd")), _
+                                                        CDec(myReader("IDElemento")), _
+                                                        CDec(myReader("Sequenza")), _
                                                         myReader("Linea"), _
                                                         myReader("PNC"), _
                                                         myReader("Scatto"), _

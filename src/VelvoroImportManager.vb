@@ -331,6 +331,8 @@ Public Class VelvoroImportManager
         Dim chiaveTrovata As Boolean
         Dim dbProduzione As New VelvoroDataContext
         For Each appProdRiga As ProdRiga In prodRigaSelected
+            ' Without a "Progressivo" column (e.g. a production created by hand) there is no source row to mark.
+            If String.IsNullOrEmpty(ChiaveArticolo) Then Exit For
             ' The ID is compared as a string with the value read from that property.
             Dim prod As ProduzioniVelvoro = dbProduzione.ProduzioniVelvoro.FirstOrDefault(Function(appRow) appRow.ID = CStr(appProdRiga.GetType().GetProperty(ChiaveArticolo).GetValue(appProdRiga, Nothing)))
             chiaveTrovata = (Not prod Is Nothing)

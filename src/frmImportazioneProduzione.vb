@@ -79,7 +79,7 @@ Public Class frmImportazioneProduzione
 
     ''' <summary>
     ''' Sceglie i file (o la cartella) secondo CFGManager.TipoImportFileProduzione, legge le righe
-    ''' con l'importatore e le mostra; i file letti vanno nell'archivio.
+    ''' con l'importatore e le mostra; con EliminaFileTxtDopoImport i file letti vanno nell'archivio.
     ''' </summary>
     Private Sub btnImporta_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim files() As String = New String() {}
@@ -99,7 +99,8 @@ Public Class frmImportazioneProduzione
                 row.CheckState = RowCheckState.Checked
             Next
             btnConferma.Enabled = BindingSource1.Count > 0
-            SpostaFile(files)
+            ' I file letti vanno nell'archivio solo se le impostazioni lo chiedono (EliminaFileTxtDopoImport).
+            If Manager.CFGManager.EliminaFileTxtDopoImport Then SpostaFile(files)
         Catch ex As Exception
             frmMsgBox.MostraMessaggio(ex.Message, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
             log4net.LogManager.GetLogger("frmImportazioneProduzione").Error("Errore nella lettura della produzione.", ex)
@@ -150,6 +151,7 @@ Public Class frmImportazioneProduzione
             Dim filename As String
 
             If File.Exists(strFile) Then
+                System.IO.Directory.CreateDirectory(Manager.CFGManager.PathFileTxtArchivio)
                 ' Each attempt rebuilds the name from the original file, so suffixes never stack.
                 ' For example, targhett.prn becomes targhett_001.prn, then targhett_002.prn. Only
                 ' a three-character extension is kept at the end, so a.xlsx becomes a.xlsx_001. A

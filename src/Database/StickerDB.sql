@@ -1988,6 +1988,8 @@ GO
 -- ProdRiga: the fields of ConfigurationFiles/ProduzioneConfig.xml in its order (what
 -- settaNomeCampi writes: the Italian label is the field's name in the configuration, which the
 -- code looks up: Anno, Settimana, Data, Linea, Quantita, CodiceBase), plus the production number.
+-- With another plant's configuration (ProduzioneConfig_<plant>.xml) the import form rewrites the
+-- Italian rows through settaNomeCampi when it opens.
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'ChiaveArticolo', N'1040_it-IT', N'ChiaveArticolo')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'ChiaveArticolo', N'1033_en-US', N'Item code')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R001', N'1040_it-IT', N'Ordine')

@@ -87,6 +87,7 @@ Public Class StampaEtichetteTests
         Manager.CFGManager.ArticoliManager = articoliManager
         Manager.CFGManager.PathPDF = Path.Combine(Path.GetTempPath(), "pdf-" & Guid.NewGuid().ToString("N"))
         EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_" & stabilimento & ".sql"))
+        Dim risposta As New RispostaMessaggio("OK")
         Try
             Dim sigla As String = Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper()
             ' Modulo AcroForm con il codice articolo e un valore dell'articolo (Articolo A003 / A004).
@@ -136,12 +137,10 @@ Public Class StampaEtichetteTests
             Dim idProduzione As Integer = CInt(righe(0).IDProduzione)
 
             Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
-            Using risposta As New RispostaMessaggio("OK")
-                util.Elabora(idProduzione)
-                log4net.LogManager.GetLogger("DIAG").Info("printpdf " & New stickerDBDataContext().PrintPDF.Count() & " dett " & New stickerDBDataContext().ProdDettaglio.Count() & " prod " & idProduzione)
-                Assert.True(New PrintManager().stampa(0, Nothing))
-                Assert.Empty(risposta.Testi)
-            End Using
+            util.Elabora(idProduzione)
+            log4net.LogManager.GetLogger("DIAG").Info("printpdf " & New stickerDBDataContext().PrintPDF.Count() & " dett " & New stickerDBDataContext().ProdDettaglio.Count() & " prod " & idProduzione)
+            Assert.True(New PrintManager().stampa(0, Nothing))
+            Assert.Empty(risposta.Testi)
 
             Dim files As String() = Directory.GetFiles(Manager.CFGManager.PathPDF, "*.pdf", SearchOption.AllDirectories)
             Dim pagine As New List(Of List(Of String))
@@ -157,6 +156,8 @@ Public Class StampaEtichetteTests
             Assert.Equal(2, Enumerable.Count(pagine, Function(t) t.Contains(articoli(0).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "1")))
             Assert.Equal(1, Enumerable.Count(pagine, Function(t) t.Contains(articoli(1).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "2")))
         Finally
+            log4net.LogManager.GetLogger("DIAG").Info("msg " & String.Join(" || ", risposta.Testi))
+            risposta.Dispose()
             EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_Sytavio.sql"))
             Manager.CFGManager.caricaImpostazioni()
         End Try

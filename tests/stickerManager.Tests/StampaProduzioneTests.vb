@@ -4,9 +4,9 @@ Imports iTextSharp.text
 Imports iTextSharp.text.pdf
 
 ''' <summary>
-''' frmStampaProduzione (Stampa > PDF): Stampa sequenza su una produzione e su una sola riga fa i PDF
-''' della sola selezione, Esporta sequenza scrive lo zip della produzione, senza produzione il
-''' messaggio della finestra; il pacchetto esportato si reimporta (PrintManager.importa come il menu
+''' frmStampaProduzione (Stampa > PDF): Stampa sequenza su una produzione, una riga o un dettaglio fa
+''' i PDF della sola selezione, con il riepilogo ZPL dello stabilimento 01; Esporta sequenza scrive lo
+''' zip della produzione; senza produzione il messaggio della finestra; il pacchetto esportato si reimporta (PrintManager.importa come il menu
 ''' Stampa > ImportProduzione) con modulo, allegato e file del gestionale; uno zip rovinato dà il
 ''' messaggio del codice.
 ''' </summary>
@@ -95,13 +95,15 @@ Public Class StampaProduzioneTests
     <Fact>
     Public Sub StampaEdEsportaSequenza()
         Manager.CFGManager.caricaImpostazioni()
+        ' Preset 0 (altri test cambiano lo stabilimento nelle impostazioni).
+        Manager.CFGManager.BaseUtil = "SytavioBaseUtil"
         Dim p As New Produzione
 
         Using risposta As New RispostaMessaggio("Si"), avvisi As New RispostaSegnalazioni, f As New frmStampaProduzione
             f.Show()
-            ' The stand-in types SUM over a derived table's CONVERT(BigInt) column as int, so the
-            ' form's own list fails to load (frmStampaProduzione_001): the production is listed here
-            ' with its first row instead.
+            ' Il sostituto di SQL Server dà tipo int alla SUM della colonna CONVERT(BigInt) di una
+            ' tabella derivata, quindi l'elenco della finestra non si carica (frmStampaProduzione_001):
+            ' qui la produzione è elencata con la sua prima riga.
             Elenca(f, p)
             ' Intera produzione: un'etichetta per dettaglio.
             Seleziona(f.grdProduzioni, "IDProduzione", p.IDProduzione)
@@ -133,11 +135,7 @@ Public Class StampaProduzioneTests
             Manager.CFGManager.EsportaRiepilogativo = True
             Try
                 f.chkEsportaDati.Checked = True
-                Dim memLog As New log4net.Appender.MemoryAppender
-                log4net.Config.BasicConfigurator.Configure(memLog)
                 f.btnStampaSequenza.PerformClick()
-                Assert.True(False, String.Join(vbLf, memLog.GetEvents().Select(Function(ev) ev.RenderedMessage & " " & ev.GetExceptionString())))
-                Assert.True(File.Exists(Path.Combine(Manager.CFGManager.PathTMP, "Riepilogo.txt")), String.Join("|", risposta.Testi))
                 Dim riepilogo As String = File.ReadAllText(Path.Combine(Manager.CFGManager.PathTMP, "Riepilogo.txt"))
                 Assert.Equal(2, riepilogo.Split(New String() {"^FD>:" & p.Articolo}, StringSplitOptions.None).Length - 1)
             Finally
@@ -154,7 +152,8 @@ Public Class StampaProduzioneTests
             Assert.Empty(avvisi.Testi)
         End Using
     End Sub
-    ''' <summary>Da un PDF di una pagina, per gli allegati.</summary>
+
+    ''' <summary>Un PDF di una pagina, per gli allegati.</summary>
     Private Shared Sub CreaPdf(ByVal percorso As String)
         Directory.CreateDirectory(Path.GetDirectoryName(percorso))
         Dim doc As New Document(PageSize.A4)
@@ -167,6 +166,8 @@ Public Class StampaProduzioneTests
     <Fact>
     Public Sub EsportaEReimportaProduzione()
         Manager.CFGManager.caricaImpostazioni()
+        ' Preset 0 (altri test cambiano lo stabilimento nelle impostazioni).
+        Manager.CFGManager.BaseUtil = "SytavioBaseUtil"
         Dim p As New Produzione
         Dim ctx As New stickerDBDataContext
         Dim nomeAllegato As String = "Schema" & p.Articolo & ".pdf"
