@@ -10,7 +10,7 @@ mkdir -p data
 if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then
   mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe 14330 "$PWD/data" "$PWD/src/Database" > data/SqlServer.log 2>&1 &
   trap 'kill $! 2>/dev/null' EXIT
-  until grep -q listening data/SqlServer.log; do sleep 0.5; done
+  until grep -qs listening data/SqlServer.log; do sleep 0.5; done
 fi
 cd src/bin/Debug/net48
 export MONO_IOMAP=all

@@ -80,6 +80,14 @@ Public Class AvvioTests
             Using f As New frmMain
                 f.Show()
                 Assert.Contains("ContatoreMatricole", VociVisibili(f))
+                Dim aperte As New List(Of String)
+                Using chiudi As New ChiudiFinestre(f, aperte)
+                    f.BarraMenu.Controls.OfType(Of Button)().Single(Function(b) TypeOf b.Tag Is ExplorerBarItem AndAlso CType(b.Tag, ExplorerBarItem).Key = "ContatoreMatricole").PerformClick()
+                    Dim voce = f.GetType().GetMethod("BarraMenu_ItemClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    voce.Invoke(f, New Object() {f.BarraMenu, New ItemEventArgs(New ExplorerBarItem With {.Key = "Sconosciuta"})})
+                    Aspetta(300, Function() "")
+                End Using
+                Assert.Equal(New String() {"frmModificaProgressivi"}, aperte.ToArray())
                 f.Close()
             End Using
         Finally

@@ -16,7 +16,6 @@ Public Class SqlServerFixture
     Private _processo As Process
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("MONO_IOMAP", "all")
         Dim radice As String = CartellaRadice()
         Dim lavoro As String = Path.Combine(Path.GetTempPath(), "stickerManager-test-" & Process.GetCurrentProcess().Id)
         If Directory.Exists(lavoro) Then Directory.Delete(lavoro, True)

@@ -89,6 +89,11 @@ Public Class StampaEtichetteTests
         EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_" & stabilimento & ".sql"))
         Dim risposta As New RispostaMessaggio("OK")
         Try
+            ' Il tracciato delle righe dello stabilimento, con le sue etichette di ProdRiga (come al Load
+            ' di frmImportazioneProduzione).
+            stickerManager.My.MySettings.Default("ProduzioneConfig") = "ConfigurationFiles\ProduzioneConfig" & If(stabilimento = "Sytavio", "", "_" & stabilimento) & ".xml"
+            Dim importatore As IImportazioneProduzione = CType(Activator.CreateInstance(Type.GetType("stickerManager." & produzioneManager & ", stickerManager")), IImportazioneProduzione)
+            importatore.settaNomeCampi()
             Dim sigla As String = Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper()
             ' Modulo AcroForm con il codice articolo e un valore dell'articolo (Articolo A003 / A004).
             Dim nomeModulo As String = "ET" & sigla
@@ -123,14 +128,18 @@ Public Class StampaEtichetteTests
             Next
             db.SubmitChanges()
 
-            ' Testata come da dlgCampiObbligatoriProduzione, righe come da aggiungiArticoloAProduzione.
-            Dim importatore As IImportazioneProduzione = CType(Activator.CreateInstance(Type.GetType("stickerManager." & produzioneManager & ", stickerManager")), IImportazioneProduzione)
+            ' Testata come da dlgCampiObbligatoriProduzione, righe come da aggiungiArticoloAProduzione,
+            ' nelle colonne di ProdRiga che il tracciato dello stabilimento nomina.
+            Dim valori As New Dictionary(Of String, String) From {{"Anno", "2024"}, {"Settimana", "07"}, {"Data", "12/02/2024"}, {"Mese", "02"}, {"Giorno", "12"}, {"Linea", "01"}, {"Ordine", "ORD1"}, {"PalletSize", "10"}, {"MatricolaStart", "100"}, {"MatricolaIniziale", "100"}}
             Dim righe As New List(Of ProdRiga)
             Dim qta As Integer() = {2, 1}
             For i As Integer = 0 To 1
-                Dim r As New ProdRiga With {.R002 = "07", .R003 = "2024", .R004 = "2024-02-12", .R006 = "01"}
+                Dim r As New ProdRiga
+                For Each c As ProduzioneCfg.Campo In importatore.LstCampi
+                    If valori.ContainsKey(c.nome) Then r.GetType().GetProperty(c.sKey).SetValue(r, valori(c.nome), Nothing)
+                Next
                 stickerManager.ProduzioneManager.nuovaRigaDaArticolo(articoli(i), r)
-                r.R007 = qta(i).ToString()
+                r.GetType().GetProperty(importatore.LstCampi.Find(AddressOf ProduzioneCfg.isQuantita).sKey).SetValue(r, qta(i).ToString(), Nothing)
                 righe.Add(r)
             Next
             Assert.True(importatore.SalvaProduzione(righe, Nothing))
@@ -158,6 +167,8 @@ Public Class StampaEtichetteTests
         Finally
             log4net.LogManager.GetLogger("DIAG").Info("msg " & String.Join(" || ", risposta.Testi))
             risposta.Dispose()
+            stickerManager.My.MySettings.Default("ProduzioneConfig") = "ConfigurationFiles\ProduzioneConfig.xml"
+            Call New DranetroImportManager().settaNomeCampi()
             EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_Sytavio.sql"))
             Manager.CFGManager.caricaImpostazioni()
         End Try
