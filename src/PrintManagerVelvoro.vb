@@ -206,7 +206,8 @@ Public Class PrintManagerVelvoro
             '' lancia evento inizio stampa
             RaiseEvent stampaAvviata()
 
-            gruppoProdotti = mydataContext.getGruppiStampaProduzione(idUtente, idProduzione).ToList
+            ' No production (Nothing) means every production of the user, not production 0.
+            gruppoProdotti = mydataContext.getGruppiStampaProduzione(idUtente, If(idProduzione Is Nothing, New Integer?(), CInt(idProduzione))).ToList
 
             If gruppoProdotti.Count > 0 Then
                 ' The first group sets the plant, production and year for the folder and for the

@@ -144,6 +144,16 @@ Public Class StampaProduzioneTests
                 f.chkEsportaDati.Checked = False
             End Try
 
+            ' Stampa con PrintManagerVelvoro (PrintAction del preset Velvoro): i PDF nella cartella PDF.
+            Manager.CFGManager.PrintAction = "PrintManagerVelvoro"
+            Try
+                f.btnStampaSequenza.PerformClick()
+                Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_004, risposta.Testo)
+                Assert.Equal(2, Directory.GetFiles(Manager.CFGManager.PathPDF, "*_" & p.IDProduzione.ToString().PadLeft(6, "0"c) & "_*.pdf").Sum(Function(x) New PdfReader(x).NumberOfPages))
+            Finally
+                Manager.CFGManager.PrintAction = "PrintManager"
+            End Try
+
             ' Nessuna produzione in elenco.
             f.txtCercaArticolo.Text = "NESSUNO" & p.Articolo
             f.cmdCerca.PerformClick()
@@ -228,6 +238,8 @@ Public Class StampaProduzioneTests
             File.WriteAllText(rovinato, "non sono uno zip")
             Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() New PrintManager().importa(New String() {rovinato}))
             Assert.Equal(stickerManager.My.Resources.LocalizedStrings.PrintManager_segnalazione031, ex.Message)
+            File.Delete(rovinato)
+            Directory.Delete(cartellaGestionale, True)
         End Using
     End Sub
 End Class
