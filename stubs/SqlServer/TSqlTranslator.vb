@@ -124,7 +124,6 @@ Public Class Translator
         Public Type As SqlType
         Public Col As String       ' column name, when the operand is a plain name
         Public Qual As String      ' its qualifier (table or alias)
-        Public Sel As List(Of SelItem)   ' select list, when the operand is a subquery
     End Class
 
     Private Class Lvl
@@ -135,6 +134,10 @@ Public Class Translator
     Private ReadOnly Sc As Scope
     Private T As List(Of Token)
     Private ReadOnly Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>Derived tables, (SELECT ...) AS alias: alias -> its select list (column names and types).</summary>
+    Private ReadOnly Derived As New Dictionary(Of String, List(Of SelItem))(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>Derived tables already translated, by the index of their SELECT token.</summary>
+    Private ReadOnly Pre As New Dictionary(Of Integer, Lvl)
     ''' <summary>Variables the SQL refers to (lower case, without @), to be bound as parameters.</summary>
     Public ReadOnly Vars As New HashSet(Of String)
     ''' <summary>The statement's outer select list.</summary>
@@ -325,6 +328,20 @@ Public Class Translator
 
     Private Function Level(a As Integer, b As Integer) As Lvl
         Dim items As New List(Of It), limit As String = Nothing, i = a
+        ' derived tables are translated first, so their columns have types wherever the alias is used
+        While i < b
+            If Not T(i).IsSym("(") Then i += 1 : Continue While
+            Dim j = Match(i), al = j + 1
+            If al < b AndAlso T(al).IsWord("AS") Then al += 1
+            If i > a AndAlso {"FROM", "JOIN", "APPLY"}.Any(Function(w) T(i - 1).IsWord(w)) AndAlso T(i + 1).IsWord("SELECT") AndAlso al < b AndAlso
+               (T(al).Kind = TK.Name OrElse (T(al).Kind = TK.Word AndAlso Not Kw.Contains(T(al).Text) AndAlso Not Parser.IsStmtWord(T(al).Text))) Then
+                Dim lv = Level(i + 1, j)
+                Pre(i + 1) = lv
+                If lv.Sel IsNot Nothing Then Derived(T(al).Text) = lv.Sel
+            End If
+            i = j + 1
+        End While
+        i = a
         While i < b
             Dim tok = T(i)
             Select Case tok.Kind
@@ -346,11 +363,11 @@ Public Class Translator
                 Case TK.Sym
                     Dim s = tok.Text
                     If s = "(" Then
-                        Dim j = Match(i), inner = Level(i + 1, j)
+                        Dim j = Match(i), inner As Lvl = Nothing
+                        If Not Pre.TryGetValue(i + 1, inner) Then inner = Level(i + 1, j)
                         Dim ty = If(i + 1 < j AndAlso T(i + 1).IsWord("SELECT"), If(inner.Sel IsNot Nothing AndAlso inner.Sel.Count > 0, inner.Sel(0).Type, Nothing),
                                     ExprType(inner.Items, 0, inner.Items.Count))
                         Dim p_ = P("(" & inner.Text & ")", ty)
-                        If i + 1 < j AndAlso T(i + 1).IsWord("SELECT") Then p_.Sel = inner.Sel
                         If items.Count >= 2 AndAlso items.Last().Kind = "K"c AndAlso items.Last().Text = "OVER" AndAlso items(items.Count - 2).Kind = "P"c Then
                             items.RemoveAt(items.Count - 1)
                             items.Last().Text &= " OVER " & p_.Text
@@ -375,16 +392,6 @@ Public Class Translator
                     End If
             End Select
         End While
-        ' columns of derived tables: (SELECT ...) AS alias
-        For k = 0 To items.Count - 2
-            If items(k).Sel Is Nothing Then Continue For
-            Dim a_ = If(items(k + 1).Kind = "K"c AndAlso items(k + 1).Text = "AS", k + 2, k + 1)
-            If a_ >= items.Count OrElse items(a_).Col Is Nothing Then Continue For
-            For Each it In items.Where(Function(x) x.Qual IsNot Nothing AndAlso x.Qual.Equals(items(a_).Col, StringComparison.OrdinalIgnoreCase))
-                Dim si = items(k).Sel.FirstOrDefault(Function(x) x.Name IsNot Nothing AndAlso x.Name.Equals(it.Col, StringComparison.OrdinalIgnoreCase))
-                If si IsNot Nothing AndAlso si.Type IsNot Nothing Then it.Type = si.Type
-            Next
-        Next
         items = Chains(items)
         DateCompares(items)
         Dim sel = SelectList(items)
@@ -478,9 +485,15 @@ Public Class Translator
             it.Col = p_.Last()
             Dim q = If(p_.Count >= 2, p_(p_.Count - 2), Nothing), table As String = Nothing
             it.Qual = q
-            If q IsNot Nothing AndAlso Not Aliases.TryGetValue(q, table) Then table = q
-            Dim cd = E.FindColumn(table, it.Col, Aliases.Values)
-            If cd IsNot Nothing Then it.Type = cd.Type
+            Dim dt As List(Of SelItem) = Nothing
+            If q IsNot Nothing AndAlso Derived.TryGetValue(q, dt) Then
+                Dim si = dt.FirstOrDefault(Function(x) x.Name IsNot Nothing AndAlso x.Name.Equals(it.Col, StringComparison.OrdinalIgnoreCase))
+                If si IsNot Nothing Then it.Type = si.Type
+            Else
+                If q IsNot Nothing AndAlso Not Aliases.TryGetValue(q, table) Then table = q
+                Dim cd = E.FindColumn(table, it.Col, Aliases.Values)
+                If cd IsNot Nothing Then it.Type = cd.Type
+            End If
         End If
         items.Add(it)
         Return j

@@ -101,9 +101,8 @@ Public Class StampaProduzioneTests
 
         Using risposta As New RispostaMessaggio("Si"), avvisi As New RispostaSegnalazioni, f As New frmStampaProduzione
             f.Show()
-            ' Il sostituto di SQL Server dà tipo int alla SUM della colonna CONVERT(BigInt) di una
-            ' tabella derivata, quindi l'elenco della finestra non si carica (frmStampaProduzione_001):
-            ' qui la produzione è elencata con la sua prima riga.
+            ' Sotto Mono la griglia sostitutiva non mostra le colonne dell'elenco raggruppato della
+            ' finestra (tipo anonimo diverso dal layout): qui la produzione è elencata con la sua prima riga.
             Elenca(f, p)
             ' Intera produzione: un'etichetta per dettaglio.
             Seleziona(f.grdProduzioni, "IDProduzione", p.IDProduzione)
