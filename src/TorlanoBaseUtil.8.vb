@@ -102,7 +102,9 @@ Partial Public Class TorlanoBaseUtil
             ' Korean text needs the Malgun font. Everything else uses face 0 of the MS Gothic
             ' TrueType collection, and the ",0" suffix selects that face. IDENTITY_H with
             ' embedding lets CJK glyphs render without the font installed.
-            If prod.P018 = Evitatore Or prod.P019 = Evitatore Then
+            ' Only layouts N_A1 and N_A2 write text, so only they need the fonts in PathFont.
+            If prod.P040 <> "N_A1" AndAlso prod.P040 <> "N_A2" Then
+            ElseIf prod.P018 = Evitatore Or prod.P019 = Evitatore Then
                 BF = BaseFont.CreateFont(System.IO.Path.Combine(CFGManager.PathFont, "malgun.ttf"), BaseFont.IDENTITY_H, BaseFont.EMBEDDED)
              Else
                 BF = BaseFont.CreateFont(System.IO.Path.Combine(CFGManager.PathFont, "msgothic.ttc") & ",0", BaseFont.IDENTITY_H, BaseFont.EMBEDDED)

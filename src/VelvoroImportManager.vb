@@ -246,7 +246,7 @@ Public Class VelvoroImportManager
     ''' translations.
     ''' </summary>
     Private Function GetProduzionePerImportazione(ByRef Riga As ProdRiga, ByVal appProprietaAnno As String, ByVal appProprietaSettimana As String, _
-    ByVal lstElencoProduzioni As List(Of ProduzioniVelvoro)) As Integer
+    ByVal lstElencoProduzioni As List(Of ElencoProduzioni)) As Integer
 
         Dim strAnno As String
         Dim strSettimana As String
@@ -298,7 +298,7 @@ Public Class VelvoroImportManager
             Dim codCampoSettimana As String = ""
             Dim ProprietaAnno As String
             Dim ProprietaSettimana As String
-            Dim lstElencoProduzioni As New List(Of ProduzioniVelvoro)
+            Dim lstElencoProduzioni As New List(Of ElencoProduzioni)
 
             ProprietaAnno = dbc.getCampoTraduzione("ProdRiga", Manager.CFGManager.lblAnno, Manager.CFGManager.LinguaBase, codCampoAnno)
             ProprietaSettimana = dbc.getCampoTraduzione("ProdRiga", Manager.CFGManager.lblSettimana, Manager.CFGManager.LinguaBase, codCampoSettimana)
@@ -346,11 +346,16 @@ Public Class VelvoroImportManager
     End Function
 
     Private Function RitornaProduzione(ByVal strAnno As String, ByVal strSettimana As String, _
-    ByRef lstProduzioni As List(Of ProduzioniVelvoro)) As Integer
+    ByRef lstProduzioni As List(Of ElencoProduzioni)) As Integer
 
+        ' Rows of the same year and week in one save share one production.
         Dim tmpProd As Integer = -1
+        For Each ep As ElencoProduzioni In lstProduzioni
+            If tmpProd = -1 Then tmpProd = ep.Uguale(strAnno, strSettimana)
+        Next
         If tmpProd = -1 Then
             tmpProd = myDataContext.getContatore("Produzione")
+            lstProduzioni.Add(New ElencoProduzioni(strAnno, strSettimana, tmpProd))
         End If
 
         Return tmpProd

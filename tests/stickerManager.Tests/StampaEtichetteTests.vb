@@ -37,6 +37,54 @@ Public Class StampaEtichetteTests
         StampaProduzione("Pelvonix", "PelvonixImportManager", "PelvonixArticoloImpl")
     End Sub
 
+    ''' <summary>
+    ''' dlgSceltaArticolo in nuova produzione: doppio clic sull'articolo, quantità 0 in dlgQtaArticolo,
+    ''' il messaggio la rifiuta e la produzione resta senza righe.
+    ''' </summary>
+    <Fact>
+    Public Sub QuantitaZeroRifiutata()
+        Manager.CFGManager.caricaImpostazioni()
+        Dim chiave As String = "ART0" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
+        Dim db As New stickerDBDataContext
+        db.Articolo.InsertOnSubmit(New Articolo With {.ChiaveArticolo = chiave, .Stato = "1", .UserIns = "test", .DataIns = Now})
+        db.SubmitChanges()
+
+        Dim passo As Integer = 0
+        Dim scelta As New dlgSceltaArticolo
+        Using risposta As New RispostaMessaggio("OK"), f As New frmImportazioneProduzione, tScelta As New System.Windows.Forms.Timer With {.Interval = 150}, tQta As New System.Windows.Forms.Timer With {.Interval = 150}
+            f.Show()
+            risposta.Testi.Clear()
+            AddHandler tQta.Tick, Sub()
+                                      For Each q As dlgQtaArticolo In System.Windows.Forms.Application.OpenForms.OfType(Of dlgQtaArticolo)().ToList()
+                                          If q.Visible Then
+                                              q.txtQta.Value = 0
+                                              q.btnSalva.PerformClick()
+                                          End If
+                                      Next
+                                  End Sub
+            AddHandler tScelta.Tick, Sub()
+                                         If Not scelta.Visible OrElse passo > 0 Then Return
+                                         passo = 1
+                                         tScelta.Stop()
+                                         Try
+                                             Dim righe = scelta.GridEXArticoli.GetRows()
+                                             scelta.GridEXArticoli.Row = Array.FindIndex(righe, Function(r) CType(r.DataRow, Articolo).ChiaveArticolo = chiave)
+                                             GetType(System.Windows.Forms.Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(scelta.GridEXArticoli, New Object() {EventArgs.Empty})
+                                             passo = 2
+                                         Finally
+                                             scelta.btnSalva.PerformClick()
+                                         End Try
+                                     End Sub
+            tQta.Start()
+            tScelta.Start()
+            scelta.aggiungiArticolo(f)
+            Assert.Equal(2, passo)
+            Assert.Equal(New String() {"Impossibile inserire quantità negative o nulle"}, risposta.Testi.ToArray())
+            Assert.Equal(0, f.GridEXProduzione.RowCount)
+        End Using
+        scelta.Dispose()
+    End Sub
+
     ''' <summary>Esegue un file T-SQL (blocchi separati da GO) su StickerDB.</summary>
     Private Shared Sub EseguiScript(ByVal file As String)
         Using cn As New SqlConnection(stickerManager.My.MySettings.Default.stickerDBConnectionString)
@@ -80,7 +128,6 @@ Public Class StampaEtichetteTests
 
     Private Sub StampaProduzione(ByVal stabilimento As String, ByVal produzioneManager As String, ByVal articoliManager As String)
         Dim radice As String = SqlServerFixture.CartellaRadice()
-        Dim app As New log4net.Appender.FileAppender With {.File = "/tmp/lbltests/log.txt", .Layout = New log4net.Layout.PatternLayout("%logger %level %message %exception%newline")} : app.ActivateOptions() : log4net.Config.BasicConfigurator.Configure(app) 'DIAG
         Manager.CFGManager.caricaImpostazioni()
         Manager.CFGManager.BaseUtil = stabilimento & "BaseUtil"
         Manager.CFGManager.ProduzioneManager = produzioneManager
@@ -94,6 +141,7 @@ Public Class StampaEtichetteTests
             stickerManager.My.MySettings.Default("ProduzioneConfig") = "ConfigurationFiles\ProduzioneConfig" & If(stabilimento = "Sytavio", "", "_" & stabilimento) & ".xml"
             Dim importatore As IImportazioneProduzione = CType(Activator.CreateInstance(Type.GetType("stickerManager." & produzioneManager & ", stickerManager")), IImportazioneProduzione)
             importatore.settaNomeCampi()
+            risposta.Testi.Clear()
             Dim sigla As String = Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper()
             ' Modulo AcroForm con il codice articolo e un valore dell'articolo (Articolo A003 / A004).
             Dim nomeModulo As String = "ET" & sigla
@@ -119,7 +167,8 @@ Public Class StampaEtichetteTests
             Dim articoli As New List(Of Articolo)
             For i As Integer = 1 To 2
                 Dim a As New Articolo With {.ChiaveArticolo = "ART" & sigla & i, .Stato = "1", .UserIns = "test", .DataIns = Now}
-                For Each c As String In New String() {"A011", "A040", "A071", "A083"}
+                a.A001 = a.ChiaveArticolo : a.A002 = "EVDAFEN"
+                For Each c As String In New String() {"A005", "A011", "A040", "A071", "A083"}
                     a.GetType().GetProperty(c).SetValue(a, nomeModulo, Nothing)
                 Next
                 a.GetType().GetProperty(campoValore).SetValue(a, "VAL" & sigla & i, Nothing)
@@ -142,13 +191,15 @@ Public Class StampaEtichetteTests
                 r.GetType().GetProperty(importatore.LstCampi.Find(AddressOf ProduzioneCfg.isQuantita).sKey).SetValue(r, qta(i).ToString(), Nothing)
                 righe.Add(r)
             Next
-            Assert.True(importatore.SalvaProduzione(righe, Nothing))
+            Assert.True(importatore.SalvaProduzione(righe, Nothing), String.Join(" / ", risposta.Testi))
             Dim idProduzione As Integer = CInt(righe(0).IDProduzione)
 
             Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
             util.Elabora(idProduzione)
-            log4net.LogManager.GetLogger("DIAG").Info("printpdf " & New stickerDBDataContext().PrintPDF.Count() & " dett " & New stickerDBDataContext().ProdDettaglio.Count() & " prod " & idProduzione)
-            Assert.True(New PrintManager().stampa(0, Nothing))
+            Dim stampante As New PrintManager()
+            Dim avvisi As New List(Of String)
+            AddHandler stampante.segnalazioniPresenti, Sub(l) avvisi.AddRange(l)
+            Assert.True(stampante.stampa(0, Nothing), String.Join(" / ", avvisi))
             Assert.Empty(risposta.Testi)
 
             Dim files As String() = Directory.GetFiles(Manager.CFGManager.PathPDF, "*.pdf", SearchOption.AllDirectories)
@@ -160,15 +211,14 @@ Public Class StampaEtichetteTests
                 Next
                 reader.Close()
             Next
-            Assert.Equal(3, pagine.Count)
-            log4net.LogManager.GetLogger("DIAG").Info(String.Join(" | ", pagine.Select(Function(t) String.Join(",", t))) & " " & String.Join(",", files))
+            ' Velvoro aggiunge il foglio pallet (modulo "A0", qui senza modello: pagina di avviso) a ogni pallet chiuso.
+            Assert.Equal(If(stabilimento = "Velvoro", 5, 3), pagine.Count)
             Assert.Equal(2, Enumerable.Count(pagine, Function(t) t.Contains(articoli(0).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "1")))
             Assert.Equal(1, Enumerable.Count(pagine, Function(t) t.Contains(articoli(1).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "2")))
         Finally
-            log4net.LogManager.GetLogger("DIAG").Info("msg " & String.Join(" || ", risposta.Testi))
-            risposta.Dispose()
             stickerManager.My.MySettings.Default("ProduzioneConfig") = "ConfigurationFiles\ProduzioneConfig.xml"
             Call New DranetroImportManager().settaNomeCampi()
+            risposta.Dispose()
             EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_Sytavio.sql"))
             Manager.CFGManager.caricaImpostazioni()
         End Try

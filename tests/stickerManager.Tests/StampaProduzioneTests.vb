@@ -28,12 +28,12 @@ Public Class StampaProduzioneTests
             Modulo = "Mod" & sfx
             ctx.Articolo.InsertOnSubmit(New Articolo With {.ChiaveArticolo = Articolo, .A083 = Modulo, .A051 = "01", .Stato = "OK", .UserIns = "test", .DataIns = Now})
             IDProduzione = 700000 + New Random().Next(99999)
-            Dim idRiga As Integer = ctx.ProdRiga.Select(Function(r) r.ID).ToList().DefaultIfEmpty(0).Max() + 1
-            Dim idDett As Integer = ctx.ProdDettaglio.Select(Function(r) r.ID).ToList().DefaultIfEmpty(0).Max() + 1
             For i As Integer = 0 To 1
-                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga + i, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "07", .R003 = "2024", .R004 = "01", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
-                ctx.ProdDettaglio.InsertOnSubmit(New ProdDettaglio With {.ID = idDett + i, .IDProduzioneRiga = idRiga + i, .D004 = "S" & sfx & i, .UserIns = "test", .DataIns = Now})
-                IDRighe.Add(idRiga + i)
+                ' Gli ID dai contatori, come in ProduzioneManager.import.
+                Dim idRiga As Integer = ctx.getContatore("ProdRiga")
+                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "07", .R003 = "2024", .R004 = "01", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
+                ctx.ProdDettaglio.InsertOnSubmit(New ProdDettaglio With {.ID = ctx.getContatore("ProdDettaglio"), .IDProduzioneRiga = idRiga, .D004 = "S" & sfx & i, .UserIns = "test", .DataIns = Now})
+                IDRighe.Add(idRiga)
             Next
             ctx.SubmitChanges()
 
@@ -240,5 +240,13 @@ Public Class StampaProduzioneTests
             File.Delete(rovinato)
             Directory.Delete(cartellaGestionale, True)
         End Using
+        ' La linea (anche quella reimportata dal pacchetto) e lo stabilimento gestionale del test non
+        ' restano agli altri test.
+        ctx = New stickerDBDataContext
+        ctx.GestioneLineeProd.DeleteAllOnSubmit(ctx.GestioneLineeProd.Where(Function(l) l.Linea = "01" AndAlso (l.Stabilimento = "4" OrElse l.Stabilimento = "04")))
+        ctx.SubmitChanges()
+        pdf = New ModuliPDFDataContext
+        pdf.GestionaleStabilimento.DeleteAllOnSubmit(pdf.GestionaleStabilimento.Where(Function(g) g.IDStabilimento = "04"))
+        pdf.SubmitChanges()
     End Sub
 End Class
