@@ -806,12 +806,18 @@ Namespace Janus.Windows.GridEX
             If src IsNot Nothing AndAlso Not TypeOf src Is IList AndAlso Not TypeOf src Is IListSource AndAlso TypeOf src Is IEnumerable Then
                 src = New BindingSource(src, "")
             End If
+            ' A BindingSource given another list (e.g. shared by several grids) rebinds the columns.
+            If TypeOf _source Is BindingSource Then RemoveHandler DirectCast(_source, BindingSource).DataSourceChanged, AddressOf Source_DataSourceChanged
+            If TypeOf src Is BindingSource Then AddHandler DirectCast(src, BindingSource).DataSourceChanged, AddressOf Source_DataSourceChanged
             _source = src
             _pendingNewIndex = -1
             _dirtyRows.Clear()
             _checkedRows.Clear()
             _busy = True
             Try
+                For Each c In RootTable.Columns
+                    SyncColumn(c)
+                Next
                 _grid.DataSource = src
             Finally
                 _busy = False
@@ -819,11 +825,19 @@ Namespace Janus.Windows.GridEX
             If src IsNot Nothing AndAlso RootTable.Columns.Count = 0 Then RetrieveStructure()
         End Sub
 
+        Private Sub Source_DataSourceChanged(sender As Object, e As EventArgs)
+            Rebind()
+        End Sub
+
+        ' Binds the inner grid again, each column to its property of the current list (if any).
         Private Sub Rebind()
             If _source Is Nothing Then Return
             _busy = True
             Try
                 _grid.DataSource = Nothing
+                For Each c In RootTable.Columns
+                    SyncColumn(c)
+                Next
                 _grid.DataSource = _source
             Finally
                 _busy = False
@@ -876,7 +890,7 @@ Namespace Janus.Windows.GridEX
             Dim d = col.DgvColumn
             d.Name = col.Key
             d.HeaderText = col.Caption
-            d.DataPropertyName = If(col.ActAsSelector, "", col.DataMember)
+            d.DataPropertyName = BoundMember(col)
             d.Visible = col.Visible
             d.Width = Math.Max(col.Width, 5)
             Dim [readOnly] = Not col.ActAsSelector AndAlso (col.EditType = EditType.NoEdit OrElse Not col.Selectable OrElse Not EditAllowed)
@@ -893,6 +907,14 @@ Namespace Janus.Windows.GridEX
                 combo.DisplayMember = If(col.ValueList.ReplaceValues, "Text", "Value")
             End If
         End Sub
+
+        ' The property a column shows: its DataMember, or "" (unbound) when the bound list lacks it.
+        Private Function BoundMember(col As GridEXColumn) As String
+            If col.ActAsSelector OrElse String.IsNullOrEmpty(col.DataMember) Then Return ""
+            If _source Is Nothing Then Return col.DataMember
+            Dim props = ListBindingHelper.GetListItemProperties(_source)
+            Return If(props.Count = 0 OrElse props.Find(col.DataMember, True) IsNot Nothing, col.DataMember, "")
+        End Function
 
         Friend Sub DropColumn(col As GridEXColumn)
             If col.DgvColumn IsNot Nothing AndAlso _grid.Columns.Contains(col.DgvColumn) Then _grid.Columns.Remove(col.DgvColumn)

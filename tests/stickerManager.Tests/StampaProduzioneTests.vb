@@ -87,11 +87,6 @@ Public Class StampaProduzioneTests
         grid.Row = riga.RowIndex
     End Sub
 
-    Private Shared Sub Elenca(ByVal f As frmStampaProduzione, ByVal p As Produzione)
-        If f.grdProduzioni.GetRows().Any(Function(r) CStr(r.Cells("IDProduzione").Value) = CStr(p.IDProduzione)) Then Exit Sub
-        f.BindingSource1.DataSource = New stickerDBDataContext().ProdRiga.Where(Function(r) r.IDProduzione = p.IDProduzione).Take(1).ToList()
-    End Sub
-
     <Fact>
     Public Sub StampaEdEsportaSequenza()
         Manager.CFGManager.caricaImpostazioni()
@@ -101,9 +96,6 @@ Public Class StampaProduzioneTests
 
         Using risposta As New RispostaMessaggio("Si"), avvisi As New RispostaSegnalazioni, f As New frmStampaProduzione
             f.Show()
-            ' Sotto Mono la griglia sostitutiva non mostra le colonne dell'elenco raggruppato della
-            ' finestra (tipo anonimo diverso dal layout): qui la produzione è elencata con la sua prima riga.
-            Elenca(f, p)
             ' Intera produzione: un'etichetta per dettaglio.
             Seleziona(f.grdProduzioni, "IDProduzione", p.IDProduzione)
             f.btnStampaSequenza.PerformClick()
@@ -123,7 +115,6 @@ Public Class StampaProduzioneTests
 
             ' Esporta sequenza: lo zip della produzione.
             f.btnProduzione.PerformClick()
-            Elenca(f, p)
             Seleziona(f.grdProduzioni, "IDProduzione", p.IDProduzione)
             f.btnEsportaSequenza.PerformClick()
             Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_005, risposta.Testo)
