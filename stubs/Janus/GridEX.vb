@@ -675,9 +675,13 @@ Namespace Janus.Windows.GridEX
         Public Property VisualStyleManager As VisualStyleManager
 
         ''' <summary>The current row (Nothing when there is none).</summary>
+        ''' <summary>The selected row, or else the row at the binding position (a list with rows always has one).</summary>
         Public ReadOnly Property CurrentRow As GridEXRow
             Get
-                Return If(_grid.CurrentRow Is Nothing, Nothing, New GridEXRow(Me, _grid.CurrentRow))
+                Dim r As DataGridViewRow = _grid.CurrentRow
+                Dim cm = CurrencyManager
+                If r Is Nothing AndAlso cm IsNot Nothing AndAlso cm.Position >= 0 AndAlso cm.Position < _grid.Rows.Count Then r = _grid.Rows(cm.Position)
+                Return If(r Is Nothing, Nothing, New GridEXRow(Me, r))
             End Get
         End Property
 
