@@ -1689,7 +1689,8 @@ END
 GO
 
 -- One row per print group of the user's PrintPDF rows: production, plant, year, week, line and
--- the format of the row's template (ModuliPDF found by the template column).
+-- the format of the row's template (ModuliPDF found by the template column; none and an empty
+-- format are one group, as getRigheGruppoStampaProduzione reads them).
 CREATE PROCEDURE [dbo].[getGruppiStampaProduzione]
     @IDUtente int,
     @IDProduzione int
@@ -1730,7 +1731,7 @@ BEGIN
     SET @eSettimana = N'CONVERT(nvarchar(200), ISNULL(' + @eSettimana + N', N''''))'
 
     SET @sql = N'SELECT P.IDUtente AS IDUtente, ' + @eProduzione + N' AS IDProduzione, ' + @eLinea + N' AS Linea, '
-             + @eStabilimento + N' AS Stabilimento, ' + @eAnno + N' AS Anno, ' + @eSettimana + N' AS Settimana, M.Formato AS Formato'
+             + @eStabilimento + N' AS Stabilimento, ' + @eAnno + N' AS Anno, ' + @eSettimana + N' AS Settimana, ISNULL(M.Formato, N'''') AS Formato'
              + N' FROM dbo.PrintPDF P LEFT JOIN dbo.ModuliPDF M ON M.Modulo = ' + @eModulo
              + N' WHERE 1 = 1'
     IF @IDUtente IS NOT NULL
@@ -1738,9 +1739,9 @@ BEGIN
     IF @IDProduzione IS NOT NULL
         SET @sql = @sql + N' AND ' + @eProduzione + N' = N''' + CONVERT(nvarchar(20), @IDProduzione) + N''''
     SET @sql = @sql + N' GROUP BY P.IDUtente, ' + @eProduzione + N', ' + @eLinea + N', ' + @eStabilimento + N', '
-             + @eAnno + N', ' + @eSettimana + N', M.Formato'
+             + @eAnno + N', ' + @eSettimana + N', ISNULL(M.Formato, N'''')'
              + N' ORDER BY P.IDUtente, ' + @eProduzione + N', ' + @eStabilimento + N', ' + @eAnno + N', '
-             + @eSettimana + N', ' + @eLinea + N', M.Formato'
+             + @eSettimana + N', ' + @eLinea + N', ISNULL(M.Formato, N'''')'
     EXEC(@sql)
 END
 GO
