@@ -443,6 +443,8 @@ Public Class frmImportazioneProduzione
 
                 If bStampa Then
                     Dim pManager As New PrintManager
+                    ' What the print reports (a group left out, a template not found) goes to the warnings window.
+                    AddHandler pManager.segnalazioniPresenti, AddressOf frmMain.segnalazioniPresenti
                     ' Any other TipoEsportazione value produces no output, yet the grid is still
                     ' cleared and the success message is shown.
                     Select Case Manager.CFGManager.TipoEsportazione

@@ -1146,6 +1146,11 @@ Namespace Janus.Windows.GridEX
 
         Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
             Dim col = RootTable.Columns.FirstOrDefault(Function(c) c.DgvColumn IsNot Nothing AndAlso c.DgvColumn.Index = e.ColumnIndex)
+            ' Mono's DataGridView never raises CellParsing: the text chosen in a ReplaceValues drop-down is stored as its value here.
+            If col IsNot Nothing AndAlso col.IsList AndAlso col.ValueList.ReplaceValues Then
+                Dim item = col.ValueList.Items.FirstOrDefault(Function(i) Object.Equals(i.Text, _grid(e.ColumnIndex, e.RowIndex).Value))
+                If item IsNot Nothing AndAlso Not Object.Equals(item.Value, item.Text) Then _grid(e.ColumnIndex, e.RowIndex).Value = item.Value
+            End If
             If col Is Nothing OrElse col.ActAsSelector OrElse e.RowIndex = _pendingNewIndex Then Return
             If Not Object.Equals(_grid(e.ColumnIndex, e.RowIndex).Value, _valueBeforeEdit) Then _dirtyRows.Add(e.RowIndex)
         End Sub
