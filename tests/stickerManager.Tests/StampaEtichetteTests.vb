@@ -213,6 +213,8 @@ Public Class StampaEtichetteTests
             Next
             ' Velvoro aggiunge il foglio pallet (modulo "A0", qui senza modello: pagina di avviso) a ogni pallet chiuso.
             Assert.Equal(If(stabilimento = "Velvoro", 5, 3), pagine.Count)
+            ' Una sola segnalazione per foglio pallet: ogni riga è stampata in un solo gruppo.
+            Assert.Equal(If(stabilimento = "Velvoro", 2, 0), avvisi.Count)
             Assert.Equal(2, Enumerable.Count(pagine, Function(t) t.Contains(articoli(0).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "1")))
             Assert.Equal(1, Enumerable.Count(pagine, Function(t) t.Contains(articoli(1).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "2")))
         Finally
