@@ -362,7 +362,8 @@ Partial Public Class EvdafenBaseUtil
 
         If path <> "" Then
 
-            image = iTextSharp.text.Image.GetInstance(path)
+            ' The full path: iTextSharp.LGPLv2.Core reads a relative name (PathFileImmagine "Immagini/") as a host.
+            image = iTextSharp.text.Image.GetInstance(System.IO.Path.GetFullPath(path))
 
             If Rotazione <> 0 Then
                 ' Rotation is applied before positioning and scaling, so the box is filled by the

@@ -393,7 +393,8 @@ Partial Public Class PelvonixBaseUtil
             End If
 
             If Not strImgPath = "" Then
-                imgPrint = iTextSharp.text.Image.GetInstance(strImgPath)
+                ' The full path: iTextSharp.LGPLv2.Core reads a relative name (PathFileImmagine "Immagini/") as a host.
+                imgPrint = iTextSharp.text.Image.GetInstance(System.IO.Path.GetFullPath(strImgPath))
                 If Rotazione <> 0 Then
                     imgPrint.RotationDegrees = Rotazione
                 End If

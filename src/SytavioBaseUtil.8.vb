@@ -16,7 +16,8 @@ Partial Public Class SytavioBaseUtil
     ''' </summary>
     Private Sub InserisciImmagine(ByRef appFrame As PdfContentByte, ByVal strImmagine As String, ByVal intSinistra As Integer, ByVal intSotto As Integer, ByVal intLarghezza As Integer, ByVal intAltezza As Integer, ByVal blnScalaImmagine As Boolean)
         If System.IO.File.Exists(strImmagine) Then
-            Dim itxImmagine As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(strImmagine)
+            ' The full path: iTextSharp.LGPLv2.Core reads a relative name (PathFileImmagine "Immagini/") as a host.
+            Dim itxImmagine As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(System.IO.Path.GetFullPath(strImmagine))
 
             itxImmagine.SetAbsolutePosition(intSinistra * appFattore, intSotto * appFattore)
             ' ScaleToFit keeps the aspect ratio inside the box, while ScaleAbsolute stretches the

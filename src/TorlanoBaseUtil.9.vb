@@ -111,7 +111,8 @@ Partial Public Class TorlanoBaseUtil
 
         ' A missing image file is skipped silently and draws nothing.
         If File.Exists(strImmagine) Then
-            img = iTextSharp.text.Image.GetInstance(strImmagine)
+            ' The full path: iTextSharp.LGPLv2.Core reads a relative name (PathFileImmagine "Immagini/") as a host.
+            img = iTextSharp.text.Image.GetInstance(System.IO.Path.GetFullPath(strImmagine))
             ' The position is the image's bottom-left corner, scaled by appFattore like the text
             ' coordinates.
             img.SetAbsolutePosition(intSinistra * appFattore, intSotto * appFattore)

@@ -282,7 +282,8 @@ Partial Public Class VelvoroBaseUtil
                 ' exception.
                 If File.Exists(strImmagine) Then
 
-                    Dim jpg As Image = iTextSharp.text.Image.GetInstance(strImmagine)
+                    ' The full path: iTextSharp.LGPLv2.Core reads a relative name (PathFileImmagine "Immagini/") as a host.
+                    Dim jpg As Image = iTextSharp.text.Image.GetInstance(Path.GetFullPath(strImmagine))
                     'Posizionamento Assoluto dell'immagine
                     jpg.SetAbsolutePosition((intSinistra + 0) * appFattore, (intSotto + 0) * appFattore)
                     'Dimensione dell'immagine
