@@ -1,6 +1,6 @@
 -- EtichettePrintPDF_Torlano.sql: the PrintPDF label roles (TraduzioneCampo, table PrintPDF, base language
 -- 1040_it-IT) for plant class TorlanoBaseUtil (preset 3). Its map writes P042 = R004, P043 = R005, P044 = R003, P045 = IDProduzione,
--- P046/P047 = row/detail ID, P049 = ChiaveArticolo; it computes P040 (template), P041 (plant) and P096 (kit).
+-- P046/P047 = row/detail ID, P049 = ChiaveArticolo; it computes P040 (template), P041 (plant), P096 (kit) and P115 (the image file PostElabora draws, when A051 is set).
 -- These are the columns PrintManager's ERP export reads as P040, P044, P045 and P096.
 -- Only PrintPDF columns with a label are filled by BaseUtil.Elabora; the printing code finds each role's
 -- column by its default label (CFGManager lblXxx settings). Run on StickerDB when that plant's preset
@@ -23,6 +23,7 @@ INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'P
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P002', N'1040_it-IT', N'Articolo A003')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P005', N'1040_it-IT', N'Articolo A009')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P057', N'1040_it-IT', N'Matricola')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P115', N'1040_it-IT', N'Immagine Inmetro Ncc')
 GO
 
 INSERT INTO dbo.CategoriaCampo (Tabella, CampoInterno) SELECT Tabella, Campo FROM dbo.TraduzioneCampo WHERE Tabella = N'PrintPDF' AND Lingua = N'1040_it-IT'
