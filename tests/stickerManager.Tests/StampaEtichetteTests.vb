@@ -7,7 +7,8 @@ Imports iTextSharp.text.pdf
 ''' Nuova produzione e sue etichette, per ciascuno dei cinque stabilimenti (preset di frmImpostazioni):
 ''' etichette PrintPDF dello stabilimento (src/Database/Etichette), due articoli con quantità 2 e 1
 ''' salvati con SalvaProduzione, BaseUtil.Elabora, PrintManager.stampa; nel PDF della cartella di
-''' produzione una pagina per pezzo con il codice dell'articolo nel campo mappato.
+''' produzione una pagina per pezzo con il codice dell'articolo nel campo mappato (Torlano: e l'immagine
+''' che l'articolo sceglie, letta dalla cartella immagini relativa).
 ''' </summary>
 <Collection("db")>
 Public Class StampaEtichetteTests
@@ -120,6 +121,18 @@ Public Class StampaEtichetteTests
         Next
     End Sub
 
+    ''' <summary>Le immagini disegnate, anche dentro gli XObject annidati (pagina importata, campi appiattiti).</summary>
+    Private Shared Function ContaImmagini(ByVal risorse As PdfDictionary) As Integer
+        Dim xobj As PdfDictionary = If(risorse Is Nothing, Nothing, CType(PdfReader.GetPdfObject(risorse.Get(PdfName.Xobject)), PdfDictionary))
+        If xobj Is Nothing Then Return 0
+        Dim n As Integer = 0
+        For Each k As PdfName In xobj.Keys
+            Dim s = CType(PdfReader.GetPdfObject(xobj.Get(k)), PdfDictionary)
+            n += If(PdfName.Image.Equals(s.Get(PdfName.Subtype)), 1, ContaImmagini(CType(PdfReader.GetPdfObject(s.Get(PdfName.Resources)), PdfDictionary)))
+        Next
+        Return n
+    End Function
+
     Private Shared Function TestiPagina(ByVal reader As PdfReader, ByVal pagina As Integer) As List(Of String)
         Dim elenco As New List(Of String)
         LeggiTesti(reader.GetPageContent(pagina), CType(PdfReader.GetPdfObject(reader.GetPageN(pagina).Get(PdfName.Resources)), PdfDictionary), elenco)
@@ -172,6 +185,8 @@ Public Class StampaEtichetteTests
                     a.GetType().GetProperty(c).SetValue(a, nomeModulo, Nothing)
                 Next
                 a.GetType().GetProperty(campoValore).SetValue(a, "VAL" & sigla & i, Nothing)
+                ' Torlano: A051 pieno sceglie l'immagine Inmetro_Ncc.png della cartella immagini (relativa).
+                If stabilimento = "Torlano" AndAlso i = 1 Then a.A051 = "NCC"
                 db.Articolo.InsertOnSubmit(a)
                 articoli.Add(a)
             Next
@@ -196,6 +211,10 @@ Public Class StampaEtichetteTests
 
             Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
             util.Elabora(idProduzione)
+            Directory.CreateDirectory(Manager.CFGManager.PathFileImmagine)
+            Using img As New System.Drawing.Bitmap(8, 8)
+                img.Save(Path.Combine(Manager.CFGManager.PathFileImmagine, "Inmetro_Ncc.png"), System.Drawing.Imaging.ImageFormat.Png)
+            End Using
             Dim stampante As New PrintManager()
             Dim avvisi As New List(Of String)
             AddHandler stampante.segnalazioniPresenti, Sub(l) avvisi.AddRange(l)
@@ -204,10 +223,12 @@ Public Class StampaEtichetteTests
 
             Dim files As String() = Directory.GetFiles(Manager.CFGManager.PathPDF, "*.pdf", SearchOption.AllDirectories)
             Dim pagine As New List(Of List(Of String))
+            Dim pagineConImmagine As Integer = 0
             For Each f As String In files
                 Dim reader As New PdfReader(f)
                 For p As Integer = 1 To reader.NumberOfPages
                     pagine.Add(TestiPagina(reader, p))
+                    If ContaImmagini(CType(PdfReader.GetPdfObject(reader.GetPageN(p).Get(PdfName.Resources)), PdfDictionary)) > 0 Then pagineConImmagine += 1
                 Next
                 reader.Close()
             Next
@@ -215,6 +236,7 @@ Public Class StampaEtichetteTests
             Assert.Equal(If(stabilimento = "Velvoro", 5, 3), pagine.Count)
             ' Una sola segnalazione per foglio pallet: ogni riga è stampata in un solo gruppo.
             Assert.Equal(If(stabilimento = "Velvoro", 2, 0), avvisi.Count)
+            Assert.Equal(If(stabilimento = "Torlano", 2, 0), pagineConImmagine)
             Assert.Equal(2, Enumerable.Count(pagine, Function(t) t.Contains(articoli(0).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "1")))
             Assert.Equal(1, Enumerable.Count(pagine, Function(t) t.Contains(articoli(1).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "2")))
         Finally
