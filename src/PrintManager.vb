@@ -147,12 +147,12 @@ Partial Public Class PrintManager
                                                         CDec(myReader("IDProd")), _
                                                         CDec(myReader("IDElemento")), _
                                                         CDec(myReader("Sequenza")), _
-                                                        myReader("Linea"), _
-                                                        myReader("PNC"), _
-                                                        myReader("Scatto"), _
-                                                        myReader("Anno"), _
-                                                        myReader("Settimana"), _
-                                                        myReader("Matricola")))
+                                                        myReader("Linea").ToString, _
+                                                        myReader("PNC").ToString, _
+                                                        myReader("Scatto").ToString, _
+                                                        myReader("Anno").ToString, _
+                                                        myReader("Settimana").ToString, _
+                                                        myReader("Matricola").ToString))
                 End While
                 myReader.Close()
                 myconn.Close()
