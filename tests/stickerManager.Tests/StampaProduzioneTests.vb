@@ -29,9 +29,9 @@ Public Class StampaProduzioneTests
             ctx.Articolo.InsertOnSubmit(New Articolo With {.ChiaveArticolo = Articolo, .A083 = Modulo, .A051 = "01", .Stato = "OK", .UserIns = "test", .DataIns = Now})
             IDProduzione = 700000 + New Random().Next(99999)
             For i As Integer = 0 To 1
-                ' Gli ID dai contatori, come in ProduzioneManager.import.
+                ' Gli ID dai contatori, come in ProduzioneManager.import; la linea (R004 per lo stabilimento 01) resta vuota.
                 Dim idRiga As Integer = ctx.getContatore("ProdRiga")
-                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "07", .R003 = "2024", .R004 = "01", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
+                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "07", .R003 = "2024", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
                 ctx.ProdDettaglio.InsertOnSubmit(New ProdDettaglio With {.ID = ctx.getContatore("ProdDettaglio"), .IDProduzioneRiga = idRiga, .D004 = "S" & sfx & i, .UserIns = "test", .DataIns = Now})
                 IDRighe.Add(idRiga)
             Next
