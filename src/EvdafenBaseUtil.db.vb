@@ -1,6 +1,3 @@
-' Written for this project: the filter holder that EvdafenBaseUtil.5.vb names `db` (missing from the
-' first commit), shaped from its use there.
-
 Partial Public Class EvdafenBaseUtil
 
     ''' <summary>

@@ -1,5 +1,4 @@
-' Written for this project: the zip helpers that the production export and import call (missing from
-' the first commit), made from their callers in PrintManager.2.vb and PrintManager.3.vb; SharpZipLib.
+' The zip helpers that the production export and import call; SharpZipLib does the work.
 Imports System.IO
 Imports ICSharpCode.SharpZipLib.Zip
 

@@ -1,5 +1,4 @@
-' Written for this project: the table adapter frmGestioneKit uses for StickerDB_ForniDataSet.GestionaleKit
-' (the generated adapter was missing from the first commit), in the style of a generated one, short.
+' The table adapter frmGestioneKit uses for StickerDB_ForniDataSet.GestionaleKit.
 Imports System.Data.SqlClient
 
 Namespace StickerDB_ForniDataSetTableAdapters

@@ -1,5 +1,4 @@
-' Written for this project: the label-template (ModuliPDF) helper that the printing code calls (missing
-' from the first commit), made from its callers: PrintManager.5/.8, PrintManagerVelvoro, SytavioBaseUtil.8.
+' The label-template (ModuliPDF) helper that the printing code calls.
 Imports System.IO
 Imports iTextSharp.text
 Imports iTextSharp.text.pdf

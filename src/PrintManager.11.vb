@@ -1,7 +1,4 @@
-' Written for this project: the members of PrintManager that its other pieces call and the first
-' commit lacks (constructor, stampaRigheProduzione, attachment loading and FTP download), made from
-' their callers in PrintManager.vb/.2/.5/.6/.7/.8/.9 and from PrintManagerVelvoro, the model of
-' the print.
+' PrintManager's constructor, stampaRigheProduzione, attachment loading and FTP download.
 Imports System.IO
 Imports iTextSharp.text.pdf
 Imports stickerManager.Manager

@@ -37,9 +37,7 @@ Partial Public Class PrintManager
             Dim campoLinea As String = GetCampoProprieta(stickerManager.Manager.CFGManager.lblLinea, stickerManager.Manager.CFGManager.LinguaBase)
 
             ' A line row holds only plant, line and stampaSchemi: rows and lines are matched on the line
-            ' column (campoLinea), and the parent key is the row's (campoChiaveArticoloPadre). Mended:
-            ' read as idElemento/IDElemento, CodiceLineaProduzione and ChiaveArticoloPadre, names neither
-            ' PrintPDF nor getGestioneLineeProdResult has.
+            ' column (campoLinea), and the parent key is the row's (campoChiaveArticoloPadre).
             Dim codiciLinea As String = String.Join(",", gesLineeProduzione.Where(Function(x) righeProduzione.Select(Function(z) CStr(z.GetType.GetProperty(campoLinea).GetValue(z, Nothing))).Contains(x.Linea)).Select(Function(x) x.Linea).ToArray)
             ' Parent keys of the production rows on the production's lines. The list can hold
             ' duplicates and is used only for membership tests.
@@ -47,15 +45,13 @@ Partial Public Class PrintManager
 
 
             'determino la lista degli articoli esportati per i quali ricercare gli allegati
-            ' The article key is the column campoChiaveArticolo (was read as ChiaveArticolo, which PrintPDF does not have).
+            ' The article key is the column campoChiaveArticolo.
             Dim chiaviArticoloProduzione As List(Of String) = righeProduzione.Select(Function(x) CStr(x.GetType.GetProperty(campoChiaveArticolo).GetValue(x, Nothing))).Distinct.ToList
 
             'ricerco gli allegati ass. agli articoli in produzione
             Dim righeAllegatiArticolo As List(Of Allegati) = (From a In mydataContext.Allegati Where chiaviArticoloProduzione.Distinct.Contains(a.ChiaveArticolo) And a.TipoDoc = CFGManager.allegatoSchemaElettrici Select a).ToList
 
             'ricerco gli allegati ass. agli articoli padre da cui vengono prodotti gli articoli in produzione.
-            ' Mended: this took the rows' own keys, so the test below (keys that are also parents) left
-            ' the parents' attachments out; it takes the parent keys, as the comment above says.
             Dim codiciArticoliProduzione As List(Of String) = righeProduzione.Where(Function(m) codiciArticoliPadri.Contains(CStr(m.GetType.GetProperty(campoChiaveArticoloPadre).GetValue(m, Nothing)))).Select(Function(n) CStr(n.GetType.GetProperty(campoChiaveArticoloPadre).GetValue(n, Nothing))).Distinct.ToList
             'determino gli articoli padre da cui sono prodotti gli articolo in produzione
             Dim codiciArticoliSoggettoAllegati As List(Of String) = codiciArticoliProduzione.Where(Function(m) codiciArticoliPadri.Contains(m)).Select(Function(n) n).Distinct.ToList

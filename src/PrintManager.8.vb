@@ -33,7 +33,7 @@ Partial Public Class PrintManager
             Dim lblModulo As String = GetCampoProprieta(Manager.CFGManager.lblModulo, Manager.CFGManager.LinguaBase)
             ' Each distinct module is loaded and exported once, however many production rows use
             ' it.
-            ' The module name is the PrintPDF column named by lblModulo (was read as ModuloPDF, which PrintPDF does not have).
+            ' The module name is the PrintPDF column named by lblModulo.
             Dim lstModuliID As List(Of String) = (From r In righeProduzione Select CStr(r.GetType.GetProperty(lblModulo).GetValue(r, Nothing))).Distinct.ToList
             Dim mgrModuli As New PDFManager
             For Each modID In lstModuliID

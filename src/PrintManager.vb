@@ -187,7 +187,7 @@ Partial Public Class PrintManager
     Public Function setGestioneStampaPerLinea(ByVal nuovaGestioneLinee As System.Collections.Generic.List(Of getGestioneLineeProdResult)) As Boolean Implements IPrintAction.setGestioneStampaPerLinea
         Try
             gesLineeProduzione = nuovaGestioneLinee
-            ' The line's print setting is stored as stampaSchemi (was read as StampaPDF, a name the row does not have).
+            ' The line's print setting is stored as stampaSchemi.
             stampaAllegatiPerLinee = (From giv In gesLineeProduzione Where giv.stampaSchemi = True Select giv.Linea).ToList
 
             Return True
@@ -459,8 +459,8 @@ Partial Public Class PrintManager
                     actArt = ArticoloManager.findArticoloByCodice(strCodice)
                     ' A parent article is printed only when the article record has no Note3 text,
                     ' or when it has Note3 text and is not Speciale.
-                    ' Mended: with no Note3 column configured (LblNote3 empty, the default) cNote3 is
-                    ' Nothing and GetProperty(Nothing) threw; such an article has no Note3 text.
+                    ' With no Note3 column configured (LblNote3 empty, the default) the article has no
+                    ' Note3 text.
                     If actArt IsNot Nothing AndAlso cNote3 IsNot Nothing AndAlso
                         CStr(actArt.GetType.GetProperty(cNote3).GetValue(actArt, Nothing)).Trim <> "" Then
                         stampa = Not actArt.Speciale

@@ -123,7 +123,6 @@ Public Class PrintManagerVelvoro
                 ' The list is materialized so the filter below runs in memory on the projected
                 ' values.
                 Dim ListaGruppi = ProdGrouped.ToList()
-                ' Mended: the filter compared IDProduzione with itself, so every production matched.
                 Dim prodFiltrata = ListaGruppi.Where(Function(p) p.IDProduzione = IDProduzione)
                 IDStabilimento = prodFiltrata.Select(Function(p) p.Stabilimento).FirstOrDefault
             End If
@@ -532,7 +531,6 @@ Public Class PrintManagerVelvoro
 
                     ''PASSO 1: legge il nome del modulo dalla proprieta cModulo della riga di stampa
                     ModuloCaricatoNome = Riga.GetType.GetProperty(cModulo).GetValue(Riga, Nothing)
-                    ' Mended: the article was read from righeProd(0), so every row kept the first row's template copy.
                     ModuloCaricatoArticolo = Riga.GetType.GetProperty(cArticolo).GetValue(Riga, Nothing)
 
                     If CFGManager.Debug Then
@@ -716,7 +714,7 @@ Public Class PrintManagerVelvoro
                             Else
                                 Dim strCodice As String = Riga.GetType.GetProperty(cArticolo).GetValue(Riga, Nothing)
                                 Dim objArticolo As Articolo = ArticoloManager.findArticoloByCodice(strCodice)
-                                ' Mended: with no Note3 column configured (LblNote3 empty) cNote3 is Nothing and GetProperty(Nothing) threw.
+                                ' With no Note3 column configured (LblNote3 empty) the article has no Note3 text.
                                 If Not objArticolo Is Nothing AndAlso cNote3 IsNot Nothing AndAlso Not CType(objArticolo.GetType.GetProperty(cNote3).GetValue(objArticolo, Nothing), String).Trim = "" Then
                                     ArticoloSpeciale = Not objArticolo.Speciale
                                 Else
@@ -857,8 +855,7 @@ Public Class PrintManagerVelvoro
             Return False
         Finally
             ''lancio evento di fine stampa
-            ' Mended: this called stampa(), printing the whole production again after the script;
-            ' it reports the script's own outcome.
+            ' The script's own outcome is reported.
             If scriptSQL Then RaiseEvent stampaTerminata()
             ''lancio evento verifica finale
             If lstSegnalazioni.Count > 0 Then

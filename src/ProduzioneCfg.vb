@@ -1,6 +1,5 @@
-' Written for this project: the production-row field list the import managers and production forms
-' read (missing from the first commit), made from its callers. The file that My.Settings.ProduzioneConfig
-' names holds one <Campo/> per field, in the order that numbers the ProdRiga columns R001, R002, ...
+' The production-row field list the import managers and production forms read. The file that
+' My.Settings.ProduzioneConfig names holds one <Campo/> per field, in the order that numbers the ProdRiga columns R001, R002, ...
 
 ''' <summary>
 ''' Reads the field list of a production row:

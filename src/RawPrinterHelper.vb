@@ -1,5 +1,4 @@
-' Written for this project: the raw-printing helper that PrintManager.8.vb (EsportaRiepilogativo) calls
-' (missing from the first commit). Here the system spooler is CUPS, reached through its lp command.
+' The raw-printing helper that EsportaRiepilogativo calls. Here the system spooler is CUPS, reached through its lp command.
 
 ''' <summary>
 ''' Sends a file's bytes unchanged (e.g. ZPL for a label printer) to a named print queue.

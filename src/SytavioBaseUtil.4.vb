@@ -58,8 +58,6 @@ Partial Public Class SytavioBaseUtil
                          Order By rig.ID
                          Select est).ToList()
 
-        ' Mended: Elabora ran before the two lists above were loaded, so it read the articles and
-        ' extensions of the previous call (or none).
         Elabora(prodDettaglioSelezionato, NumeroImportazione)
     End Sub
 

@@ -1,6 +1,3 @@
-' Written for this project: the members of SytavioBaseUtil that its other pieces call and the first
-' commit lacks, made from those callers and from the same-named members of the other plants'
-' BaseUtil classes (Evdafen, Torlano, Velvoro, Pelvonix).
 Imports stickerManager.Manager
 
 Partial Public Class SytavioBaseUtil

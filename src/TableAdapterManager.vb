@@ -1,5 +1,4 @@
-' Written for this project: the table adapter manager that frmGestioneKit's designer sets up for
-' StickerDB_ForniDataSet (missing from the first commit), with the members the designer sets.
+' The table adapter manager that frmGestioneKit's designer sets up for StickerDB_ForniDataSet.
 
 Namespace StickerDB_ForniDataSetTableAdapters
 

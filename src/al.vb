@@ -1,5 +1,5 @@
-' Written for this project: the code/description pair that frmLingua binds its language list to
-' (missing from the first commit); it is built inside a LINQ to SQL projection.
+' The code/description pair that frmLingua binds its language list to; it is built inside a
+' LINQ to SQL projection.
 
 ''' <summary>A value (Codice) with the text shown for it (Descrizione), for list controls.</summary>
 Public Class al(Of T1, T2)

@@ -1,5 +1,5 @@
-' Written for this project: the values of PrintImmagine.Scala (missing from the first commit), as
-' PelvonixBaseUtil.7.vb and EvdafenBaseUtil.7.vb read them: 1 keeps the image's proportions.
+' The values of PrintImmagine.Scala, as the plants' image drawing reads them: 1 keeps the
+' image's proportions.
 
 ''' <summary>How an image or barcode is fitted into its PrintImmagine box.</summary>
 Public Enum eScala As Integer

@@ -400,7 +400,7 @@ Public Class frmImportazioneProduzione
     Public Sub showNuovaProduzione()
 
         btnNuovaRiga.Visible = True
-        ' Mended: a row needs the template row of btnNuovaProduzione (prodModello), so Nuova riga waits for it.
+        ' A row needs the template row of btnNuovaProduzione (prodModello), so Nuova riga waits for it.
         btnNuovaRiga.Enabled = False
         btnNuovaProduzione.Visible = True
         btnImporta.Visible = False

@@ -1,5 +1,4 @@
-' Written for this project: the FTP client that the production export calls (missing from the first
-' commit), made from its caller in PrintManager.3.vb (EsportaFileZip); FtpWebRequest does the transfer.
+' The FTP client that the production export (EsportaFileZip) calls; FtpWebRequest does the transfer.
 Imports System.IO
 Imports System.Net
 

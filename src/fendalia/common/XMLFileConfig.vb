@@ -1,5 +1,4 @@
-' Written for this project: the settings file reader/writer that CFGManager calls (missing from the
-' first commit), made from its callers. The file holds one <add key="..." value="..."/> per setting.
+' The settings file reader/writer that CFGManager calls. The file holds one <add key="..." value="..."/> per setting.
 Imports System.IO
 
 Namespace fendalia.common
