@@ -14,4 +14,7 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then
 fi
 cd src/bin/Debug/net48
 export MONO_IOMAP=all
-if [ -z "${DISPLAY:-}" ]; then xvfb-run -a mono stickerManager.exe "$@"; else mono stickerManager.exe "$@"; fi
+# A language change restarts the program as a new process: the script waits for that one too, so
+# the SQL Server stand-in (and Xvfb) stay up while it runs.
+run='mono stickerManager.exe "$@"; while pgrep -f "^\S*mono \S*stickerManager\.exe" >/dev/null; do sleep 1; done'
+if [ -z "${DISPLAY:-}" ]; then xvfb-run -a bash -c "$run" bash "$@"; else bash -c "$run" bash "$@"; fi

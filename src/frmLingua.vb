@@ -55,8 +55,9 @@ Public Class frmLingua
 
     Private Sub btnSalva_Click(sender As System.Object, e As System.EventArgs) Handles btnSalva.Click
         ' Only this thread's UI culture was changed, so a restart is needed for the whole
-        ' application to start again under the new language.
-        If salvaLingua() Then Application.Restart()
+        ' application to start again under the new language: the main window restarts it once this
+        ' dialog has closed with OK.
+        If salvaLingua() Then Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>Asks, then makes the chosen language the active one; True when it was switched.</summary>

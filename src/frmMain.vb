@@ -98,7 +98,7 @@ Public Class frmMain
             Case "GestioneLingua"
 
                 Cursor.Current = Cursors.WaitCursor
-                frmLingua.ShowDialog()
+                If frmLingua.ShowDialog() = DialogResult.OK Then Application.Restart()
                 Cursor.Current = Cursors.Default
 
             Case "ContatoreMatricole"

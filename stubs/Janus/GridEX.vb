@@ -886,10 +886,12 @@ Namespace Janus.Windows.GridEX
             If index < 0 Then Return
             Dim wanted As Type = If(col.IsCheckBox, GetType(DataGridViewCheckBoxColumn),
                                     If(col.IsList, GetType(DataGridViewComboBoxColumn), GetType(DataGridViewTextBoxColumn)))
+            Dim replaced As Boolean = False
             If col.DgvColumn Is Nothing OrElse col.DgvColumn.GetType() IsNot wanted Then
                 DropColumn(col)
                 col.DgvColumn = DirectCast(Activator.CreateInstance(wanted), DataGridViewColumn)
                 _grid.Columns.Insert(Math.Min(index, _grid.Columns.Count), col.DgvColumn)
+                replaced = True
             End If
             Dim d = col.DgvColumn
             d.Name = col.Key
@@ -910,6 +912,8 @@ Namespace Janus.Windows.GridEX
                 combo.ValueMember = "Value"
                 combo.DisplayMember = If(col.ValueList.ReplaceValues, "Text", "Value")
             End If
+            ' Mono's DataGridView leaves a column added to a bound grid empty: the rows are bound again.
+            If replaced AndAlso Not _busy AndAlso _grid.DataSource IsNot Nothing Then Rebind()
         End Sub
 
         ' The property a column shows: its DataMember, or "" (unbound) when the bound list lacks it.

@@ -1,9 +1,12 @@
 Imports System.IO
+Imports System.Windows.Forms
+Imports Janus.Windows.ExplorerBar
 
 ''' <summary>
-''' frmMsgBox.MostraMessaggio's answer as frmLingua's Salva uses it: No changes nothing; Si changes
-''' the active language and tells the user, then Application.Restart would start the process again.
-''' The test stops it there: Restart reads the working folder first, and the test has deleted it.
+''' Strumenti > Lingua del programma come da frmMain: frmLingua chiede con frmMsgBox.MostraMessaggio;
+''' No non cambia nulla; Si cambia la lingua attiva, lo dice e chiude la finestra, poi frmMain chiama
+''' Application.Restart, che il test ferma lì: Restart legge prima la cartella di lavoro, che il test
+''' ha cancellato.
 ''' </summary>
 <Collection("db")>
 Public Class DialoghiTests
@@ -11,13 +14,30 @@ Public Class DialoghiTests
     <Fact>
     Public Sub CambioLinguaChiestoConSiNo()
         Dim culturaUI As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
-        Using f As New frmLingua
-            f.Show()
-            f.cmbLingue.SelectedValue = "1033_en-US"
+        Dim errore As Exception = Nothing
+        Using principale As New frmMain, timer As New Timer With {.Interval = 150}
+            principale.Show()
+            ' Nella finestra aperta dal menu: inglese, Salva, poi Esci se la finestra è ancora aperta.
+            AddHandler timer.Tick, Sub()
+                                       Dim f As frmLingua = Application.OpenForms.OfType(Of frmLingua)().FirstOrDefault(Function(x) x.Visible)
+                                       If f Is Nothing Then Return
+                                       timer.Stop()
+                                       Try
+                                           f.cmbLingue.SelectedValue = "1033_en-US"
+                                           f.btnSalva.PerformClick()
+                                       Catch ex As Exception
+                                           errore = ex
+                                       End Try
+                                       If f.Visible Then f.btnEsci.PerformClick()
+                                       timer.Start()
+                                   End Sub
+            timer.Start()
+            Dim voce = principale.GetType().GetMethod("BarraMenu_ItemClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim apri As Action = Sub() voce.Invoke(principale, New Object() {principale.BarraMenu, New ItemEventArgs(New ExplorerBarItem With {.Key = "GestioneLingua"})})
 
             Using risposta As New RispostaMessaggio("No")
-                f.btnSalva.PerformClick()
-                Assert.Equal(New String() {stickerManager.My.Resources.LocalizedStrings.frmLingua_001 & f.cmbLingue.Text & "?"}, risposta.Testi.ToArray())
+                apri()
+                Assert.Equal(New String() {stickerManager.My.Resources.LocalizedStrings.frmLingua_001 & "English?"}, risposta.Testi.ToArray())
             End Using
             Assert.Equal("1040_it-IT", LocalizationManager.leggiChiaveLinguaBase())
 
@@ -28,7 +48,10 @@ Public Class DialoghiTests
                     Directory.CreateDirectory(vuota)
                     Environment.CurrentDirectory = vuota
                     Directory.Delete(vuota)
-                    Assert.ThrowsAny(Of Exception)(Sub() f.btnSalva.PerformClick())
+                    ' Il riavvio parte da frmMain, a finestra della lingua chiusa.
+                    Assert.ThrowsAny(Of Exception)(apri)
+                    Assert.Null(errore)
+                    Assert.Empty(Application.OpenForms.OfType(Of frmLingua)().Where(Function(x) x.Visible))
                     Assert.Equal(2, risposta.Testi.Count)
                     Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmLingua_002, risposta.Testo)
                 End Using
@@ -39,6 +62,7 @@ Public Class DialoghiTests
                 LocalizationManager.cambiaLinguaBase(1040)
                 Threading.Thread.CurrentThread.CurrentUICulture = culturaUI
             End Try
+            principale.Close()
         End Using
         Assert.Equal("1040_it-IT", LocalizationManager.leggiChiaveLinguaBase())
     End Sub

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports stickerManager.fendalia.common
 
 ''' <summary>
-''' frmDesvar: una descrizione in due lingue salvata e riletta per lingua con DesvarManager.nuovo e
+''' frmDesvar: all'apertura le righe con la loro lingua; una descrizione in due lingue salvata e riletta per lingua con DesvarManager.nuovo e
 ''' leggi come li chiama la finestra; la modifica di una lingua tocca solo quella riga; Chiave o
 ''' Codice vuoti vengono rifiutati.
 ''' </summary>
@@ -17,6 +17,8 @@ Public Class frmDesvarTests
 
         Using risposta As New RispostaMessaggio("OK"), f As New frmDesvar
             f.Show()
+            ' All'apertura ogni riga ha già la sua lingua, che la colonna mostra con il nome.
+            Assert.All(f.grdDesvar.GetRows(), Sub(r) Assert.False(String.IsNullOrEmpty(CStr(r.Cells("Lingua").Value))))
             f.txtChiave.Text = chiave
             f.txtCodice.Text = "ROSSO"
             f.cmbLingua.SelectedValue = "1040_it-IT"
