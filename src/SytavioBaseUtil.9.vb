@@ -24,7 +24,7 @@ Partial Public Class SytavioBaseUtil
 
     ''' <summary>
     ''' The value of a PrintPDF field that the map leaves to computation, or Nothing to keep the
-    ''' current one. Sytavio's map fills every role but the plant number and the week, so these are
+    ''' current one. Sytavio's map fills every role but the plant number and the year, so these are
     ''' recognised by their label (the role), whichever column carries it. Both are row-level
     ''' values, so further pieces of the same article (blnElaboraSoloDettaglio) keep the cloned one.
     ''' </summary>
@@ -35,8 +35,8 @@ Partial Public Class SytavioBaseUtil
                 Select Case appCampo.Descrizione
                     Case CFGManager.lblStabilimento
                         valore = CFGManager.CodStabilimento
-                    Case CFGManager.lblSettimana
-                        valore = Settimana(appProdDettaglio)
+                    Case CFGManager.lblAnno
+                        valore = Anno(appProdDettaglio)
                 End Select
             End If
             Return valore
@@ -48,16 +48,14 @@ Partial Public Class SytavioBaseUtil
     End Function
 
     ''' <summary>
-    ''' The production week of the row: the ProdRiga column labelled lblSettimana, two digits when
-    ''' numeric (7 gives "07"); Nothing when no ProdRiga column has that label.
+    ''' The production year of the row: the ProdRiga column labelled lblAnno; Nothing when no ProdRiga
+    ''' column has that label.
     ''' </summary>
-    Private Function Settimana(ByRef appProdDettaglio As ProdDettaglio) As String
+    Private Function Anno(ByRef appProdDettaglio As ProdDettaglio) As String
         Dim campo As String = Nothing
-        PDFdataContext.getCampoTraduzione("ProdRiga", CFGManager.lblSettimana, CFGManager.LinguaBase, campo)
+        PDFdataContext.getCampoTraduzione("ProdRiga", CFGManager.lblAnno, CFGManager.LinguaBase, campo)
         If campo Is Nothing Then Return Nothing
-        Dim valore As String = getValore(appProdDettaglio.ProdRiga, campo)
-        If IsNumeric(valore) Then Return CInt(valore).ToString("00")
-        Return valore
+        Return getValore(appProdDettaglio.ProdRiga, campo)
     End Function
 
     ''' <summary>

@@ -106,7 +106,7 @@ Public Class VelvoroNuovaRigaProduzioneImpl
                         ' 103..100, pallet 2 gets 107..104 and pallet 3 gets 109 and 108, and
                         ' the last box of each is flagged full.
                         If intCntPallet - ((intDettaglioRiga - 1) * secondoPallet) = 0 Then
-                            If secondoPallet > 2 OrElse (nI = intQuantita - 1) Then
+                            If secondoPallet > 1 OrElse (nI = intQuantita - 1) Then
                                 cProdD.D003 = "1" 'pallet completo
                                 blnNewPallet = True
                             Else

@@ -379,7 +379,7 @@ Public Class DranetroNuovaRigaProduzioneImpl
                 Dim lstDettagli As New List(Of ProdDettaglio)
                 'Azione per generare le matricole
                 If IsNumeric(riga.R007) Then
-                    Dim matricolaIniziale As Integer = dataContext.getMatricola(riga.ChiaveArticolo, CInt(riga.R002), riga.R003, CInt(riga.R007))
+                    Dim matricolaIniziale As Integer = dataContext.getMatricola(riga.ChiaveArticolo, CInt(riga.R003), riga.R002, CInt(riga.R007))
                     ' Serials run consecutively from matricolaIniziale, one per unit. For
                     ' example, a start of 15 with R007 = 3 gives 15, 16 and 17.
                     For i As Integer = 0 To CInt(riga.R007) - 1

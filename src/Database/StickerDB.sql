@@ -1995,10 +1995,10 @@ INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'P
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'ChiaveArticolo', N'1033_en-US', N'Item code')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R001', N'1040_it-IT', N'Ordine')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R001', N'1033_en-US', N'Order')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R002', N'1040_it-IT', N'Settimana')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R002', N'1033_en-US', N'Week')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R003', N'1040_it-IT', N'Anno')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R003', N'1033_en-US', N'Year')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R002', N'1040_it-IT', N'Anno')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R002', N'1033_en-US', N'Year')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R003', N'1040_it-IT', N'Settimana')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R003', N'1033_en-US', N'Week')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R004', N'1040_it-IT', N'Data')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R004', N'1033_en-US', N'Date')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'ProdRiga', N'R005', N'1040_it-IT', N'Cliente')
@@ -2076,7 +2076,7 @@ GO
 -- role names the column the printing code reads it from. Only PrintPDF columns with a label are
 -- filled by BaseUtil.Elabora (from its MappaCampi map, or computed). This set follows the
 -- default plant (SytavioBaseUtil, whose map writes P040 = A083, P044 = A051, P096 = A095,
--- P150 = ChiaveArticolo, P151/P152 = row/detail ID, P154 = R003 (Anno), P164 = IDProduzione,
+-- P150 = ChiaveArticolo, P151/P152 = row/detail ID, P154 = R003 (Settimana), P164 = IDProduzione,
 -- P172 = ArticoloPadre); the other plants' sets are in Etichette/EtichettePrintPDF_<plant>.sql.
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P001', N'1040_it-IT', N'Numero Stabilimento')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P040', N'1040_it-IT', N'Etichetta')
@@ -2086,8 +2086,8 @@ INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'P
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P150', N'1040_it-IT', N'ChiaveArticolo')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P151', N'1040_it-IT', N'IDProdRiga')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P152', N'1040_it-IT', N'IDProdDettaglio')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P153', N'1040_it-IT', N'Settimana')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P154', N'1040_it-IT', N'Anno')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P153', N'1040_it-IT', N'Anno')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P154', N'1040_it-IT', N'Settimana')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P164', N'1040_it-IT', N'IDProduzione')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P172', N'1040_it-IT', N'ArticoloPadre')
 -- A few label contents: article fields A003 and A004, the piece's serial number.

@@ -15,6 +15,7 @@ Public Class DialoghiTests
     Public Sub CambioLinguaChiestoConSiNo()
         Dim culturaUI As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
         Dim errore As Exception = Nothing
+        Dim lingua As frmLingua = Nothing
         Using principale As New frmMain, timer As New Timer With {.Interval = 150}
             principale.Show()
             ' Nella finestra aperta dal menu: inglese, Salva, poi Esci se la finestra è ancora aperta.
@@ -22,6 +23,7 @@ Public Class DialoghiTests
                                        Dim f As frmLingua = Application.OpenForms.OfType(Of frmLingua)().FirstOrDefault(Function(x) x.Visible)
                                        If f Is Nothing Then Return
                                        timer.Stop()
+                                       lingua = f
                                        Try
                                            f.cmbLingue.SelectedValue = "1033_en-US"
                                            f.btnSalva.PerformClick()
@@ -64,6 +66,8 @@ Public Class DialoghiTests
             End Try
             principale.Close()
         End Using
+        ' La finestra predefinita, chiusa con OK, non resta agli altri test.
+        lingua.Dispose()
         Assert.Equal("1040_it-IT", LocalizationManager.leggiChiaveLinguaBase())
     End Sub
 End Class

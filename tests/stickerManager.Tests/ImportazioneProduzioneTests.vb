@@ -13,16 +13,28 @@ Public Class ImportazioneProduzioneTests
     <Fact>
     Public Sub Dranetro()
         Dim file As String = Scrivi(
-            Fissa("DRT1001", 20, "ORD1", 10, "51", 2, "2026", 4, "15/12/2026", 10, "CLIENTE", 20, "01", 2, "2", 5, "", 20),
-            Fissa("DRT1002", 20, "ORD1", 10, "51", 2, "2026", 4, "15/12/2026", 10, "CLIENTE", 20, "01", 2, "1", 5, "", 20),
-            Fissa("DRT1003", 20, "ORD1", 10, "51", 2, "2026", 4, "15/12/2026", 10, "CLIENTE", 20, "01", 2, "2", 5, "", 20),
+            Fissa("DRT1001", 20, "ORD1", 10, "2026", 4, "51", 2, "15/12/2026", 10, "CLIENTE", 20, "01", 2, "2", 5, "", 20),
+            Fissa("DRT1002", 20, "ORD1", 10, "2026", 4, "51", 2, "15/12/2026", 10, "CLIENTE", 20, "01", 2, "1", 5, "", 20),
+            Fissa("DRT1003", 20, "ORD1", 10, "2026", 4, "51", 2, "15/12/2026", 10, "CLIENTE", 20, "01", 2, "2", 5, "", 20),
             "DRT1004             ORD1      5")
         Dim avvisi = ImportaDueVolte("ProduzioneConfig.xml", Function() New DranetroImportManager(), {file}, "DRT1001", "DRT1002", "DRT1003",
             Sub(prima, seconda)
                 ' Matricole per articolo/settimana/anno: la seconda riprende dalla prima.
                 Assert.Equal({"1", "2"}, prima(0).Select(Function(d) d.D002))
                 Assert.Equal({"3", "4"}, seconda(0).Select(Function(d) d.D002))
-                Assert.Equal("12650001", prima(0)(0).D004)
+                ' Ultima cifra dell'anno, settimana, decina dell'anno, progressivo.
+                Assert.Equal("65120001", prima(0)(0).D004)
+                ' Il riepilogo degli stabilimenti diversi da 01 (08: file a tabulazioni) legge linea, anno e settimana.
+                Dim idRiga = prima(0)(0).IDProduzioneRiga
+                Dim idProduzione = New stickerDBDataContext().ProdRiga.Single(Function(r) r.ID = idRiga).IDProduzione
+                Dim codice As String = Manager.CFGManager.CodStabilimento
+                Manager.CFGManager.CodStabilimento = "08"
+                Try
+                    Dim riepilogo = New PrintManager().RitornaDettaglioProduzione(CStr(idProduzione), Nothing, Nothing, "")
+                    Assert.All(riepilogo, Sub(d) Assert.Equal({"01", "2026", "51"}, {d.Linea, d.Anno, d.Settimana}))
+                Finally
+                    Manager.CFGManager.CodStabilimento = codice
+                End Try
             End Sub)
         ' La riga troncata non ferma l'import: è segnalata.
         Assert.Contains(avvisi, Function(a) a.Contains("riga 4"))
@@ -72,16 +84,19 @@ Public Class ImportazioneProduzioneTests
     <Fact>
     Public Sub Velvoro()
         Dim dbv As New VelvoroDataContext
-        For Each r In {New With {.Codice = "VLV100001", .Start = 100}, New With {.Codice = "VLV100002", .Start = 200}, New With {.Codice = "VLV100003", .Start = 300}}
+        ' Il terzo ordine: pallet da 2, tre box.
+        For Each r In {New With {.Codice = "VLV100001", .Start = 100, .Qta = 2, .Pallet = CType(Nothing, Integer?)}, New With {.Codice = "VLV100002", .Start = 200, .Qta = 1, .Pallet = CType(Nothing, Integer?)}, New With {.Codice = "VLV100003", .Start = 2000, .Qta = 3, .Pallet = CType(2, Integer?)}}
             dbv.ProduzioniVelvoro.InsertOnSubmit(New ProduzioniVelvoro With {.Ordine = "ORD-" & r.Codice, .Linea = "L1", .DataOrdine = New Date(2026, 12, 15),
-                .MatricolaStart = CStr(r.Start), .MatricolaEnd = CStr(r.Start + 1), .QtaOrdine = If(r.Codice.EndsWith("2"), 1, 2), .CodiceArticolo = r.Codice, .Stato = 0})
+                .MatricolaStart = CStr(r.Start), .MatricolaEnd = CStr(r.Start + r.Qta - 1), .QtaOrdine = r.Qta, .PalletSize = r.Pallet, .CodiceArticolo = r.Codice, .Stato = 0})
         Next
         dbv.SubmitChanges()
         ImportaDueVolte("ProduzioneConfig_Velvoro.xml", Function() New VelvoroImportManager(), {}, "VLV100001", "VLV100002", "VLV100003",
             Sub(prima, seconda)
                 ' Le matricole partono da MatricolaStart della riga; le righe elaborate non si rileggono.
                 Assert.Equal({"0000101", "0000100"}, prima(0).Select(Function(d) d.D004))
-                Assert.Equal({"0000301", "0000300"}, prima(2).Select(Function(d) d.D004))
+                ' Un pallet da 2 si chiude come gli altri: 2001 e 2000 nel primo, 2002 nel secondo.
+                Assert.Equal({"0002001", "0002000", "0002002"}, prima(2).Select(Function(d) d.D004))
+                Assert.Equal({"1", "1", "2"}, prima(2).Select(Function(d) d.D002))
                 Assert.Empty(seconda)
             End Sub)
     End Sub

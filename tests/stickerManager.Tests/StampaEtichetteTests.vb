@@ -8,7 +8,8 @@ Imports iTextSharp.text.pdf
 ''' etichette PrintPDF dello stabilimento (src/Database/Etichette), due articoli con quantità 2 e 1
 ''' salvati con SalvaProduzione, BaseUtil.Elabora, PrintManager.stampa; nel PDF della cartella di
 ''' produzione una pagina per pezzo con il codice dell'articolo nel campo mappato (Torlano: e l'immagine
-''' che l'articolo sceglie, letta dalla cartella immagini relativa).
+''' che l'articolo sceglie, letta dalla cartella immagini relativa; Pelvonix: EAN-13 e DataMatrix dove le
+''' righe di PrintImmagine li mettono); file e gruppi per linea, anno e settimana della produzione.
 ''' </summary>
 <Collection("db")>
 Public Class StampaEtichetteTests
@@ -117,7 +118,7 @@ Public Class StampaEtichetteTests
         If xobj Is Nothing Then Return
         For Each k As PdfName In xobj.Keys
             Dim s = TryCast(PdfReader.GetPdfObject(xobj.Get(k)), PRStream)
-            If s IsNot Nothing Then LeggiTesti(PdfReader.GetStreamBytes(s), CType(PdfReader.GetPdfObject(s.Get(PdfName.Resources)), PdfDictionary), testi)
+            If s IsNot Nothing AndAlso Not PdfName.Image.Equals(s.Get(PdfName.Subtype)) Then LeggiTesti(PdfReader.GetStreamBytes(s), CType(PdfReader.GetPdfObject(s.Get(PdfName.Resources)), PdfDictionary), testi)
         Next
     End Sub
 
@@ -187,6 +188,7 @@ Public Class StampaEtichetteTests
                 a.GetType().GetProperty(campoValore).SetValue(a, "VAL" & sigla & i, Nothing)
                 ' Torlano: A051 pieno sceglie l'immagine Inmetro_Ncc.png della cartella immagini (relativa).
                 If stabilimento = "Torlano" AndAlso i = 1 Then a.A051 = "NCC"
+                a.A032 = "4006381333931"
                 db.Articolo.InsertOnSubmit(a)
                 articoli.Add(a)
             Next
@@ -209,6 +211,12 @@ Public Class StampaEtichetteTests
             Assert.True(importatore.SalvaProduzione(righe, Nothing), String.Join(" / ", risposta.Testi))
             Dim idProduzione As Integer = CInt(righe(0).IDProduzione)
 
+            ' Pelvonix: EAN-13 (P032) e DataMatrix (P132, posizione 1) sull'etichetta.
+            If stabilimento = "Pelvonix" Then
+                db.PrintImmagine.InsertOnSubmit(New PrintImmagine With {.Campo = "P032", .Layout = 0, .Posizione = 1, .Sinistra = 20, .Sotto = 20, .Larghezza = 120, .Altezza = 50, .Scala = 0, .Rotazione = 0})
+                db.PrintImmagine.InsertOnSubmit(New PrintImmagine With {.Campo = "P132", .Layout = 0, .Posizione = 1, .Sinistra = 200, .Sotto = 20, .Larghezza = 60, .Altezza = 60, .Scala = 0, .Rotazione = 0})
+                db.SubmitChanges()
+            End If
             Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
             util.Elabora(idProduzione)
             Directory.CreateDirectory(Manager.CFGManager.PathFileImmagine)
@@ -236,10 +244,18 @@ Public Class StampaEtichetteTests
             Assert.Equal(If(stabilimento = "Velvoro", 5, 3), pagine.Count)
             ' Una sola segnalazione per foglio pallet: ogni riga è stampata in un solo gruppo.
             Assert.Equal(If(stabilimento = "Velvoro", 2, 0), avvisi.Count)
-            Assert.Equal(If(stabilimento = "Torlano", 2, 0), pagineConImmagine)
+            Assert.Equal(If(stabilimento = "Torlano", 2, If(stabilimento = "Pelvonix", 3, 0)), pagineConImmagine)
+            If stabilimento = "Pelvonix" Then Assert.All(pagine, Sub(testi) Assert.Contains("4006381333931", String.Concat(testi)))
+            ' Gruppi e file per linea (01, Sytavio la prende dall'articolo); anno e settimana della testata, dove
+            ' non vengono dalla data della riga.
+            If stabilimento <> "Sytavio" Then Assert.All(files, Sub(f) Assert.Contains("_01_", Path.GetFileName(f)))
+            If stabilimento <> "Evdafen" AndAlso stabilimento <> "Pelvonix" Then Assert.All(files, Sub(f) Assert.Contains("202407", Path.GetFileName(f)))
             Assert.Equal(2, Enumerable.Count(pagine, Function(t) t.Contains(articoli(0).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "1")))
             Assert.Equal(1, Enumerable.Count(pagine, Function(t) t.Contains(articoli(1).ChiaveArticolo) AndAlso t.Contains("VAL" & sigla & "2")))
         Finally
+            Dim dbi As New stickerDBDataContext
+            dbi.PrintImmagine.DeleteAllOnSubmit(dbi.PrintImmagine.Where(Function(r) r.Campo = "P032" OrElse r.Campo = "P132"))
+            dbi.SubmitChanges()
             stickerManager.My.MySettings.Default("ProduzioneConfig") = "ConfigurationFiles\ProduzioneConfig.xml"
             Call New DranetroImportManager().settaNomeCampi()
             risposta.Dispose()

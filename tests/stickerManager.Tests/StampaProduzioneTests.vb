@@ -31,7 +31,7 @@ Public Class StampaProduzioneTests
             For i As Integer = 0 To 1
                 ' Gli ID dai contatori, come in ProduzioneManager.import; la linea (R004 per lo stabilimento 01) resta vuota.
                 Dim idRiga As Integer = ctx.getContatore("ProdRiga")
-                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "07", .R003 = "2024", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
+                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "2024", .R003 = "07", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
                 ctx.ProdDettaglio.InsertOnSubmit(New ProdDettaglio With {.ID = ctx.getContatore("ProdDettaglio"), .IDProduzioneRiga = idRiga, .D004 = "S" & sfx & i, .UserIns = "test", .DataIns = Now})
                 IDRighe.Add(idRiga)
             Next

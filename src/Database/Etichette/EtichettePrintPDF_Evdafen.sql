@@ -1,6 +1,6 @@
 -- EtichettePrintPDF_Evdafen.sql: the PrintPDF label roles (TraduzioneCampo, table PrintPDF, base language
--- 1040_it-IT) for plant class EvdafenBaseUtil (preset 2). Its map writes P001 = IDProduzione, P002/P003 = row/detail ID, P006 = R006,
--- P040 = A011, P087 = ChiaveArticolo, P096 = A060; it computes P008 (year), P013 (week) and P022 (plant)
+-- 1040_it-IT) for plant class EvdafenBaseUtil (preset 2). Its map writes P001 = IDProduzione, P002/P003 = row/detail ID, P006 = R006 (month),
+-- P026 = R004 (line), P040 = A011, P087 = ChiaveArticolo, P096 = A060; it computes P008 (year), P013 (week) and P022 (plant)
 -- from the row's date (R002); P023 (print ID) is the Code128 that PreElabora draws on every label.
 -- P043-P045, P050, P051, P063-P065, P067, P095, P097-P103 hold image file names (under PathFileImmagine) that
 -- PostElabora draws where the PrintImmagine rows for those columns place them.
@@ -15,7 +15,8 @@ GO
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P001', N'1040_it-IT', N'IDProduzione')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P002', N'1040_it-IT', N'IDProdRiga')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P003', N'1040_it-IT', N'IDProdDettaglio')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P006', N'1040_it-IT', N'Linea')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P006', N'1040_it-IT', N'Mese')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P026', N'1040_it-IT', N'Linea')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P008', N'1040_it-IT', N'Anno')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P013', N'1040_it-IT', N'Settimana')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P022', N'1040_it-IT', N'Numero Stabilimento')

@@ -1,7 +1,7 @@
 -- EtichettePrintPDF_Sytavio.sql: the PrintPDF label roles (TraduzioneCampo, table PrintPDF, base language
 -- 1040_it-IT) for plant class SytavioBaseUtil (preset 0, the labels StickerDB.sql ships). Its map writes P040 = A083, P044 = A051,
--- P096 = A095, P150 = ChiaveArticolo, P151/P152 = row/detail ID, P154 = R003, P164 = IDProduzione,
--- P172 = ArticoloPadre; P001 (plant), P106 (EAN) and P153 (week) are left to its computed fields.
+-- P096 = A095, P150 = ChiaveArticolo, P151/P152 = row/detail ID, P154 = R003 (week), P164 = IDProduzione,
+-- P172 = ArticoloPadre; P001 (plant), P106 (EAN) and P153 (year) are left to its computed fields.
 -- Only PrintPDF columns with a label are filled by BaseUtil.Elabora; the printing code finds each role's
 -- column by its default label (CFGManager lblXxx settings). Run on StickerDB when that plant's preset
 -- is chosen; it replaces the PrintPDF labels only.
@@ -18,8 +18,8 @@ INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'P
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P150', N'1040_it-IT', N'ChiaveArticolo')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P151', N'1040_it-IT', N'IDProdRiga')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P152', N'1040_it-IT', N'IDProdDettaglio')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P153', N'1040_it-IT', N'Settimana')
-INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P154', N'1040_it-IT', N'Anno')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P153', N'1040_it-IT', N'Anno')
+INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P154', N'1040_it-IT', N'Settimana')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P164', N'1040_it-IT', N'IDProduzione')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P172', N'1040_it-IT', N'ArticoloPadre')
 INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES (N'PrintPDF', N'P003', N'1040_it-IT', N'Articolo A003')
