@@ -213,8 +213,8 @@ Public Class StampaEtichetteTests
 
             ' Pelvonix: EAN-13 (P032) e DataMatrix (P132, posizione 1) sull'etichetta.
             If stabilimento = "Pelvonix" Then
-                db.PrintImmagine.InsertOnSubmit(New PrintImmagine With {.Campo = "P032", .Layout = 0, .Posizione = 1, .Sinistra = 20, .Sotto = 20, .Larghezza = 120, .Altezza = 50, .Scala = 0, .Rotazione = 0})
-                db.PrintImmagine.InsertOnSubmit(New PrintImmagine With {.Campo = "P132", .Layout = 0, .Posizione = 1, .Sinistra = 200, .Sotto = 20, .Larghezza = 60, .Altezza = 60, .Scala = 0, .Rotazione = 0})
+                db.PrintImmagine.InsertOnSubmit(New PrintImmagine With {.Campo = "P032", .Layout = 0, .Posizione = 1, .Sinistra = 5, .Sotto = 5, .Larghezza = 40, .Altezza = 20, .Scala = 0, .Rotazione = 0})
+                db.PrintImmagine.InsertOnSubmit(New PrintImmagine With {.Campo = "P132", .Layout = 0, .Posizione = 1, .Sinistra = 60, .Sotto = 5, .Larghezza = 20, .Altezza = 20, .Scala = 0, .Rotazione = 0})
                 db.SubmitChanges()
             End If
             Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
