@@ -674,7 +674,6 @@ Namespace Janus.Windows.GridEX
         Public Property VisualStyle As VisualStyle
         Public Property VisualStyleManager As VisualStyleManager
 
-        ''' <summary>The current row (Nothing when there is none).</summary>
         ''' <summary>The selected row, or else the row at the binding position (a list with rows always has one).</summary>
         Public ReadOnly Property CurrentRow As GridEXRow
             Get

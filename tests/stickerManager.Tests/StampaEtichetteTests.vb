@@ -188,7 +188,8 @@ Public Class StampaEtichetteTests
                 a.GetType().GetProperty(campoValore).SetValue(a, "VAL" & sigla & i, Nothing)
                 ' Torlano: A051 pieno sceglie l'immagine Inmetro_Ncc.png della cartella immagini (relativa).
                 If stabilimento = "Torlano" AndAlso i = 1 Then a.A051 = "NCC"
-                a.A032 = "4006381333931"
+                ' Pelvonix: A032 è l'EAN-13 dell'etichetta.
+                If stabilimento = "Pelvonix" Then a.A032 = "4006381333931"
                 db.Articolo.InsertOnSubmit(a)
                 articoli.Add(a)
             Next
