@@ -20,7 +20,7 @@ Partial Public Class EvdafenBaseUtil
 
                 NumeroRiga = count
 
-                If testChiaveArticolo = prodDettaglioApp.ProdRiga.ChiaveArticolo Then
+                If count > 1 AndAlso testChiaveArticolo = prodDettaglioApp.ProdRiga.ChiaveArticolo Then
                     'Nessuna informazione articolo devo preoccuparmi solo delle info Produzione
 
                     nuovoPrintPDF = ClonaPrintPDF(nuovoPrintPDF)
@@ -42,10 +42,12 @@ Partial Public Class EvdafenBaseUtil
 
                 For Each campo In CampiDaValorizzare
                     Dim pv As Reflection.PropertyInfo
+                    Dim ricalcola As Boolean = False
                     valore = Nothing
 
                     If campo.isSpeciale() Then
                         valore = ElaboraSpeciale(prodDettaglioApp, campo, elabora)
+                        ricalcola = campo.Campo <> "P022" AndAlso campo.Campo <> "P024"
                     Else
                         nomeTabella = campo.TabellaOrigine
 
@@ -62,6 +64,7 @@ Partial Public Class EvdafenBaseUtil
                                 End If
                             Case "ProdDettaglio"
                                 valore = getValore(prodDettaglioApp, campo.CampoOrigine)
+                                ricalcola = True
                             Case Else
                                 ' Thrown for the first row that reaches this field, so no further
                                 ' rows are processed.
@@ -69,10 +72,10 @@ Partial Public Class EvdafenBaseUtil
                         End Select
                     End If
 
-                    ' Nothing leaves the property at its cloned or default value. This covers
-                    ' P021, unknown special codes, skipped groups and fields whose ElaboraSpeciale
-                    ' call failed.
-                    If Not (valore Is Nothing) Then
+                    ' On the first row of a group, Nothing leaves the property at its default
+                    ' value. On later rows, fields recomputed for each row are set even when
+                    ' Nothing; skipped fields, P022 and P024 keep their cloned values.
+                    If Not (valore Is Nothing) OrElse (elabora AndAlso ricalcola) Then
                         ' campo.Campo must name a PrintPDF property. Otherwise pv is Nothing, and
                         ' the exception ends the loop at the outer Catch with the remaining rows
                         ' unprocessed.
@@ -175,10 +178,10 @@ Partial Public Class EvdafenBaseUtil
                 Case "P023" 'ID di Stampa
                     valore = IDdiStampa(appProdDettaglio)
                 Case "P024" 'Timestamp di stampa
-                    ' "hh" is the 12-hour clock, so 15:15 on 7 May 2013 gives "2013-05-07
-                    ' 03.15.00". The time is taken once per article group and copied to the
+                    ' "HH" is the 24-hour clock, so 15:15 on 7 May 2013 gives "2013-05-07
+                    ' 15.15.00". The time is taken once per article group and copied to the
                     ' following rows.
-                    If Not blnElaboraSoloDettaglio Then valore = Format(Now, "yyyy-MM-dd hh.mm.ss")
+                    If Not blnElaboraSoloDettaglio Then valore = Format(Now, "yyyy-MM-dd HH.mm.ss")
                 Case "P025" 'BarcodeMatricola
                     valore = BarcodeMatricolaEAN128(appProdDettaglio)
                 Case "P067" 'pianiSx
