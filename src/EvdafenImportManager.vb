@@ -153,9 +153,9 @@ Public Class EvdafenImportManager
             If camp.nome <> chiave.nome Then
                 id = id + 1
                 nomeCampo = "R" & CStr(id).PadLeft(3, "0")
-                risultato = String.Format("{0}{1}", risultato, ObjectUtils.GetProperty(pr, nomeCampo).ToString().PadRight(camp.lunghezzaScrivi))
+                risultato = String.Format("{0}{1}", risultato, Convert.ToString(ObjectUtils.GetProperty(pr, nomeCampo)).PadRight(camp.lunghezzaScrivi))
             Else
-                risultato = String.Format("{0}{1}", risultato, ObjectUtils.GetProperty(pr, chiave.nome).ToString().PadRight(camp.lunghezzaScrivi))
+                risultato = String.Format("{0}{1}", risultato, Convert.ToString(pr.ChiaveArticolo).PadRight(camp.lunghezzaScrivi))
             End If
         Next
         Return risultato
@@ -235,22 +235,22 @@ Public Class EvdafenImportManager
         ' With no rows, no file is created and the result is True. The field config is read again
         ' on every call.
         If prodRigaSelected.Count > 0 Then
-            Dim sWriter As New System.IO.StreamWriter(fileName)
+            Using sWriter As New System.IO.StreamWriter(fileName)
 
-            'leggo la configurazione
-            Dim prodCfg As New ProduzioneCfg
-            Dim lstCampi = prodCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
-            Dim campoChiave As ProduzioneCfg.Campo
-            If lstCampi.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
-                campoChiave = lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
-            Else
-                frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-                Return False
-            End If
-            For Each Riga In prodRigaSelected
-                sWriter.WriteLine(scriviRigaProduzione(campoChiave, lstCampi, Riga))
-            Next
-            sWriter.Close()
+                'leggo la configurazione
+                Dim prodCfg As New ProduzioneCfg
+                Dim lstCampi = prodCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
+                Dim campoChiave As ProduzioneCfg.Campo
+                If lstCampi.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
+                    campoChiave = lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+                Else
+                    frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                    Return False
+                End If
+                For Each Riga In prodRigaSelected
+                    sWriter.WriteLine(scriviRigaProduzione(campoChiave, lstCampi, Riga))
+                Next
+            End Using
         End If
         Return True
     End Function
@@ -286,9 +286,8 @@ Public Class EvdafenImportManager
             Dim id = 0
             Dim nomeCampo = ""
             For Each camp In lstCampi
-                ' The key is skipped here only when its config name is "ChiaveArticolo". The
-                ' numbering matches leggiRigaProduzione only under that name.
-                If camp.nome <> ent1.Campo Then
+                ' The key field is skipped, so the numbering matches leggiRigaProduzione.
+                If camp.nome <> campoChiave.nome Then
                     id = id + 1
                     nomeCampo = "R" & CStr(id).PadLeft(3, "0")
                     Dim ent = New TraduzioneCampo
@@ -306,6 +305,7 @@ Public Class EvdafenImportManager
             Return False
         End Try
         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_001, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        Return True
     End Function
 
     Public ReadOnly Property LstCampi() As List(Of ProduzioneCfg.Campo) Implements IImportazioneProduzione.LstCampi
