@@ -1105,7 +1105,7 @@ Public Class CFGManager
         mMadeIN = objXML.GetSettingDefault("MadeIN", " NRX Made in EU ")
         ' Kept as text so the leading zero of "0051" survives.
         mCodiceCE = objXML.GetSettingDefault("CodiceCE", "0051")
-        mLBLOrdine = objXML.GetSettingDefault("LblOrdine", "Ordine")
+        mLBLOrdine = objXML.GetSettingDefault("lblOrdine", "Ordine")
         ' Unlike the other folder defaults, this one also starts with a backslash.
         mPathFont = objXML.GetSettingDefault("PathFont", "\Font\")
         mApriFileGenerati = objXML.GetSettingDefault("ApriFileGenerati", "False")

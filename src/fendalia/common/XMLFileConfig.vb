@@ -5,8 +5,8 @@ Namespace fendalia.common
     ''' <summary>
     ''' Key/value settings kept in one XML file:
     ''' &lt;settings&gt;&lt;add key="pathPDF" value="PDF/" /&gt;...&lt;/settings&gt;.
-    ''' Keys are matched without regard to case, so "lblOrdine" (written by the setter) and
-    ''' "LblOrdine" (read by the loader) are the same setting.
+    ''' Keys are matched without regard to case, so "lblOrdine" and "LblOrdine" are the same
+    ''' setting.
     ''' </summary>
     Public Class XMLFileConfig
 
