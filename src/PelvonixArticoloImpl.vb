@@ -11,8 +11,8 @@ Public Class PelvonixArticoloImpl
     ''' <returns>ritorna l'articolo cercato o creato, tutti i dati dell'articolo vengono ricopiati nella riga stessa</returns>
     ''' <remarks></remarks>
     Public Function execute(rigaProd As ProdRiga, commitChanges As Boolean) As Articolo Implements IArticolo.execute
-        ' Creates a new article with the row's key, copying the fields of the existing article
-        ' with the highest key among those starting with that key.
+        ' Returns the existing article with the row's key, or creates a new one copying the fields
+        ' of the existing article with the highest key among those starting with that key.
         Dim dataContext As New stickerDBDataContext
         Dim currentArt As Articolo
         Dim campoChiaveArt As String
@@ -37,6 +37,9 @@ Public Class PelvonixArticoloImpl
             'Recupera l'ultimo articolo univoco.
             lastUnilog = chiaveArticolo
             Dim iLenUnilog As Integer = lastUnilog.Length
+
+            currentArt = (From artApp As Articolo In dataContext.Articolo Where artApp.ChiaveArticolo = chiaveArticolo).FirstOrDefault
+            If currentArt IsNot Nothing Then Return currentArt
 
             Dim rndState As New Random
             currentArt = (From artApp As Articolo In dataContext.Articolo Where lastUnilog.Substring(0, iLenUnilog) = artApp.ChiaveArticolo.Substring(0, iLenUnilog) _
