@@ -28,7 +28,7 @@ Partial Public Class PelvonixBaseUtil
             For Each prodDettaglioApp In lstProduzione
                 appIndice = appIndice + 1
 
-                If testChiaveArticolo = prodDettaglioApp.ProdRiga.ChiaveArticolo Then
+                If appIndice > 1 AndAlso testChiaveArticolo = prodDettaglioApp.ProdRiga.ChiaveArticolo Then
                     rigaPrint = ClonaPrintPDF(rigaPrint)
                     appIsClone = True
                 Else
@@ -483,6 +483,7 @@ Partial Public Class PelvonixBaseUtil
 
         If flgGenerazioneCorretta And result = 0 Then
             Dim dtmImage As iTextSharp.text.Image = dtmDatamatrix.CreateImage()
+            dtmImage.RotationDegrees = intRotation
             InserisciImmagine(appFrame, dtmImage, intSinistra, intSotto, intLarghezza, intAltezza, blnScalaImmagine)
         Else
             Throw New Exception("Error in Generate DataMatrix: small dimension!")
