@@ -23,10 +23,13 @@ Partial Public Class PrintManager
         Dim successo As Boolean
         Try
 
+            If IDUtente = 0 Then IDUtente = Me.IDUtente
+            If IDProduz Is Nothing Then IDProduz = IDProduzione
+
             If Manager.CFGManager.FTPPath <> "" Then
                 Try
                     'scarica allegati txt e documenti da ftp
-                    scaricaAllegatidaFTP(IDUtente, IDProduzione)
+                    scaricaAllegatidaFTP(IDUtente, IDProduz)
 
                 Catch ex As Exception
                     ' A failed attachment download does not stop the export. It is logged and
@@ -37,8 +40,6 @@ Partial Public Class PrintManager
             End If
 
 
-            If IDUtente = 0 Then IDUtente = Me.IDUtente
-            If IDProduz Is Nothing Then IDProduz = IDProduzione
             ' Returning here still runs the outer Finally: successo is False, so no completion
             ' event is raised, but any FTP warning is still reported.
             If cIDProduzione Is Nothing OrElse cModulo Is Nothing OrElse cArticolo Is Nothing Then
@@ -81,8 +82,8 @@ Partial Public Class PrintManager
                 '-------------------------------------------------
                 If laProd.Count > 0 Then
                     ' The header takes plant, production, year and week from the first row of the
-                    ' user's data.
-                    Dim testataProduz As prodStampa = alData(0)
+                    ' exported production.
+                    Dim testataProduz As prodStampa = alData.First(Function(a) IDProduz Is Nothing OrElse a.IDProduzione = IDProduz)
                     Dim managerProduz As New ProduzioneManager(New DranetroArticoloImpl(), New DranetroNuovaRigaProduzioneImpl())
                     Dim ptest As ProdTestataInvio = managerProduz.CreaTestataEsport(Manager.CFGManager.CodStabilimento, testataProduz.IDProduzione, _
                                     laProd.Count, testataProduz.Anno, testataProduz.Settimana, My.User.Name, Now())
@@ -99,11 +100,11 @@ Partial Public Class PrintManager
                     lstFileDaEsportare.AddRange(esportaGestioneLinee(tempDir))
 
                     'esporta tabella MODULI in XML ed il file modulo
-                    lstFileDaEsportare.AddRange(esportaTabellaModuli(laProd, tempDir, IDUtente, IDProduzione, Manager.CFGManager.esportaFilesModuli))
+                    lstFileDaEsportare.AddRange(esportaTabellaModuli(laProd, tempDir, IDUtente, IDProduz, Manager.CFGManager.esportaFilesModuli))
                     My.Application.DoEvents()
 
                     'esporta tabella ALLEGATI in XML ed i file degli allegati
-                    lstFileDaEsportare.AddRange(esportaTabellaAllegati(laProd, tempDir, IDUtente, IDProduzione, Manager.CFGManager.esportaFilesAllegati))
+                    lstFileDaEsportare.AddRange(esportaTabellaAllegati(laProd, tempDir, IDUtente, IDProduz, Manager.CFGManager.esportaFilesAllegati))
                     My.Application.DoEvents()
 
                     'esporta immagini stampa
@@ -113,6 +114,7 @@ Partial Public Class PrintManager
                     ' An explicit pathEsportazione takes precedence over the configured pathTXT.
                     Dim btx As String = IIf(pathEsportazione Is Nothing, Manager.CFGManager.pathTXT, pathEsportazione)
                     Dim txtPath As String = ""
+                    Dim lstZip As New List(Of String)
 
                     If Not My.Computer.FileSystem.DirectoryExists(btx) Then
                         My.Computer.FileSystem.CreateDirectory(btx)
@@ -156,19 +158,19 @@ Partial Public Class PrintManager
                             rm = rm.PadLeft(2, "0")
                         End If
 
-                        btx = My.Computer.FileSystem.CombinePath(btx, rm)
+                        Dim cartellaStab As String = My.Computer.FileSystem.CombinePath(btx, rm)
 
-                        If Not My.Computer.FileSystem.DirectoryExists(btx) Then
-                            My.Computer.FileSystem.CreateDirectory(btx)
+                        If Not My.Computer.FileSystem.DirectoryExists(cartellaStab) Then
+                            My.Computer.FileSystem.CreateDirectory(cartellaStab)
                         End If
 
                         ' The archive name is the plant code, year (4), week (2) and production
                         ' (6), each zero-padded. For example "05", "24", "7" and "123" give
                         ' "05002407000123.zip". A missing part becomes all zeros.
-                        txtPath = My.Computer.FileSystem.CombinePath(btx, txtPath & rm & _
-                                        CStr(IIf(articolo.anno Is Nothing, "0000", articolo.anno.PadLeft(4, "0"))) & _
-                                        CStr(IIf(articolo.settimana Is Nothing, "00", articolo.settimana.PadLeft(2, "0"))) & _
-                                        CStr(IIf(articolo.id Is Nothing, "000000", articolo.id.PadLeft(6, "0"))) & ".zip")
+                        txtPath = My.Computer.FileSystem.CombinePath(cartellaStab, rm & _
+                                        CStr(If(articolo.anno Is Nothing, "0000", articolo.anno.PadLeft(4, "0"))) & _
+                                        CStr(If(articolo.settimana Is Nothing, "00", articolo.settimana.PadLeft(2, "0"))) & _
+                                        CStr(If(articolo.id Is Nothing, "000000", articolo.id.PadLeft(6, "0"))) & ".zip")
 
                         ' An existing archive is kept by renaming it with a yyyyMMddHHmmss suffix,
                         ' so the new export never overwrites it.
@@ -180,13 +182,16 @@ Partial Public Class PrintManager
                         My.Application.DoEvents()
                         'zippa tutto
                         FileUtils.creaZipFile(txtPath, lstFileDaEsportare, 7, True)
+                        lstZip.Add(txtPath)
                     Next
 
                     'Esportazione del file XML nel sito FTP
                     Try
-                        ' txtPath holds the path built in the last loop pass. An upload failure is
+                        ' lstZip holds every archive built in the loop. An upload failure is
                         ' shown and logged, but it does not change the result.
-                        EsportaFileZip(txtPath)
+                        For Each fileZip As String In lstZip
+                            EsportaFileZip(fileZip)
+                        Next
                     Catch ex As Exception
                         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.PrintManager_segnalazione034, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                         LogManager.GetLogger("PrintManager").Error("Errore nell'esportazione del file di produzione nel sito FTP", ex)
