@@ -57,6 +57,7 @@ Partial Public Class PrintManager
         ' reach all output files at once. Page content goes only to the current supplier's writer
         ' through its DirectContent.
         Dim lstWrite As New List(Of PdfWriter)
+        Dim lstStream As New List(Of FileStream)
         'il documento principale
         Dim docPDF As New Document()
 
@@ -69,7 +70,9 @@ Partial Public Class PrintManager
             ' extension.
             NomeFileFinale = Replace(nomefilePDF, ".pdf", "_" & fs & "_All_" & NumeroAllegati & ".pdf")
             filePDF.Add(NomeFileFinale)
-            lstWrite.Add(PdfWriter.GetInstance(docPDF, New FileStream(NomeFileFinale, FileMode.Create)))
+            Dim fsOut As New FileStream(NomeFileFinale, FileMode.Create)
+            lstStream.Add(fsOut)
+            lstWrite.Add(PdfWriter.GetInstance(docPDF, fsOut))
         Next
 
         Try
@@ -207,13 +210,13 @@ Partial Public Class PrintManager
                             ElseIf pw / LarghezzaVera <= ph / AltezzaVera Then
                                 alla = (pw - NumeroCopie * 2 * 72 / 25.4) / LarghezzaVera
                                 allh = (pw - NumeroCopie * 2 * 72 / 25.4) / LarghezzaVera
-                                allo = (NumeroCopie * 72 / 25.4) + (LarghezzaVera * alla - pw) / 2
-                                alle = (NumeroCopie * 72 / 25.4) + (AltezzaVera * allh - ph) / 2
+                                allo = (pw - LarghezzaVera * alla) / 2
+                                alle = (ph - AltezzaVera * allh) / 2
                             Else
                                 alla = (ph - NumeroCopie * 2 * 72 / 25.4) / AltezzaVera
                                 allh = (ph - NumeroCopie * 2 * 72 / 25.4) / AltezzaVera
-                                allo = (NumeroCopie * 72 / 25.4) + (LarghezzaVera * alla - pw) / 2
-                                alle = (NumeroCopie * 72 / 25.4) + (AltezzaVera * allh - ph) / 2
+                                allo = (pw - LarghezzaVera * alla) / 2
+                                alle = (ph - AltezzaVera * allh) / 2
                             End If
                         Else
                             alla = 1
@@ -281,11 +284,16 @@ Partial Public Class PrintManager
                 indiceFile = indiceFile + 1
             Next
 
-            ' The writers are closed here only when at least one page was placed.
+            ' The writers are closed here when at least one page was placed; otherwise only the
+            ' output streams are closed.
             If Inserito = True Then
                 docPDF.Close()
                 For Each reader In lstWrite
                     reader.Close()
+                Next
+            Else
+                For Each fsOut In lstStream
+                    fsOut.Close()
                 Next
             End If
 
