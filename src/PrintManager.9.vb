@@ -396,9 +396,8 @@ Partial Public Class PrintManager
                         strFileStandard = strPrefissoFile & mTestata.IDStabilimento & "_" & mTestata.Anno & mTestata.Settimana & ".SARA.txt"
                         If My.Computer.FileSystem.FileExists(mStabilimento.PathFile & strFileStandard) Then
                             ' An existing export is kept: the new name adds date and time
-                            ' right after the week. "hh" is a 12-hour clock, so runs twelve
-                            ' hours apart at the same minute and second produce the same name.
-                            strFileStandard = strPrefissoFile & mTestata.IDStabilimento & "_" & mTestata.Anno & mTestata.Settimana & Format(Now, "yyyy-MM-dd") & "_" & Format(Now, "hh-mm-ss") & ".SARA.txt"
+                            ' right after the week. "HH" is a 24-hour clock.
+                            strFileStandard = strPrefissoFile & mTestata.IDStabilimento & "_" & mTestata.Anno & mTestata.Settimana & Format(Now, "yyyy-MM-dd") & "_" & Format(Now, "HH-mm-ss") & ".SARA.txt"
                         End If
                         ' CreateText overwrites a file that already has this name.
                         FileStandard = File.CreateText(mStabilimento.PathFile & strFileStandard)
@@ -415,6 +414,9 @@ Partial Public Class PrintManager
                         ' segnalazione027.
                         Inizializzato = True
                     Catch ex As Exception
+                        If FileStandard IsNot Nothing Then
+                            FileStandard.Close()
+                        End If
                         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.PrintManager_segnalazione024, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                     End Try
                 Else
