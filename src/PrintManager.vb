@@ -267,10 +267,6 @@ Partial Public Class PrintManager
                             ' Lets the form process pending messages between groups while printing
                             ' runs on the UI thread.
                             System.Windows.Forms.Application.DoEvents()
-
-                            If CFGManager.ApriFileGenerati Then 'L'utente ha chiesto l'apertura dei documenti una volta prodotti.
-                                ApriFilePDFDaCartella(strAppPath)
-                            End If
                         Else
                             Throw New Exception(My.Resources.LocalizedStrings.PrintManager_segnalazione032)
                         End If
@@ -279,6 +275,10 @@ Partial Public Class PrintManager
                     End Try
 
                 Next
+
+                If CFGManager.ApriFileGenerati Then 'L'utente ha chiesto l'apertura dei documenti una volta prodotti.
+                    ApriFilePDFDaCartella(strAppPath)
+                End If
             Else
                 LogManager.GetLogger("PrintManager").Warn("Nessun gruppo di produzione da stampare.")
             End If
@@ -401,7 +401,7 @@ Partial Public Class PrintManager
                 My.Computer.FileSystem.CreateDirectory(strAppPath)
             End If
 
-            StrRet = StrRet & IIf(Anno Is Nothing, "0000", Anno.PadLeft(4, "0"c)) & IIf(Settimana Is Nothing, "00", Settimana.PadLeft(2, "0"c)) & IDProduzione.PadLeft(6, "0"c)
+            StrRet = StrRet & If(Anno Is Nothing, "0000", Anno.PadLeft(4, "0"c)) & If(Settimana Is Nothing, "00", Settimana.PadLeft(2, "0"c)) & IDProduzione.PadLeft(6, "0"c)
             strAppPath = My.Computer.FileSystem.CombinePath(strAppPath, StrRet)
             'Creo la cartella della produzione.
             If Not My.Computer.FileSystem.DirectoryExists(strAppPath) Then
@@ -462,7 +462,7 @@ Partial Public Class PrintManager
                     ' With no Note3 column configured (LblNote3 empty, the default) the article has no
                     ' Note3 text.
                     If actArt IsNot Nothing AndAlso cNote3 IsNot Nothing AndAlso
-                        CStr(actArt.GetType.GetProperty(cNote3).GetValue(actArt, Nothing)).Trim <> "" Then
+                        (CStr(actArt.GetType.GetProperty(cNote3).GetValue(actArt, Nothing)) & "").Trim <> "" Then
                         stampa = Not actArt.Speciale
                     Else
                         stampa = True
