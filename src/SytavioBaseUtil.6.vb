@@ -1055,6 +1055,11 @@ Partial Public Class SytavioBaseUtil
                 ' Because of the rollback, the previous mapping is still in place when this line
                 ' runs.
                 logger.Error("Errore nella creazione dei record per mappare PrintPDF" & vbCrLf & ex.Message)
+                ' The context is shared: drop the inserts still queued in it so that a later
+                ' submit does not write them.
+                For Each inserito As MappaCampi In myDataContext.GetChangeSet().Inserts.OfType(Of MappaCampi)().ToList()
+                    myDataContext.MappaCampi.DeleteOnSubmit(inserito)
+                Next
             End Try
 
     End Sub
