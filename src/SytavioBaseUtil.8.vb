@@ -74,8 +74,8 @@ Partial Public Class SytavioBaseUtil
                 While i < chaine.Length
                     If dirt Then
                         ' Code C is chosen only when a run of digits this long follows: 4 at the
-                        ' start or when i + 3 equals the length, and 6 elsewhere.
-                        mini = IIf((i = 0) Or ((i + 3) = chaine.Length), 4, 6)
+                        ' start or when i + 4 equals the length, and 6 elsewhere.
+                        mini = IIf((i = 0) Or ((i + 4) = chaine.Length), 4, 6)
                         TestNumCode128(mini, i, chaine)
                         If mini < 0 Then 'code C
                             If i = 0 Then
