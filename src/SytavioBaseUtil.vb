@@ -135,6 +135,7 @@ Partial Public Class SytavioBaseUtil
             Do While app > 1 And strTesto.Substring(app, 1) <> strSeparatore
                 app = app - 1
             Loop
+            If strTesto.Substring(app, 1) <> strSeparatore Then app = InStr(strTesto, strSeparatore) - 1
             DividiTestoLungo = strTesto.Substring(0, app) & vbCr & strTesto.Substring(app + 1, strTesto.Length - (app + 1))
         Else
             DividiTestoLungo = strTesto
