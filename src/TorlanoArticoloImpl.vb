@@ -195,27 +195,31 @@ Public Class TorlanoArticoloImpl
                 ' Symbol types pass "SimboliTorlano" where list types pass "Microsoft Sans
                 ' Serif". The last argument is True for single-value types and False for
                 ' multi-value types.
-                Dim f As New frmScegliMarchio(ValoriOriginali, "SimboliTorlano", strValoriLista, True)
-                f.ShowDialog()
-                Return f.GetSelezione()
+                Using f As New frmScegliMarchio(ValoriOriginali, "SimboliTorlano", strValoriLista, True)
+                    f.ShowDialog()
+                    Return f.GetSelezione()
+                End Using
 
             Case frmScegliMarchio.TIPO_COLONNA_MARCHIO_MULTIVALORE
 
-                Dim f As New frmScegliMarchio(ValoriOriginali, "SimboliTorlano", strValoriLista, False)
-                f.ShowDialog()
-                Return f.GetSelezione()
+                Using f As New frmScegliMarchio(ValoriOriginali, "SimboliTorlano", strValoriLista, False)
+                    f.ShowDialog()
+                    Return f.GetSelezione()
+                End Using
 
             Case frmScegliMarchio.TIPO_COLONNA_LISTA_MULTIVALORE
 
-                Dim f As New frmScegliMarchio(ValoriOriginali, "Microsoft Sans Serif", strValoriLista, False)
-                f.ShowDialog()
-                Return f.GetSelezione()
+                Using f As New frmScegliMarchio(ValoriOriginali, "Microsoft Sans Serif", strValoriLista, False)
+                    f.ShowDialog()
+                    Return f.GetSelezione()
+                End Using
 
             Case frmScegliMarchio.TIPO_COLONNA_LISTA_SINGOLOVALORE
 
-                Dim f As New frmScegliMarchio(ValoriOriginali, "Microsoft Sans Serif", strValoriLista, True)
-                f.ShowDialog()
-                Return f.GetSelezione()
+                Using f As New frmScegliMarchio(ValoriOriginali, "Microsoft Sans Serif", strValoriLista, True)
+                    f.ShowDialog()
+                    Return f.GetSelezione()
+                End Using
 
             Case Else
                 ' An unknown editing type throws instead of returning a value.
