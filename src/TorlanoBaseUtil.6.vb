@@ -343,7 +343,7 @@ Partial Public Class TorlanoBaseUtil
         If Me.getCoreano(appProdDettaglio, True) = "" Then
             Return ""
         Else
-            Return LBL_TESTO(Me.getCoreano(appProdDettaglio, True), "", "LBL_PRERAGIONESOCIALE", Nothing)
+            Return LBL_TESTO(Me.getCoreano(appProdDettaglio, False), "", "LBL_PRERAGIONESOCIALE", Nothing)
         End If
     End Function
 
