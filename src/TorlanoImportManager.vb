@@ -211,24 +211,26 @@ Public Class TorlanoImportManager
             ' StreamWriter replaces any existing file. An empty selection returns True without
             ' creating one.
             fr = New System.IO.StreamWriter(fileName)
+            Try
+                'Carico la configurazione
+                Dim prodCfg As New ProduzioneCfg
+                ' The configuration is read from disk on every call, not taken from _lstCampi.
+                Dim lstCampiCfg As List(Of ProduzioneCfg.Campo) = prodCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
+                Dim chiave As ProduzioneCfg.Campo
+                If Not lstCampiCfg.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
+                    frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                    Return False
+                Else
+                    chiave = lstCampiCfg.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+                End If
 
-            'Carico la configurazione
-            Dim prodCfg As New ProduzioneCfg
-            ' The configuration is read from disk on every call, not taken from _lstCampi.
-            Dim lstCampiCfg As List(Of ProduzioneCfg.Campo) = prodCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
-            Dim chiave As ProduzioneCfg.Campo
-            If Not lstCampiCfg.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
-                frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-                Return False
-            Else
-                chiave = lstCampiCfg.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
-            End If
+                For Each lr As ProdRiga In prodRigaSelected
+                    fr.WriteLine(scriviRigaProduzione(chiave, lstCampiCfg, lr))
+                Next
 
-            For Each lr As ProdRiga In prodRigaSelected
-                fr.WriteLine(scriviRigaProduzione(chiave, lstCampiCfg, lr))
-            Next
-
-            fr.Close()
+            Finally
+                fr.Close()
+            End Try
         End If
 
         Return True
@@ -278,7 +280,7 @@ Public Class TorlanoImportManager
             ' Numbering must stay in step with leggiRigaProduzione so each Rnnn translation
             ' names the field stored in that property.
             For Each c As ProduzioneCfg.Campo In lstCampiCfg
-                If c.nome <> cq.Campo Then
+                If c.nome <> chiave.nome Then
                     progressivoNomecampo += 1
                     strIDCampo = "R" & CStr(progressivoNomecampo).PadLeft(3, "0"c)
 
@@ -299,6 +301,7 @@ Public Class TorlanoImportManager
         End Try
 
         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_001, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        Return True
 
     End Function
 
