@@ -44,7 +44,7 @@ Partial Public Class VelvoroBaseUtil
                 ' item-level fields are read again. This saving works only if lstProduzione keeps
                 ' items of one article together. A key that comes back later is read again in
                 ' full.
-                If testChiaveArticolo = appProdDettaglio.ProdRiga.ChiaveArticolo Then
+                If numRiga > 1 AndAlso testChiaveArticolo = appProdDettaglio.ProdRiga.ChiaveArticolo Then
                     ' Each insert needs its own instance, because the previous one is already
                     ' queued with InsertOnSubmit. The clone carries over the article and
                     ' order-line values that are skipped below.
