@@ -361,7 +361,7 @@ Partial Public Class VelvoroBaseUtil
         Dim appString As String = ""
         appString = RevisioneArticolo(appProdDettaglio)
         If appString <> "" Then
-            appString = CodiceArticolo(appProdDettaglio)
+            appString = CodiceArticolo(appProdDettaglio).Trim
             appString = Left(appString, Len(appString) - 1)
         Else
             appString = CodiceArticolo(appProdDettaglio)
@@ -386,7 +386,7 @@ Partial Public Class VelvoroBaseUtil
             appString = appString & "K"
             appMatricola = Right(appMatricola.PadLeft(6, "0"), 6)
         End If
-        appString = appString & CodiceArticoloSenzaRevisione(appProdDettaglio) & "-"
+        appString = appString & appCodice & "-"
         appString = appString & appMatricola
         Return appString
     End Function
