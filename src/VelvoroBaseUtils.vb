@@ -183,7 +183,7 @@ Partial Public Class VelvoroBaseUtil
                             InserisciImmagine(frameCentroOver, prod.P044, 13, 178, 162, 46)
 
                             'Stampo il warning su GT Programmato
-                            If CodiceArticolo = "GT" And prod.P078.Trim <> "" Then
+                            If CodiceArticolo = "GT" AndAlso prod.P078 IsNot Nothing AndAlso prod.P078.Trim <> "" Then
                                 ' The warning image is added only for GT rows with a non-blank
                                 ' P078. It overlays the area above the product image.
                                 InserisciImmagine(frameCentroOver, Path.Combine(Manager.CFGManager.PathFileImmagine, "Giallino.BMP"), 11, 227, 200, 22, False)
