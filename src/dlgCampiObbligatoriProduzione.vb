@@ -61,9 +61,8 @@ ByVal e As System.EventArgs) Handles btnSalva.Click
         ' The card edits this new record, which is returned on confirm and replaced by Nothing on
         ' cancel.
         d.BindingProduzione.DataSource = New ProdRiga
-        d.ShowDialog()
-
-        Dim result As ProdRiga = d.result
+        Dim result As ProdRiga = Nothing
+        If d.ShowDialog() = System.Windows.Forms.DialogResult.OK Then result = d.result
         d.Dispose()
         Return result
     End Function
