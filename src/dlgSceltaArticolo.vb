@@ -21,6 +21,7 @@ Public Class dlgSceltaArticolo
                     Dim r As New ArticoloResult(GridEXArticoli.CurrentRow.DataRow, qta)
                     result.Add(r)
                 End If
+                dlg1.Dispose()
             End If
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
@@ -123,6 +124,7 @@ Public Class dlgSceltaArticolo
                         produzioneForm.aggiungiArticoloAProduzione(dlg1.GetNuovaRiga)
 
                     End If
+                    dlg1.Dispose()
                 End If
 
             Else
@@ -148,6 +150,7 @@ Public Class dlgSceltaArticolo
 
 
                 End If
+                dlg1.Dispose()
             End If
         End If
     End Sub
