@@ -265,23 +265,25 @@ Public Class DranetroImportManager
             ' The writer is opened before the key field is checked so that it can be closed on
             ' the early return. Any existing file at fileName is overwritten.
             Dim sw As New StreamWriter(fileName)
-            'leggo la configurazione della produzione
-            Dim produzioneConfig As New ProduzioneCfg
-            Dim lstCampiGenerici As List(Of ProduzioneCfg.Campo) = produzioneConfig.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
-            Dim chiaveArticolo As stickerManager.ProduzioneCfg.Campo
-            'verifico che sia presente il campo chiave articolo (necessario per l'importazione)
-            If lstCampiGenerici.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
-                chiaveArticolo = lstCampiGenerici.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
-            Else
-                frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+            Try
+                'leggo la configurazione della produzione
+                Dim produzioneConfig As New ProduzioneCfg
+                Dim lstCampiGenerici As List(Of ProduzioneCfg.Campo) = produzioneConfig.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
+                Dim chiaveArticolo As stickerManager.ProduzioneCfg.Campo
+                'verifico che sia presente il campo chiave articolo (necessario per l'importazione)
+                If lstCampiGenerici.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
+                    chiaveArticolo = lstCampiGenerici.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+                Else
+                    frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                    Return False
+                End If
+                'scorro tutte le righe selezionate
+                For Each rigaProduzione As ProdRiga In prodRigaSelected
+                    sw.WriteLine(scriviRigaProduzione(chiaveArticolo, lstCampiGenerici, rigaProduzione))
+                Next
+            Finally
                 sw.Close()
-                Return False
-            End If
-            'scorro tutte le righe selezionate
-            For Each rigaProduzione As ProdRiga In prodRigaSelected
-                sw.WriteLine(scriviRigaProduzione(chiaveArticolo, lstCampiGenerici, rigaProduzione))
-            Next
-            sw.Close()
+            End Try
         End If
         Return True
     End Function
@@ -336,7 +338,7 @@ Public Class DranetroImportManager
             Dim intRigaAttuale As Integer = 0
             Dim strKey As String
             For Each campo As ProduzioneCfg.Campo In lstCampiGenerici
-                If campo.nome <> appTant.Campo Then
+                If campo.nome <> chiaveArticolo.nome Then
                     intRigaAttuale += 1
                     strKey = "R" & intRigaAttuale.ToString.PadLeft(3, "0")
 
@@ -356,6 +358,7 @@ Public Class DranetroImportManager
             Exit Function
         End Try
         frmMsgBox.MostraMessaggio("Correttamente importate le traduzioni", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        Return True
     End Function
 End Class
 
