@@ -25,19 +25,20 @@ Public Class frmEsportazioneDati
 
             Else
                 Dim sqlCmd As SqlClient.SqlCommand
-                Dim conn As New SqlClient.SqlConnection(My.Settings.stickerDBConnectionString) 'Get your connection string 
-                conn.Open()
-                ' SelectedValue is the Note text of the chosen row, run as-is as the SQL command.
-                sqlCmd = New SqlClient.SqlCommand(CStr(cmbQuery.SelectedValue), conn)
-                ' Loaded into a table first: bound straight to the reader, the grid shows no rows under Mono.
-                Dim tabella As New DataTable
-                tabella.Load(sqlCmd.ExecuteReader())
-                BindingSource1.DataSource = tabella
-                ' Each stored query can return different columns, so the grid rebuilds its column
-                ' layout from the new result set before redrawing.
-                grdQuery.RetrieveStructure()
-                grdQuery.Refresh()
-                conn.Close()
+                Using conn As New SqlClient.SqlConnection(My.Settings.stickerDBConnectionString) 'Get your connection string 
+                    conn.Open()
+                    ' SelectedValue is the Note text of the chosen row, run as-is as the SQL command.
+                    sqlCmd = New SqlClient.SqlCommand(CStr(cmbQuery.SelectedValue), conn)
+                    ' Loaded into a table first: bound straight to the reader, the grid shows no rows under Mono.
+                    Dim tabella As New DataTable
+                    tabella.Load(sqlCmd.ExecuteReader())
+                    BindingSource1.DataSource = tabella
+                    ' Each stored query can return different columns, so the grid rebuilds its column
+                    ' layout from the new result set before redrawing.
+                    grdQuery.RetrieveStructure()
+                    grdQuery.Refresh()
+                    conn.Close()
+                End Using
 
             End If
         Catch ex As Exception
@@ -55,15 +56,17 @@ Public Class frmEsportazioneDati
             If xlsSaveFile.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Try
                     Me.Cursor = Cursors.WaitCursor
-                    Dim outputstream As System.IO.FileStream = System.IO.File.OpenWrite(xlsSaveFile.FileName)
-                    GridEXExporter1.Export(outputstream)
-                    outputstream.Close()
+                    Using outputstream As System.IO.FileStream = System.IO.File.Create(xlsSaveFile.FileName)
+                        GridEXExporter1.Export(outputstream)
+                        outputstream.Close()
+                    End Using
 
                     Me.Cursor = Cursors.Default
                     Call frmMsgBox.MostraMessaggio("Esportazione Terminata", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                 Catch ex As Exception
                     Me.Cursor = Cursors.Default
                     logger.Error("Errore nell'esportazione in Excel dell'anagrafica articolo.", ex)
+                    Call frmMsgBox.MostraMessaggio("Errore nell'esportazione dei dati.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
                 End Try
             End If
 
