@@ -16,7 +16,7 @@ Public Class frmLingua
         cmbLingue.DataSource = From lng In ctx.LingueDisponibili Where lng.Disponibile = True Select New al(Of String, String)(lng.Lingua, lng.NomeLingua)
         cmbLingue.ValueMember = "Codice"
         cmbLingue.DisplayMember = "Descrizione"
-        cmbLingue.SelectedIndex = 0
+        If cmbLingue.Items.Count > 0 Then cmbLingue.SelectedIndex = 0
         cmbLingue.Enabled = True
     End Sub
 
@@ -79,10 +79,8 @@ Public Class frmLingua
             lista.Add(ln.LCID & "_" & ln.Name & vbTab & ln.DisplayName)
         Next
         ' Each line is "LCID_Name<tab>DisplayName", the same key format stored in
-        ' LingueDisponibili. Under Mono (MONO_IOMAP=all) the path is the folder "c:" of the working
-        ' folder, which must exist; on Windows "c:" is the drive and this does nothing.
-        IO.Directory.CreateDirectory("c:")
-        IO.File.WriteAllLines("c:\Lingua_" & LocalizationManager.leggiChiaveLinguaBase() & ".txt", lista.ToArray)
+        ' LingueDisponibili. The file goes to the user's documents folder.
+        IO.File.WriteAllLines(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Lingua_" & LocalizationManager.leggiChiaveLinguaBase() & ".txt"), lista.ToArray)
     End Sub
 
     Private Sub btnEsci_Click(sender As System.Object, e As System.EventArgs) Handles btnEsci.Click

@@ -105,10 +105,7 @@ Public Class SchermateTests
                 Assert.Equal("1033_en-US", LocalizationManager.leggiChiaveLinguaBase())
                 ' L'elenco delle culture finisce nel file indicato dal codice.
                 f.cmdEsporta.PerformClick()
-                ' Sotto Mono "c:\Lingua_<chiave>.txt" finisce nella cartella di lavoro: con MONO_IOMAP=all
-                ' nella sua cartella "c:", senza come file di quel nome.
-                Dim fileLingue = Path.Combine(Environment.CurrentDirectory, "c:", "Lingua_1033_en-US.txt")
-                If Not File.Exists(fileLingue) Then fileLingue = Path.Combine(Environment.CurrentDirectory, "c:\Lingua_1033_en-US.txt")
+                Dim fileLingue = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Lingua_1033_en-US.txt")
                 Dim lista = File.ReadAllLines(fileLingue)
                 File.Delete(fileLingue)
                 Assert.Contains("1040_it-IT" & vbTab & New Globalization.CultureInfo(1040).DisplayName, lista)
