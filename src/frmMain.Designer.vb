@@ -273,7 +273,7 @@ Partial Class frmMain
         UiStatusBarPanel2.BorderColor = System.Drawing.Color.Empty
         UiStatusBarPanel2.FormatStyle.ForeColor = System.Drawing.Color.Red
         UiStatusBarPanel2.Key = "NumLock"
-        UiStatusBarPanel2.PanelType = Janus.Windows.UI.StatusBar.StatusBarPanelType.KeyCapsLock
+        UiStatusBarPanel2.PanelType = Janus.Windows.UI.StatusBar.StatusBarPanelType.KeyNumLock
         resources.ApplyResources(UiStatusBarPanel2, "UiStatusBarPanel2")
         UiStatusBarPanel2.ToggleKeyValue = Janus.Windows.UI.StatusBar.ToggleKeyValue.Visible
         resources.ApplyResources(UiStatusBarPanel3, "UiStatusBarPanel3")

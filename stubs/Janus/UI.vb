@@ -490,6 +490,7 @@ Namespace Janus.Windows.UI.StatusBar
     Public Enum StatusBarPanelType
         Text
         KeyCapsLock
+        KeyNumLock
     End Enum
 
     Public Enum ToggleKeyValue
