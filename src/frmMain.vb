@@ -164,6 +164,7 @@ Public Class frmMain
         If e.Control And e.Alt And e.Shift And e.KeyCode = Keys.I Then
             Dim impo As New frmImpostazioni
             impo.ShowDialog()
+            impo.Dispose()
         End If
     End Sub
 
@@ -238,6 +239,7 @@ Public Class frmMain
                 dlgAvvisi.lblNumAvvisi.Text = lstAvvisi.Distinct.Count & " " & dlgAvvisi.lblNumAvvisi.Text
 
                 dlgAvvisi.ShowDialog()
+                dlgAvvisi.Dispose()
 
             End If
         Catch ex As Exception
