@@ -55,7 +55,7 @@ Partial Public Class frmStampaProduzione
     End Sub
 
     Private Sub grdRighe_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdRighe.DoubleClick
-        If grdRighe.CurrentRow.GroupValue Is Nothing Then
+        If grdRighe.CurrentRow IsNot Nothing AndAlso grdRighe.CurrentRow.GroupValue Is Nothing Then
             selezionaTab(2)
         End If
     End Sub
@@ -219,7 +219,7 @@ Partial Public Class frmStampaProduzione
     End Sub
 
     Private Sub grdProduzioni_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdProduzioni.DoubleClick
-        If grdProduzioni.CurrentRow.GroupValue = Nothing Then
+        If grdProduzioni.CurrentRow IsNot Nothing AndAlso grdProduzioni.CurrentRow.GroupValue Is Nothing Then
             selezionaTab(1)
         End If
 
@@ -290,11 +290,21 @@ Partial Public Class frmStampaProduzione
 
     Private Sub grdRighe_RecordUpdated(sender As Object, e As EventArgs) Handles grdRighe.RecordUpdated
         Try
-            ' If saving fails, the error is only logged. The edits stay tracked in the context and
-            ' are sent again on the next SubmitChanges.
+            ' If saving fails, the error is logged and shown, and the pending edits are discarded
+            ' from the context so they are not sent again on the next SubmitChanges.
             myDataContext.SubmitChanges()
         Catch ex As Exception
             LogManager.GetLogger("frmStampaProduzione").Fatal("Errore nel salvataggio delle righe di produzione.", ex)
+            AnnullaModifichePendenti()
+            frmMsgBox.MostraMessaggio("Errore nel salvataggio delle righe di produzione.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        End Try
+    End Sub
+
+    Private Sub AnnullaModifichePendenti()
+        Try
+            myDataContext.Refresh(System.Data.Linq.RefreshMode.OverwriteCurrentValues, myDataContext.GetChangeSet().Updates)
+        Catch ex As Exception
+            LogManager.GetLogger("frmStampaProduzione").Error("Errore nell'annullamento delle modifiche.", ex)
         End Try
     End Sub
 
@@ -427,6 +437,8 @@ Partial Public Class frmStampaProduzione
             myDataContext.SubmitChanges()
         Catch ex As Exception
             LogManager.GetLogger("frmStampaProduzione").Fatal("Errore nel salvataggio del dettaglio produzione.", ex)
+            AnnullaModifichePendenti()
+            frmMsgBox.MostraMessaggio("Errore nel salvataggio del dettaglio produzione.", frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
         End Try
     End Sub
 
