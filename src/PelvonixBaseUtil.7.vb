@@ -59,8 +59,9 @@ Partial Public Class PelvonixBaseUtil
                     End If
                     ' Nothing leaves the property as it is: the value copied from the previous
                     ' record, or the default on a new one. ElaboraSpeciale returns Nothing when it
-                    ' fails or when the field code has no case.
-                    If Not strValore Is Nothing Then
+                    ' fails or when the field code has no case. Special and ProdDettaglio fields are
+                    ' computed for every row, so a copied record takes them even when Nothing.
+                    If Not strValore Is Nothing OrElse (appIsClone AndAlso (campoApp.isSpeciale OrElse campoApp.TabellaOrigine = "ProdDettaglio")) Then
                         ' Campo must name a writable PrintPDF property. GetProperty returns
                         ' Nothing for an unknown name, and the call below then throws, which ends
                         ' the whole loop.

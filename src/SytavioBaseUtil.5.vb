@@ -32,7 +32,7 @@ Partial Public Class SytavioBaseUtil
                 testo = ""
                 numRecord += 1
                 'ulteriore processo di elaborazione e inserimento dati nella lista
-                If testChiaveArticolo = produzione.ProdRiga.ChiaveArticolo Then
+                If numRecord > 1 AndAlso testChiaveArticolo = produzione.ProdRiga.ChiaveArticolo Then
                     'significa che quell'articolo è già stato memorizzato in precedenza
                     'si effettuano le stesse operazioni, senza tenere conto di quello che c'è sul databse
                     '(clonando non si fanno controlli sul motore di database)
@@ -97,8 +97,9 @@ Partial Public Class SytavioBaseUtil
 
 
                     ' A Nothing value leaves the property untouched, so a cloned record keeps the
-                    ' previous article's value and a new record keeps its default.
-                    If valoreCampo Is Nothing Then
+                    ' previous article's value and a new record keeps its default. ProdDettaglio
+                    ' fields are read for every row, so a cloned record takes them even when Nothing.
+                    If valoreCampo Is Nothing AndAlso Not (daltro AndAlso prop.TabellaOrigine = "ProdDettaglio") Then
                         'Non è stato valorizzato nulla. Il campo rimarrà vuoto
                     Else
                         'reflection mi permette di valorizzare la proprietà di un oggetto stringa

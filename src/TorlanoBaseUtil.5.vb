@@ -33,7 +33,7 @@ Partial Public Class TorlanoBaseUtil
                 indice += 1
                 ' Only consecutive rows form a run. If a key reappears after a different key, it
                 ' gets a fresh record and its fields are read again.
-                If testChiaveArticolo = oProdDettaglio.ProdRiga.ChiaveArticolo Then
+                If indice > 1 AndAlso testChiaveArticolo = oProdDettaglio.ProdRiga.ChiaveArticolo Then
                     ' oPDF has already been queued with InsertOnSubmit, so it is cloned rather
                     ' than edited; changing the same instance would alter the queued record
                     ' instead of adding a new one. The clone carries over the Articolo, ProdRiga
@@ -93,8 +93,9 @@ Partial Public Class TorlanoBaseUtil
                     End If
 
                     ' When no value is produced, the property keeps what it had: the default on a
-                    ' new record, or the previous row's value on a clone.
-                    If valore IsNot Nothing Then
+                    ' new record, or the previous row's value on a clone. ProdDettaglio fields are
+                    ' read for every row, so a clone takes them even when Nothing.
+                    If valore IsNot Nothing OrElse (trovato AndAlso campo.TabellaOrigine = "ProdDettaglio") Then
                         myProp = oPDF.GetType.GetProperty(campo.Campo)
                         ' The target property is looked up by name, so campo.Campo must name a
                         ' writable String property of PrintPDF. A missing name gives Nothing and

@@ -95,8 +95,9 @@ Partial Public Class VelvoroBaseUtil
                     End If
                     ' A Nothing value leaves the property as it is, which is the cloned value or
                     ' the default. An empty string does overwrite it. This is how skipped fields
-                    ' keep the previous item's data.
-                    If Not valoreLetto Is Nothing Then
+                    ' keep the previous item's data. ProdDettaglio fields are read for every item,
+                    ' so a clone takes them even when Nothing.
+                    If Not valoreLetto Is Nothing OrElse (blnElaboraSoloDettaglio AndAlso appCampo.TabellaOrigine = "ProdDettaglio") Then
                         Dim appProp As Reflection.PropertyInfo
                         ' appCampo.Campo must name a String property of PrintPDF. If it names no
                         ' property, GetProperty returns Nothing and the next line throws, which
