@@ -126,7 +126,7 @@ Public Class PelvonixImportManager
             If c.nome <> chiave.nome Then
                 iCont += 1
                 strProprieta = "R" & iCont.ToString().PadLeft(3, "0")
-                strTesto = String.Format("{0}{1}", strTesto, ObjectUtils.GetProperty(pr, strProprieta).ToString().PadRight(c.lunghezzaScrivi))
+                strTesto = String.Format("{0}{1}", strTesto, Convert.ToString(ObjectUtils.GetProperty(pr, strProprieta)).PadRight(c.lunghezzaScrivi))
             Else
                 strTesto = String.Format("{0}{1}", strTesto, ObjectUtils.GetProperty(pr, chiave.nome).ToString().PadRight(c.lunghezzaScrivi))
             End If
@@ -231,31 +231,29 @@ Public Class PelvonixImportManager
 
         If prodRigaSelected.Count > 0 Then
 
-            Dim sw As StreamWriter
-            sw = New StreamWriter(fileName)
+            Using sw As New StreamWriter(fileName)
 
-            Dim cfgProduzione As ProduzioneCfg
-            cfgProduzione = New ProduzioneCfg()
+                Dim cfgProduzione As ProduzioneCfg
+                cfgProduzione = New ProduzioneCfg()
 
 
-            Dim lstCampi As List(Of ProduzioneCfg.Campo)
+                Dim lstCampi As List(Of ProduzioneCfg.Campo)
 
-            lstCampi = cfgProduzione.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
+                lstCampi = cfgProduzione.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
 
-            Dim primaryKey As ProduzioneCfg.Campo
-            If lstCampi.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
-                primaryKey = lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
-            Else
-                sw.Close()
-                frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-                Return False
-            End If
+                Dim primaryKey As ProduzioneCfg.Campo
+                If lstCampi.Exists(AddressOf ProduzioneCfg.isChiaveArticolo) Then
+                    primaryKey = lstCampi.Find(AddressOf ProduzioneCfg.isChiaveArticolo)
+                Else
+                    frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                    Return False
+                End If
 
-            For Each pr As ProdRiga In prodRigaSelected
-                sw.WriteLine(scriviRigaProduzione(primaryKey, lstCampi, pr))
-            Next
+                For Each pr As ProdRiga In prodRigaSelected
+                    sw.WriteLine(scriviRigaProduzione(primaryKey, lstCampi, pr))
+                Next
 
-            sw.Close()
+            End Using
         End If
 
 
@@ -310,9 +308,8 @@ Public Class PelvonixImportManager
 
             Dim iCont As Integer = 0
             For Each c As ProduzioneCfg.Campo In lstCampi
-                ' The skip compares against "ChiaveArticolo", not chiave.nome. The R numbers match
-                ' leggiRigaProduzione only when the key field has that name.
-                If c.nome <> tc.Campo Then
+                ' The key field is skipped, so the R numbers match leggiRigaProduzione.
+                If c.nome <> chiave.nome Then
                     iCont += 1
 
                     Dim strRiga As String
@@ -336,6 +333,7 @@ Public Class PelvonixImportManager
         End Try
 
         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_001, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        Return True
 
     End Function
 #End Region

@@ -111,7 +111,7 @@ Public Class TorlanoImportManager
 
                 ' Each value is padded to lunghezzaScrivi. PadRight never shortens, so a
                 ' longer value pushes the following columns to the right.
-                strRiga = String.Format("{0}{1}", strRiga, Dotnet.Commons.Reflection.ObjectUtils.GetProperty(pr, strAppNomeProprieta).ToString().PadRight(CInt(c.lunghezzaScrivi)))
+                strRiga = String.Format("{0}{1}", strRiga, Convert.ToString(Dotnet.Commons.Reflection.ObjectUtils.GetProperty(pr, strAppNomeProprieta)).PadRight(CInt(c.lunghezzaScrivi)))
             Else
                 ' The key is written where it sits in the config list, not first, and it does
                 ' not advance the R counter.

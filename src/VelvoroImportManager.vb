@@ -211,7 +211,7 @@ Public Class VelvoroImportManager
                 strProprieta = "R" & intCounter.ToString().PadLeft(3, "0"c)
                 ' PadRight only pads and never cuts, so a value longer than lunghezzaScrivi widens
                 ' the line and shifts every later column.
-                Riga = String.Format("{0}{1}", Riga, Dotnet.Commons.Reflection.ObjectUtils.GetProperty(pr, strProprieta).ToString.PadRight(appCampo.lunghezzaScrivi))
+                Riga = String.Format("{0}{1}", Riga, Convert.ToString(Dotnet.Commons.Reflection.ObjectUtils.GetProperty(pr, strProprieta)).PadRight(appCampo.lunghezzaScrivi))
             Else
                 Riga = String.Format("{0}{1}", Riga, Dotnet.Commons.Reflection.ObjectUtils.GetProperty(pr, chiave.nome).ToString.PadRight(appCampo.lunghezzaScrivi))
             End If
@@ -365,27 +365,26 @@ Public Class VelvoroImportManager
         If prodRigaSelected.Count > 0 Then
             ' StreamWriter creates or overwrites the file at this point. Every later early return
             ' therefore leaves an empty file behind.
-            Dim tw As New StreamWriter(fileName)
+            Using tw As New StreamWriter(fileName)
 
-            Dim _produzioneCfg As New stickerManager.ProduzioneCfg
-            Dim lstCampi As List(Of stickerManager.ProduzioneCfg.Campo)
+                Dim _produzioneCfg As New stickerManager.ProduzioneCfg
+                Dim lstCampi As List(Of stickerManager.ProduzioneCfg.Campo)
 
-            lstCampi = _produzioneCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
+                lstCampi = _produzioneCfg.caricaParametri(Application.StartupPath & "\" & My.Settings.ProduzioneConfig)
 
-            Dim campoChiave As stickerManager.ProduzioneCfg.Campo
-            If lstCampi.Exists(AddressOf stickerManager.ProduzioneCfg.isChiaveArticolo) Then
-                campoChiave = lstCampi.Find(AddressOf stickerManager.ProduzioneCfg.isChiaveArticolo)
-            Else
-                frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
-                tw.Close()
-                Return False
-            End If
+                Dim campoChiave As stickerManager.ProduzioneCfg.Campo
+                If lstCampi.Exists(AddressOf stickerManager.ProduzioneCfg.isChiaveArticolo) Then
+                    campoChiave = lstCampi.Find(AddressOf stickerManager.ProduzioneCfg.isChiaveArticolo)
+                Else
+                    frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_002, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+                    Return False
+                End If
 
-            For Each pr As stickerManager.ProdRiga In prodRigaSelected
-                tw.WriteLine(scriviRigaProduzione(campoChiave, lstCampi, pr))
-            Next
+                For Each pr As stickerManager.ProdRiga In prodRigaSelected
+                    tw.WriteLine(scriviRigaProduzione(campoChiave, lstCampi, pr))
+                Next
 
-            tw.Close()
+            End Using
         End If
 
         Return True
@@ -429,7 +428,7 @@ Public Class VelvoroImportManager
             Dim intCounter As Integer = 0
             Dim campo As String
             For Each appCampo As ProduzioneCfg.Campo In lstCampi
-                If appCampo.nome <> traduzione.Campo Then
+                If appCampo.nome <> campoChiave.nome Then
                     intCounter += 1
                     ' This uses the same R001, R002, … numbering in list order as
                     ' scriviRigaProduzione. The order of fields in the configuration file
@@ -454,6 +453,7 @@ Public Class VelvoroImportManager
 
         ' The success message is reached only after both SubmitChanges calls.
         frmMsgBox.MostraMessaggio(My.Resources.LocalizedStrings.DranetroImportManager_001, frmMsgBox.tipoFinestra.Ok, frmMsgBox.defaultposition.Si)
+        Return True
 
     End Function
 #End Region

@@ -141,7 +141,7 @@ Public Class DranetroImportManager
                 chiaveRigaGenerica = "R" & chiaveRigaCorrente.ToString.PadLeft(3, "0")
                 ' PadRight only pads and never cuts, so a value longer than lunghezzaScrivi is
                 ' written whole and shifts every later column.
-                riga = String.Format("{0}{1}", riga, CStr(ObjectUtils.GetProperty(pr, chiaveRigaGenerica)).ToString.PadRight(campoGenerico.lunghezzaScrivi))
+                riga = String.Format("{0}{1}", riga, Convert.ToString(ObjectUtils.GetProperty(pr, chiaveRigaGenerica)).PadRight(campoGenerico.lunghezzaScrivi))
             Else
                 riga = String.Format("{0}{1}", riga, CStr(ObjectUtils.GetProperty(pr, chiave.nome)).ToString.PadRight(campoGenerico.lunghezzaScrivi))
             End If
