@@ -70,4 +70,22 @@ Public Class DialoghiTests
         lingua.Dispose()
         Assert.Equal("1040_it-IT", LocalizationManager.leggiChiaveLinguaBase())
     End Sub
+
+    ''' <summary>Nuova produzione: Salva con la testata vuota dà l'avviso; la finestra chiusa senza
+    ''' conferma non dà nessuna testata.</summary>
+    <Fact>
+    Public Sub CampiObbligatoriChiusiSenzaConferma()
+        Using risposta As New RispostaMessaggio("OK"), timer As New Timer With {.Interval = 150}
+            AddHandler timer.Tick, Sub()
+                                       Dim d As dlgCampiObbligatoriProduzione = Application.OpenForms.OfType(Of dlgCampiObbligatoriProduzione)().FirstOrDefault(Function(x) x.Visible)
+                                       If d Is Nothing Then Return
+                                       timer.Stop()
+                                       d.btnSalva.PerformClick()
+                                       d.Close()
+                                   End Sub
+            timer.Start()
+            Assert.Null(dlgCampiObbligatoriProduzione.getCampiObbligatori(""))
+            Assert.Equal(stickerManager.My.Resources.LocalizedStrings.dlgCampiObbligatoriProduzione_001, risposta.Testo)
+        End Using
+    End Sub
 End Class

@@ -21,7 +21,7 @@ Public Class StampaProduzioneTests
         Public Modulo As String
         Public IDRighe As New List(Of Integer)
 
-        Public Sub New()
+        Public Sub New(Optional ByVal anno As String = "2024")
             Dim ctx As New stickerDBDataContext
             Dim sfx As String = Guid.NewGuid().ToString("N").Substring(0, 8)
             Articolo = "ART" & sfx
@@ -31,7 +31,7 @@ Public Class StampaProduzioneTests
             For i As Integer = 0 To 1
                 ' Gli ID dai contatori, come in ProduzioneManager.import; la linea (R004 per lo stabilimento 01) resta vuota.
                 Dim idRiga As Integer = ctx.getContatore("ProdRiga")
-                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = "2024", .R003 = "07", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
+                ctx.ProdRiga.InsertOnSubmit(New ProdRiga With {.ID = idRiga, .IDProduzione = IDProduzione, .ChiaveArticolo = Articolo, .R002 = anno, .R003 = "07", .R005 = "2024", .R007 = "1", .R008 = "07", .UserIns = "test", .DataIns = Now.Date})
                 ctx.ProdDettaglio.InsertOnSubmit(New ProdDettaglio With {.ID = ctx.getContatore("ProdDettaglio"), .IDProduzioneRiga = idRiga, .D004 = "S" & sfx & i, .UserIns = "test", .DataIns = Now})
                 IDRighe.Add(idRiga)
             Next
@@ -150,6 +150,38 @@ Public Class StampaProduzioneTests
             f.btnStampaSequenza.PerformClick()
             Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_003, risposta.Testo)
             Assert.Empty(avvisi.Testi)
+        End Using
+    End Sub
+
+    ''' <summary>Una produzione senza anno si stampa (anno 0000 nel nome della cartella); righe di due
+    ''' settimane si esportano in uno zip per settimana, tutti e due nella cartella dello stabilimento.</summary>
+    <Fact>
+    Public Sub SenzaAnnoESuDueSettimane()
+        Manager.CFGManager.caricaImpostazioni()
+        Manager.CFGManager.BaseUtil = "SytavioBaseUtil"
+        Using risposta As New RispostaMessaggio("OK")
+            Dim p As New Produzione(Nothing)
+            Dim id As String = p.IDProduzione.ToString().PadLeft(6, "0"c)
+            Call New SytavioBaseUtil(True).Elabora(p.IDProduzione)
+            Assert.True(New PrintManager().stampa(0, CStr(p.IDProduzione)))
+            Assert.Equal(2, PagineStampate(p.IDProduzione))
+            Assert.Single(Directory.GetDirectories(Manager.CFGManager.PathPDF, "*000007" & id, SearchOption.AllDirectories))
+
+            ' Un'altra produzione, la cui seconda etichetta passa alla settimana 08 (colonna di PrintPDF
+            ' con l'etichetta Settimana).
+            p = New Produzione()
+            id = p.IDProduzione.ToString().PadLeft(6, "0"c)
+            Call New SytavioBaseUtil(True).Elabora(p.IDProduzione)
+            Dim ctx As New stickerDBDataContext
+            Dim cSettimana As String = ctx.TraduzioneCampo.First(Function(t) t.Tabella = "PrintPDF" AndAlso t.Lingua = Manager.CFGManager.LinguaBase AndAlso t.Traduzione = Manager.CFGManager.lblSettimana).Campo
+            Dim seconda As PrintPDF = ctx.PrintPDF.Where(Function(r) r.IDUtente = 0).OrderBy(Function(r) r.ID).ToList().Last()
+            seconda.GetType().GetProperty(cSettimana).SetValue(seconda, "08", Nothing)
+            ctx.SubmitChanges()
+            Assert.True(New PrintManager().esporta(0, CStr(p.IDProduzione)))
+            Dim zip As String() = Directory.GetFiles(Manager.CFGManager.pathTXT, "*" & id & ".zip", SearchOption.AllDirectories)
+            Assert.Equal(New String() {"202407" & id & ".zip", "202408" & id & ".zip"}, zip.Select(Function(z) Path.GetFileName(z).Substring(2)).OrderBy(Function(n) n).ToArray())
+            Assert.All(zip, Sub(z) Assert.Equal(Path.GetFullPath(Manager.CFGManager.pathTXT).TrimEnd(Path.DirectorySeparatorChar), Path.GetFullPath(Path.GetDirectoryName(Path.GetDirectoryName(z)))))
+            Assert.Empty(risposta.Testi)
         End Using
     End Sub
 
