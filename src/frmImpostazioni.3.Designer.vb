@@ -1,4 +1,0 @@
-Partial Class frmImpostazioni
-  Inherits System.Windows.Forms.Form
-
-End Class
