@@ -13,7 +13,7 @@ Public Class frmLingua
         Dim ctx As New stickerDBDataContext
 
         ctx = New stickerDBDataContext
-        cmbLingue.DataSource = From lng In ctx.LingueDisponibili Where lng.Disponibile = True Select New al(Of String, String)(lng.Lingua, lng.NomeLingua)
+        cmbLingue.DataSource = From lng In ctx.LingueDisponibili Where lng.Disponibile = True Select New CodiceDescrizione(Of String, String)(lng.Lingua, lng.NomeLingua)
         cmbLingue.ValueMember = "Codice"
         cmbLingue.DisplayMember = "Descrizione"
         If cmbLingue.Items.Count > 0 Then cmbLingue.SelectedIndex = 0

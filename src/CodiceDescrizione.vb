@@ -2,7 +2,7 @@
 ' LINQ to SQL projection.
 
 ''' <summary>A value (Codice) with the text shown for it (Descrizione), for list controls.</summary>
-Public Class al(Of T1, T2)
+Public Class CodiceDescrizione(Of T1, T2)
 
     Private ReadOnly mCodice As T1
     Private ReadOnly mDescrizione As T2
