@@ -53,7 +53,8 @@ Partial Public Class PrintManager
                         ' separator the system gives back.
                         lstFile = My.Computer.FileSystem.GetFiles(myTempPath).Select(Function(f) myTempPath & "\" & Path.GetFileName(f)).ToList
                         ' The first zip that has a header fixes year, week and plant; every
-                        ' later header must match all three or the whole check fails.
+                        ' later header must match all three or the whole check fails. A zip
+                        ' without a header is not compared.
                         If lstFile.Contains(myTempPath & "\ProdTestataInvio.xml") And codiceStabilimento = "" Then
                             xmlFile = XDocument.Load(myTempPath & "\ProdTestataInvio.xml")
                             xmlRows = xmlFile.<ProdTestataInvio>.<Testata>
@@ -62,7 +63,7 @@ Partial Public Class PrintManager
                                 intSettimana = xmlRows.First.@Settimana
                                 codiceStabilimento = xmlRows.First.@IDStabilimento
                             End If
-                        Else
+                        ElseIf lstFile.Contains(myTempPath & "\ProdTestataInvio.xml") Then
                             xmlFile = XDocument.Load(myTempPath & "\ProdTestataInvio.xml")
                             xmlRows = xmlFile.<ProdTestataInvio>.<Testata>
                             If (xmlRows.Count = 1) Then
@@ -131,7 +132,8 @@ Partial Public Class PrintManager
                     lstFile = My.Computer.FileSystem.GetFiles(myTempPath).Select(Function(f) myTempPath & "\" & IO.Path.GetFileName(f)).ToList
                     ' The header is imported first because Allegati and GestioneLinee take
                     ' their production and plant from it. If a package has no header, the
-                    ' value left by the previous package is used.
+                    ' value left by the previous package is used, or before any, the values
+                    ' the check above took from the packages' headers.
                     If lstFile.Contains(myTempPath & "\ProdTestataInvio.xml") Then
                         Produzione = importaTabellaProdTestataInvio(myTempPath & "\ProdTestataInvio.xml")
                     End If
@@ -144,11 +146,11 @@ Partial Public Class PrintManager
                     My.Application.DoEvents()
 
                     If lstFile.Contains(myTempPath & "\Allegati.xml") Then
-                        importaTabellaAllegati(myTempPath & "\Allegati.xml", Produzione.IDProduzione)
+                        importaTabellaAllegati(myTempPath & "\Allegati.xml", If(Produzione, res).IDProduzione)
                     End If
 
                     If lstFile.Contains(myTempPath & "\GestioneLinee.xml") Then
-                        importaTabellaGestioneLinee(myTempPath & "\GestioneLinee.xml", Produzione.IDStabilimento)
+                        importaTabellaGestioneLinee(myTempPath & "\GestioneLinee.xml", If(Produzione, res).IDStabilimento)
                     End If
 
                     If lstFile.Contains(myTempPath & "\PrintImmagine.xml") Then
@@ -217,22 +219,21 @@ Partial Public Class PrintManager
             xmlFile = XDocument.Load(fileImport)
             Produzione = xmlFile.<Produzione>.<Riga>
             If Produzione.Count > 0 Then
-                ' All PrintPDF rows of the first row's IDUtente are deleted and committed
-                ' before the transaction below opens, so a failed insert does not bring the
-                ' deleted rows back.
+                ' All PrintPDF rows of the first row's IDUtente are deleted inside the
+                ' transaction below, so a failed insert brings the deleted rows back.
                 Dim valoreIDUtente As String = Produzione.First.@IDUtente
                 utente = GetCampoProprieta("IDProduzione", Manager.CFGManager.LinguaBase)
 
-                Dim idProdotti As List(Of String) = Produzione.Attributes(utente).Select(Function(hm) hm.Value).Distinct.ToList
-                Dim idPrintToUpdate = From p In mydataContext.PrintPDF Where p.IDUtente = valoreIDUtente Select p
-                If idPrintToUpdate.Count > 0 Then
-                    mydataContext.PrintPDF.DeleteAllOnSubmit(idPrintToUpdate)
-                    mydataContext.SubmitChanges()
-                End If
-
-                ' RequiresNew keeps the insert in its own transaction with a five-minute
-                ' timeout.
+                ' RequiresNew keeps the delete and the insert in their own transaction with a
+                ' five-minute timeout.
                 Using scope = New TransactionScope(TransactionScopeOption.RequiresNew, New TimeSpan(0, 5, 0))
+                    Dim idProdotti As List(Of String) = Produzione.Attributes(utente).Select(Function(hm) hm.Value).Distinct.ToList
+                    Dim idPrintToUpdate = From p In mydataContext.PrintPDF Where p.IDUtente = valoreIDUtente Select p
+                    If idPrintToUpdate.Count > 0 Then
+                        mydataContext.PrintPDF.DeleteAllOnSubmit(idPrintToUpdate)
+                        mydataContext.SubmitChanges()
+                    End If
+
                     'con transaction
                     Dim elencoPrintPDF As New List(Of PrintPDF)
                     For Each riga As XElement In Produzione

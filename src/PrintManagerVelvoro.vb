@@ -618,15 +618,15 @@ Public Class PrintManagerVelvoro
 
                                 End If
                             End If
-                        Else
+                        ElseIf Not datiModuloCaricato Is Nothing AndAlso Not datiModuloCaricato.DatiPDF Is Nothing Then
                             ''verifico che devo verificare se il modulo è cambiato
 
                             'inizio test generazione file per ogni singola riga stampata
                             If Not CFGManager.pathTestPDF = "" AndAlso My.Computer.FileSystem.DirectoryExists(CFGManager.pathTestPDF) Then
                                 ' The row has the same article and template as the previous one,
                                 ' so the already stamped copy in strStatica is reopened instead of
-                                ' running PostElabora again. This branch relies on strStatica
-                                ' having been set either before the loop or by an earlier row.
+                                ' running PostElabora again. Without a loaded template nothing is
+                                ' reopened: that template's warning page is already in the list.
                                 pdfSalvataggioTest = My.Computer.FileSystem.CombinePath(CFGManager.pathTestPDF, Riga.IDUtente & "_" & IDProduzione & "_" & Riga.ID.ToString.PadLeft(4, "0") & ".pdf")
                                 If My.Computer.FileSystem.FileExists(pdfSalvataggioTest) Then My.Computer.FileSystem.DeleteFile(pdfSalvataggioTest)
                                 stamperModulo = New PdfStamper(New PdfReader(strStatica), New FileStream(pdfSalvataggioTest, FileMode.Create))
@@ -1031,14 +1031,14 @@ Public Class PrintManagerVelvoro
                             ' caso 2) la pagina è più grossa ma non toppo del foglio, allora gli faccio fare lo scale
                             FattoreScale2 = PageWidth / widthTmp
                             FattoreScala = PageWidth / widthTmp
-                            SpostamentoX = ((widthTmp * FattoreScala) - PageWidth) / 2
-                            SpostamentoY = ((heightTmp * FattoreScale2) - PageHeight) / 2
+                            SpostamentoX = (PageWidth - (widthTmp * FattoreScala)) / 2
+                            SpostamentoY = (PageHeight - (heightTmp * FattoreScale2)) / 2
                         Else
                             ' caso 3) la pagina è grossa e fuoriesce dal foglio, allora faccio lo scal, e nello scale c'è l'effetto zoom che è quello che voglio
                             FattoreScale2 = PageHeight / heightTmp
                             FattoreScala = PageHeight / heightTmp
-                            SpostamentoX = ((widthTmp * FattoreScala) - PageWidth) / 2
-                            SpostamentoY = ((heightTmp * FattoreScale2) - PageHeight) / 2
+                            SpostamentoX = (PageWidth - (widthTmp * FattoreScala)) / 2
+                            SpostamentoY = (PageHeight - (heightTmp * FattoreScale2)) / 2
 
                         End If
                     End If
@@ -1066,15 +1066,15 @@ Public Class PrintManagerVelvoro
                             Case 90, -270 'ruota a destra
                                 ' The rotated page lands in negative coordinates, so it is shifted
                                 ' back onto the sheet by the long side H or the short side W of
-                                ' the source page.
-                                SpostamentoX = SpostamentoX + H
+                                ' the source page, as scaled.
+                                SpostamentoX = SpostamentoX + H * FattoreScala
                                 ruota = 90
                             Case 180, -180 'ruota a destra
-                                SpostamentoX = SpostamentoX + W
-                                SpostamentoY = SpostamentoY + H
+                                SpostamentoX = SpostamentoX + W * FattoreScala
+                                SpostamentoY = SpostamentoY + H * FattoreScale2
                                 ruota = 180
                             Case 270, -90 'ruota a sinistra
-                                SpostamentoY = SpostamentoY + W
+                                SpostamentoY = SpostamentoY + W * FattoreScale2
                                 ruota = 270
                         End Select
                     End If

@@ -93,6 +93,13 @@ Public Class StampaProduzioneTests
         ' Preset 0 (altri test cambiano lo stabilimento nelle impostazioni).
         Manager.CFGManager.BaseUtil = "SytavioBaseUtil"
         Dim p As New Produzione
+        ' Una produzione il cui modulo non c'è più.
+        Dim senzaModulo As New Produzione
+        Dim ctxModuli As New ModuliPDFDataContext
+        Dim idSenzaModulo As Integer = ctxModuli.ModuliPDF.Single(Function(m) m.Modulo = senzaModulo.Modulo).ID
+        ctxModuli.MappaModuli.DeleteAllOnSubmit(ctxModuli.MappaModuli.Where(Function(m) m.ID = idSenzaModulo))
+        ctxModuli.ModuliPDF.DeleteAllOnSubmit(ctxModuli.ModuliPDF.Where(Function(m) m.ID = idSenzaModulo))
+        ctxModuli.SubmitChanges()
 
         Using risposta As New RispostaMessaggio("Si"), avvisi As New RispostaSegnalazioni, f As New frmStampaProduzione
             f.Show()
@@ -150,6 +157,40 @@ Public Class StampaProduzioneTests
             f.btnStampaSequenza.PerformClick()
             Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_003, risposta.Testo)
             Assert.Empty(avvisi.Testi)
+
+            ' PrintManagerVelvoro senza il modulo della produzione: la pagina di avviso (A4), su un
+            ' foglio allegati di 210x100 mm, ruotata e scalata dentro il foglio.
+            Manager.CFGManager.PrintAction = "PrintManagerVelvoro"
+            Manager.CFGManager.allegatiPageWidth = "210"
+            Manager.CFGManager.allegatiPageHeight = "100"
+            Try
+                f.txtCercaArticolo.Text = senzaModulo.Articolo
+                f.cmdCerca.PerformClick()
+                Seleziona(f.grdProduzioni, "IDProduzione", senzaModulo.IDProduzione)
+                f.btnStampaSequenza.PerformClick()
+                Assert.Equal(stickerManager.My.Resources.LocalizedStrings.frmStampaProduzione_004, risposta.Testo)
+                Assert.Contains(senzaModulo.Modulo, Assert.Single(avvisi.Testi))
+                Dim reader As New PdfReader(Directory.GetFiles(Manager.CFGManager.PathPDF, "*_" & senzaModulo.IDProduzione.ToString().PadLeft(6, "0"c) & "_*.pdf").Single())
+                Assert.Equal(New Single() {595, 283}, New Single() {reader.GetPageSize(1).Width, reader.GetPageSize(1).Height})
+                ' La matrice "a b c d e f cm" con cui la pagina 595x842 è posta sul foglio.
+                Dim tok As New PRTokeniser(reader.GetPageContent(1))
+                Dim numeri As New List(Of Double)
+                While tok.NextToken() AndAlso Not (tok.TokenType = PRTokeniser.TK_OTHER AndAlso tok.StringValue = "cm")
+                    If tok.TokenType = PRTokeniser.TK_NUMBER Then numeri.Add(Double.Parse(tok.StringValue, Globalization.CultureInfo.InvariantCulture))
+                End While
+                Dim m As Double() = numeri.Skip(numeri.Count - 6).ToArray()
+                For Each angolo As Double() In New Double()() {New Double() {0, 0}, New Double() {595, 842}}
+                    Dim x As Double = m(0) * angolo(0) + m(2) * angolo(1) + m(4)
+                    Dim y As Double = m(1) * angolo(0) + m(3) * angolo(1) + m(5)
+                    Assert.InRange(x, -1, 596)
+                    Assert.InRange(y, -1, 284)
+                Next
+                reader.Close()
+            Finally
+                Manager.CFGManager.PrintAction = "PrintManager"
+                Manager.CFGManager.allegatiPageWidth = "450"
+                Manager.CFGManager.allegatiPageHeight = "320"
+            End Try
         End Using
     End Sub
 
@@ -235,9 +276,14 @@ Public Class StampaProduzioneTests
             pdf.MappaModuli.DeleteAllOnSubmit(pdf.MappaModuli.Where(Function(m) m.ID = idModulo))
             pdf.ModuliPDF.DeleteAllOnSubmit(pdf.ModuliPDF.Where(Function(m) m.ID = idModulo))
             pdf.SubmitChanges()
+            ' Prima del pacchetto, uno zip senza testata con i soli allegati.
+            Dim parti As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+            FileUtils.estraiZIPfile(zip, parti)
+            Dim senzaTestata As String = parti & ".zip"
+            FileUtils.creaZipFile(senzaTestata, New List(Of String) From {Path.Combine(parti, "Allegati.xml")}, 7, True)
             Manager.CFGManager.EsportaGestionale = True
             Try
-                Assert.True(New PrintManager().importa(New String() {zip}))
+                Assert.True(New PrintManager().importa(New String() {senzaTestata, zip}))
             Finally
                 Manager.CFGManager.EsportaGestionale = False
             End Try
