@@ -381,10 +381,10 @@ Partial Public Class TorlanoBaseUtil
     End Function
 
     ''' <summary>
-    ''' Encodes the whole article code, not the six-character cut that P050 prints.
+    ''' Encodes the six-character cut of the article code that P050 prints.
     ''' </summary>
     Private Function CodiceArticolo_Len6BarCode(ByRef appProdDettaglio As ProdDettaglio) As String
-        Return "*" & Me.CodiceArticolo(appProdDettaglio) & "*"
+        Return "*" & Me.CodiceArticolo_Len6(appProdDettaglio) & "*"
     End Function
 
     Private Function CodiceArticolo(ByRef appProdDettaglio As ProdDettaglio) As String

@@ -146,6 +146,8 @@ Public Class dlgSceltaArticolo
                         End If
 
 
+                    Else
+                        result.Add(r)
                     End If
 
 

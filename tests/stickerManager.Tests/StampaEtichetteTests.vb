@@ -87,6 +87,42 @@ Public Class StampaEtichetteTests
         scelta.Dispose()
     End Sub
 
+    ''' <summary>dlgSceltaArticolo senza produzione: doppio clic sull'articolo, quantità 3 confermata ed
+    ''' Esci; la scelta resta nell'elenco restituito.</summary>
+    <Fact>
+    Public Sub SceltaConDoppioClic()
+        Dim chiave As String = "ART0" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
+        Dim db As New stickerDBDataContext
+        db.Articolo.InsertOnSubmit(New Articolo With {.ChiaveArticolo = chiave, .Stato = "1", .UserIns = "test", .DataIns = Now})
+        db.SubmitChanges()
+        Dim scelta As New dlgSceltaArticolo
+        Using tScelta As New System.Windows.Forms.Timer With {.Interval = 150}, tQta As New System.Windows.Forms.Timer With {.Interval = 150}
+            AddHandler tQta.Tick, Sub()
+                                      For Each q As dlgQtaArticolo In System.Windows.Forms.Application.OpenForms.OfType(Of dlgQtaArticolo)().ToList()
+                                          If q.Visible Then
+                                              q.txtQta.Value = 3
+                                              q.btnSalva.PerformClick()
+                                          End If
+                                      Next
+                                  End Sub
+            AddHandler tScelta.Tick, Sub()
+                                         If Not scelta.Visible Then Return
+                                         tScelta.Stop()
+                                         Try
+                                             scelta.GridEXArticoli.Row = Array.FindIndex(scelta.GridEXArticoli.GetRows(), Function(r) CType(r.DataRow, Articolo).ChiaveArticolo = chiave)
+                                             GetType(System.Windows.Forms.Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(scelta.GridEXArticoli, New Object() {EventArgs.Empty})
+                                         Finally
+                                             scelta.btnEsci.PerformClick()
+                                         End Try
+                                     End Sub
+            tQta.Start()
+            tScelta.Start()
+            Dim scelti = scelta.selezionaArticolo2(chiave)
+            Assert.Equal(chiave & " x3", String.Join(", ", scelti.Select(Function(s) s.articolo.ChiaveArticolo & " x" & s.qta)))
+        End Using
+        scelta.Dispose()
+    End Sub
+
     ''' <summary>Esegue un file T-SQL (blocchi separati da GO) su StickerDB.</summary>
     Private Shared Sub EseguiScript(ByVal file As String)
         Using cn As New SqlConnection(stickerManager.My.MySettings.Default.stickerDBConnectionString)
@@ -148,6 +184,8 @@ Public Class StampaEtichetteTests
         Manager.CFGManager.ArticoliManager = articoliManager
         Manager.CFGManager.PathPDF = Path.Combine(Path.GetTempPath(), "pdf-" & Guid.NewGuid().ToString("N"))
         EseguiScript(Path.Combine(radice, "src", "Database", "Etichette", "EtichettePrintPDF_" & stabilimento & ".sql"))
+        ' Torlano: anche il codice a barre dell'articolo (P114), che codifica il codice a sei caratteri di P050.
+        If stabilimento = "Torlano" Then Call New stickerDBDataContext().ExecuteCommand("INSERT INTO dbo.TraduzioneCampo (Tabella, Campo, Lingua, Traduzione) VALUES ('PrintPDF', 'P114', {0}, 'Codice a barre')", Manager.CFGManager.LinguaBase)
         Dim risposta As New RispostaMessaggio("OK")
         Try
             ' Il tracciato delle righe dello stabilimento, con le sue etichette di ProdRiga (come al Load
@@ -220,6 +258,7 @@ Public Class StampaEtichetteTests
             End If
             Dim util As IBaseUtil = CType(Activator.CreateInstance(Type.GetType("stickerManager." & Manager.CFGManager.BaseUtil & ", stickerManager"), New Object() {True}), IBaseUtil)
             util.Elabora(idProduzione)
+            If stabilimento = "Torlano" Then Assert.All(db.PrintPDF.Where(Function(r) r.IDUtente = 0).ToList(), Sub(r) Assert.Equal("*" & r.P049.Substring(0, 6) & "*", r.P114))
             Directory.CreateDirectory(Manager.CFGManager.PathFileImmagine)
             Using img As New System.Drawing.Bitmap(8, 8)
                 img.Save(Path.Combine(Manager.CFGManager.PathFileImmagine, "Inmetro_Ncc.png"), System.Drawing.Imaging.ImageFormat.Png)
