@@ -194,7 +194,7 @@ Public Class frmMain
 
 #End Region
 
-    Public RemotePath As String = "http://updates.vendor.example/UpdatesFolder/stickerManager_New"
+    Public RemotePath As String = "https://updates.vendor.example/UpdatesFolder/stickerManager_New"
     Public RemoteIPPing As String = "http://127.0.0.1"
     Public RemoteProxy As String = "proxy.customer.example"
     Public RemoteProxyPort As String = "8080"
