@@ -128,7 +128,7 @@ Public Class PelvonixImportManager
                 strProprieta = "R" & iCont.ToString().PadLeft(3, "0")
                 strTesto = String.Format("{0}{1}", strTesto, Convert.ToString(ObjectUtils.GetProperty(pr, strProprieta)).PadRight(c.lunghezzaScrivi))
             Else
-                strTesto = String.Format("{0}{1}", strTesto, ObjectUtils.GetProperty(pr, chiave.nome).ToString().PadRight(c.lunghezzaScrivi))
+                strTesto = String.Format("{0}{1}", strTesto, Convert.ToString(pr.ChiaveArticolo).PadRight(c.lunghezzaScrivi))
             End If
 
         Next

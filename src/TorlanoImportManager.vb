@@ -115,7 +115,7 @@ Public Class TorlanoImportManager
             Else
                 ' The key is written where it sits in the config list, not first, and it does
                 ' not advance the R counter.
-                strRiga = String.Format("{0}{1}", strRiga, Dotnet.Commons.Reflection.ObjectUtils.GetProperty(pr, chiave.nome).ToString().PadRight(CInt(c.lunghezzaScrivi)))
+                strRiga = String.Format("{0}{1}", strRiga, Convert.ToString(pr.ChiaveArticolo).PadRight(CInt(c.lunghezzaScrivi)))
             End If
         Next
         Return strRiga
